@@ -1,0 +1,50 @@
+Partial Class fMbnMedium
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents frmNummer As System.Windows.Forms.GroupBox
+    Public WithEvents lstMedArt As System.Windows.Forms.ComboBox
+    Public WithEvents txtZudat As System.Windows.Forms.TextBox
+    Public WithEvents lbbZudat As System.Windows.Forms.Label
+    Public WithEvents lbbMedArt As System.Windows.Forms.Label
+    Public WithEvents lbbInfo1 As System.Windows.Forms.Label
+    Public WithEvents cmdSav As System.Windows.Forms.Button
+    Public WithEvents frmVerlag As System.Windows.Forms.GroupBox
+    Public WithEvents txtEJahr As System.Windows.Forms.TextBox
+    Public WithEvents txtAufl As System.Windows.Forms.TextBox
+    Public WithEvents txtBeilag As System.Windows.Forms.TextBox
+    Public WithEvents txtUmfang As System.Windows.Forms.TextBox
+    Public WithEvents lbbEJahr As System.Windows.Forms.Label
+    Public WithEvents lbbAufl As System.Windows.Forms.Label
+    Public WithEvents lbbVerlag As System.Windows.Forms.Label
+    Public WithEvents lbbBeilag As System.Windows.Forms.Label
+    Public WithEvents lbbAnzahl As System.Windows.Forms.Label
+    Public WithEvents frmTitel As System.Windows.Forms.GroupBox
+    Public WithEvents cmdVA As System.Windows.Forms.Button
+    Public WithEvents txtVerf As System.Windows.Forms.TextBox
+    Public WithEvents txtPers3 As System.Windows.Forms.TextBox
+    Public WithEvents txtPers2 As System.Windows.Forms.TextBox
+    Public WithEvents txtPers1 As System.Windows.Forms.TextBox
+    Public WithEvents lstAutor3 As System.Windows.Forms.ComboBox
+    Public WithEvents lstAutor As System.Windows.Forms.ComboBox
+    Public WithEvents lstAutor2 As System.Windows.Forms.ComboBox
+    Public WithEvents txtReihe As System.Windows.Forms.TextBox
+    Public WithEvents txtUReihe As System.Windows.Forms.TextBox
+    Public WithEvents txtBand As System.Windows.Forms.TextBox
+    Public WithEvents txtTitel2 As System.Windows.Forms.TextBox
+    Public WithEvents txtTitel As System.Windows.Forms.TextBox
+    Public WithEvents lbbVerfasser As System.Windows.Forms.Label
+    Public WithEvents lbbPers As System.Windows.Forms.Label
+    Public WithEvents lbbAutor3 As System.Windows.Forms.Label
+    Public WithEvents lbbAutor As System.Windows.Forms.Label
+    Public WithEvents lbbAutor2 As System.Windows.Forms.Label
+    Public WithEvents lbbReihe As System.Windows.Forms.Label
+    Public WithEvents lbbUReihe As System.Windows.Forms.Label
+    Public WithEvents lbbBand As System.Windows.Forms.Label
+    Public WithEvents lbbTitel2 As System.Windows.Forms.Label
+    Public WithEvents lbbTitel As System.Windows.Forms.Label
+    Public WithEvents txtWabu As System.Windows.Forms.TextBox
+    Public WithEvents lbbRes As System.Windows.Forms.Label
+    Public WithEvents lblRes As System.Windows.Forms.Label
+    Public WithEvents lbbLeser As System.Windows.Forms.Label
+    Public WithEvents lblLeser As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,54 @@
+Partial Class fMikroBibN
+    Inherits System.Windows.Forms.Form
+
+    Public WithEvents cmdSysGeb As System.Windows.Forms.Button
+    Public WithEvents frmAktionG As System.Windows.Forms.GroupBox
+    Public WithEvents txtAktName As System.Windows.Forms.TextBox
+    Public WithEvents txtAktAnf As System.Windows.Forms.TextBox
+    Public WithEvents txtAktEnd As System.Windows.Forms.TextBox
+    Public WithEvents cmdAktSav As System.Windows.Forms.Button
+    Public WithEvents cmdAktEnd As System.Windows.Forms.Button
+    Public WithEvents lbbAktAnfG As System.Windows.Forms.Label
+    Public WithEvents lbbAktEndG As System.Windows.Forms.Label
+    Public WithEvents cmdDruckGebBasis As System.Windows.Forms.Button
+    Public WithEvents frmSuchB As System.Windows.Forms.GroupBox
+    Public WithEvents cmdMarkB As System.Windows.Forms.Button
+    Public WithEvents txtBisNrB As System.Windows.Forms.TextBox
+    Public WithEvents cmdSuchB As System.Windows.Forms.Button
+    Public WithEvents cmdAlleB As System.Windows.Forms.Button
+    Public WithEvents txtStrB As System.Windows.Forms.TextBox
+    Public WithEvents txtOrtB As System.Windows.Forms.TextBox
+    Public WithEvents txtVNameB As System.Windows.Forms.TextBox
+    Public WithEvents txtNameB As System.Windows.Forms.TextBox
+    Public WithEvents txtVonNrB As System.Windows.Forms.TextBox
+    Public WithEvents lbbSortBisB As System.Windows.Forms.Label
+    Public WithEvents lbbSortVonB As System.Windows.Forms.Label
+    Public WithEvents lbbWoStrB As System.Windows.Forms.Label
+    Public WithEvents lbbWoOrtB As System.Windows.Forms.Label
+    Public WithEvents lbbWoVNameB As System.Windows.Forms.Label
+    Public WithEvents lbbWoFNameB As System.Windows.Forms.Label
+    Public WithEvents lbbWoNrB As System.Windows.Forms.Label
+    Public WithEvents lblAnzB As System.Windows.Forms.Label
+    Public WithEvents lblResB As System.Windows.Forms.Label
+    Public WithEvents lblEntlB As System.Windows.Forms.Label
+    Public WithEvents cmdJKB As System.Windows.Forms.Button
+    Public WithEvents cmdBemB As System.Windows.Forms.Button
+    Friend WithEvents grdBen As System.Windows.Forms.DataGridView
+    Public WithEvents frmKillB As System.Windows.Forms.GroupBox
+    Public WithEvents cmdKillB As System.Windows.Forms.Button
+    Public WithEvents cmdKillListB As System.Windows.Forms.Button
+    Public WithEvents cmdNeuB As System.Windows.Forms.Button
+    Public WithEvents cmdZeigB As System.Windows.Forms.Button
+    Public WithEvents cmdDruckB As System.Windows.Forms.Button
+    Public WithEvents cmdExportB As System.Windows.Forms.Button
+    Public WithEvents cmdAlleMarkB As System.Windows.Forms.Button
+    Public WithEvents cmdDemarkB As System.Windows.Forms.Button
+    Public WithEvents cmdZeigM As System.Windows.Forms.Button
+    Public WithEvents cmdNeuM As System.Windows.Forms.Button
+    Public WithEvents frmKillM As System.Windows.Forms.GroupBox
+    Public WithEvents cmdKillWabuM As System.Windows.Forms.Button
+    Public WithEvents cmdKillListM As System.Windows.Forms.Button
+    Public WithEvents cmdKillM As System.Windows.Forms.Button
+    Public WithEvents cmdExportM As System.Windows.Forms.Button
+    Public WithEvents cmdImportM As System.Windows.Forms.Button
+End Class
