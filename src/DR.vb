@@ -1,5 +1,4 @@
 Imports MikroBibN_17.mMbnGlobal
-Imports MikroBibN_17.fMikroBibN
 Imports System.Text
 Imports System.Drawing.Printing
 Imports System.Drawing.Drawing2D

@@ -815,20 +815,20 @@ Friend Class fMbnMahn
         For I As Integer = 0 To lmIA - 1
             sZ.Clear()
 
-            sZ.Append(CStr(tBenIA(I)("LNR")).PadLeft(4) & " ")
-            sZ.Append(tBenIA(I)("FNAME").ToString & " ")
-            sZ.Append(tBenIA(I)("VNAME").ToString & ", ")
-            sZ.Append(tBenIA(I)("STRASSE").ToString & ": ")
-            sZ.Append(tBenIA(I)("ORT").ToString)
+            sZ.Append(CStr(tBenIA.Rows(I)("LNR")).PadLeft(4) & " ")
+            sZ.Append(tBenIA.Rows(I)("FNAME").ToString & " ")
+            sZ.Append(tBenIA.Rows(I)("VNAME").ToString & ", ")
+            sZ.Append(tBenIA.Rows(I)("STRASSE").ToString & ": ")
+            sZ.Append(tBenIA.Rows(I)("ORT").ToString)
 
-            If IsDBNull(tBenIA(I)("TEL")) = False Then
-                S = tBenIA(I)("TEL").ToString
+            If IsDBNull(tBenIA.Rows(I)("TEL")) = False Then
+                S = tBenIA.Rows(I)("TEL").ToString
                 S = Trim(S)
                 If S <> "" Then sZ.Append(" [" & S & "]")
             End If
 
-            If IsDBNull(tBenIA(I)("ZULETZT")) = False Then
-                S = CDate(tBenIA(I)("ZULETZT")).ToShortDateString
+            If IsDBNull(tBenIA.Rows(I)("ZULETZT")) = False Then
+                S = CDate(tBenIA.Rows(I)("ZULETZT")).ToShortDateString
                 If S <> "" Then sZ.Append(" (seit: " & S & ")")
             End If
             lstMahn.Items.Add(sZ.ToString)

@@ -89,8 +89,9 @@ Public Class fMbnStart
         ' Closing always rewrites the configuration, so a database path picked in the dialog is
         ' kept for the next start.
         MakeConfigFile()
-        ' Ends the application, including any other open forms.
-        Application.Exit()
+        ' Ends the application, including any other open forms. Application.Exit raises this
+        ' event once more; Mono has no guard against that second call, so it is left out there.
+        If e.CloseReason <> CloseReason.ApplicationExitCall Then Application.Exit()
     End Sub
 
     Private Sub CmdEnd_Click(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles cmdEnd.Click

@@ -514,7 +514,6 @@ Partial Public Class fMikroBibN
         brush.Dispose()
         br.Dispose()
         strf.Dispose()
-        TabO.Dispose()
         '-
     End Sub
     ''' <summary>

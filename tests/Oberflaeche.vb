@@ -1,0 +1,129 @@
+Imports System.Threading
+
+''' <summary>
+''' Runs the program's forms on one UI thread with a message loop, while the test drives them
+''' from its own thread: it presses buttons and answers each dialog (MsgBox, InputBox, modal
+''' forms, file dialogs) that a person would answer.
+''' </summary>
+Friend NotInheritable Class Ui
+    Private Shared ReadOnly bereit As New ManualResetEvent(False)
+    Private Shared ctl As Control
+    Private Shared nLaeuft As Integer
+    Private Shared fehler As Exception
+    Private Shared ReadOnly gesehen As New HashSet(Of Form)
+
+    ''' <summary>Starts the UI thread once (not in a Shared Sub New: the thread reads these fields).</summary>
+    Private Shared Sub Starten()
+        If ctl IsNot Nothing Then Return
+        ' The program is used with Austrian settings: dates as 31.12.2020.
+        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-AT")
+        Dim t As New Thread(Sub()
+                                AddHandler Application.ThreadException, Sub(s, e) fehler = e.Exception
+                                ctl = New Control()
+                                ctl.CreateControl()
+                                Dim h = ctl.Handle
+                                bereit.Set()
+                                Do
+                                    Application.Run()
+                                Loop
+                            End Sub)
+        t.IsBackground = True
+        t.SetApartmentState(ApartmentState.STA)
+        t.Start()
+        bereit.WaitOne()
+    End Sub
+
+    ''' <summary>Runs f on the UI thread and gives its result.</summary>
+    Public Shared Function Auf(Of T)(f As Func(Of T)) As T
+        Starten()
+        Return CType(ctl.Invoke(f), T)
+    End Function
+
+    Public Shared Sub Auf(a As Action)
+        Starten()
+        ctl.Invoke(a)
+    End Sub
+
+    ''' <summary>Starts a on the UI thread; gives the first dialog that opens, or Nothing once a is done.</summary>
+    Public Shared Function Tu(a As Action) As Form
+        Starten()
+        Interlocked.Increment(nLaeuft)
+        ctl.BeginInvoke(New Action(Sub()
+                                       Try
+                                           a()
+                                       Catch ex As Exception
+                                           fehler = ex
+                                       Finally
+                                           Interlocked.Decrement(nLaeuft)
+                                       End Try
+                                   End Sub))
+        Return Warten()
+    End Function
+
+    ''' <summary>Presses a button as a user would.</summary>
+    Public Shared Function Klick(b As Button) As Form
+        Return Tu(Sub() b.PerformClick())
+    End Function
+
+    ''' <summary>Waits for the next dialog, or for the pressed buttons to finish (Nothing).</summary>
+    Public Shared Function Warten() As Form
+        Dim ende = Date.Now.AddSeconds(60)
+        Do
+            Thread.Sleep(20)
+            Dim d = Auf(Function() NeuerDialog())
+            If d IsNot Nothing Then Return d
+            If nLaeuft = 0 Then
+                Dim ex = Interlocked.Exchange(fehler, Nothing)
+                If ex IsNot Nothing Then Throw New Exception("Fehler in der Oberfläche: " & ex.Message, ex)
+                Return Nothing
+            End If
+        Loop Until Date.Now > ende
+        Throw New TimeoutException("Keine Antwort der Oberfläche")
+    End Function
+
+    Private Shared Function NeuerDialog() As Form
+        For Each f As Form In Application.OpenForms
+            If f.Modal AndAlso f.Visible AndAlso Not gesehen.Contains(f) Then
+                gesehen.Add(f)
+                Return f
+            End If
+        Next
+        Return Nothing
+    End Function
+
+    ''' <summary>The text a dialog shows: a MsgBox's message, else its labels.</summary>
+    Public Shared Function Text(d As Form) As String
+        Return Auf(Function()
+                       Dim fi = d.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance)
+                       If fi IsNot Nothing Then Return CStr(fi.GetValue(d))
+                       Return String.Join(vbLf, Alle(d).OfType(Of Label).Select(Function(l) l.Text))
+                   End Function)
+    End Function
+
+    ''' <summary>Answers a dialog: the text goes in its text box (InputBox), then the button.</summary>
+    Public Shared Function Antworte(d As Form, Optional r As DialogResult = DialogResult.OK, Optional sEingabe As String = Nothing) As Form
+        Auf(Sub()
+                If sEingabe IsNot Nothing Then Alle(d).OfType(Of TextBox).First().Text = sEingabe
+                d.DialogResult = r
+            End Sub)
+        Return Warten()
+    End Function
+
+    ''' <summary>Answers a MsgBox after checking that it says what is expected.</summary>
+    Public Shared Function Meldung(d As Form, sErwartet As String, Optional r As DialogResult = DialogResult.OK) As Form
+        Assert.NotNull(d)
+        Assert.Contains(sErwartet, Text(d))
+        Return Antworte(d, r)
+    End Function
+
+    Public Shared Function Alle(c As Control) As IEnumerable(Of Control)
+        Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
+    End Function
+
+    ''' <summary>Ends every form and modal loop left from a test.</summary>
+    Public Shared Sub AllesSchliessen()
+        Auf(Sub() Application.Exit())
+        Thread.Sleep(50)
+        Auf(Sub() gesehen.Clear())
+    End Sub
+End Class
