@@ -38,7 +38,7 @@ Public Class fMbnStart
         End If
 
         ' GetDbFile sets sDbTyp through DbVerbindung, and DbOk needs it for the provider name.
-        If Not GetDbFile() Then Me.Close()
+        If Not GetDbFile() Then Me.Close() : Exit Sub
 
         ' DbOk opens cnDB; every later database call in this form uses that connection.
         If Not DbOk() Then
@@ -46,6 +46,7 @@ Public Class fMbnStart
             "hat keine gültige MikroBibN Kennung!" + _
             "Das Programm wird abgebrochen!", vbCritical, "Fehler in der Datenbank")
             Me.Close()
+            Exit Sub
         End If
 
         DB.EBookLeserOK()           'prüft ob es den Benutzer 0 in tLeser gibt

@@ -82,6 +82,8 @@ Friend NotInheritable Class Ui
     End Function
 
     Private Shared Function NeuerDialog() As Form
+        ' A dialog shown again (the same form object) counts as new once it was closed.
+        gesehen.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
         For Each f As Form In Application.OpenForms
             If f.Modal AndAlso f.Visible AndAlso Not gesehen.Contains(f) Then
                 gesehen.Add(f)
@@ -116,14 +118,49 @@ Friend NotInheritable Class Ui
         Return Antworte(d, r)
     End Function
 
+    ''' <summary>A key pressed in a control, as its KeyDown handler sees it.</summary>
+    Public Shared Function Taste(c As Control, k As Keys) As Form
+        Return Tu(Sub()
+                      c.Focus()
+                      GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                          Invoke(c, {New KeyEventArgs(k)})
+                  End Sub)
+    End Function
+
+    ''' <summary>Answers an open or save file dialog with a path (Nothing: Cancel).</summary>
+    Public Shared Function Datei(d As Form, sPfad As String) As Form
+        Dim knopf = Function(sText As String) Alle(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = sText)
+        If sPfad Is Nothing Then Return Tu(Sub() knopf("Cancel").PerformClick())
+        Return Tu(Sub()
+                      Alle(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sPfad
+                      Alle(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = "Open" OrElse b.Text.Replace("&", "") = "Save").PerformClick()
+                  End Sub)
+    End Function
+
     Public Shared Function Alle(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control).SelectMany(Function(k) {k}.Concat(Alle(k)))
     End Function
 
     ''' <summary>Ends every form and modal loop left from a test.</summary>
     Public Shared Sub AllesSchliessen()
-        Auf(Sub() Application.Exit())
-        Thread.Sleep(50)
-        Auf(Sub() gesehen.Clear())
+        Dim ende = Date.Now.AddSeconds(20)
+        Do
+            ' Dialogs left open are cancelled; each may open the next.
+            Dim n = Auf(Function()
+                            Dim offen = Application.OpenForms.Cast(Of Form).Where(Function(f) f.Modal AndAlso f.Visible).ToList()
+                            For Each f In offen
+                                f.DialogResult = DialogResult.Cancel
+                            Next
+                            If offen.Count = 0 Then Application.Exit()
+                            Return offen.Count + nLaeuft
+                        End Function)
+            If n = 0 Then Exit Do
+            Thread.Sleep(50)
+        Loop Until Date.Now > ende
+        Auf(Sub()
+                If Application.OpenForms.Count > 0 Then Throw New InvalidOperationException("Noch offen: " & Application.OpenForms(0).Text)
+                gesehen.Clear()
+            End Sub)
+        fehler = Nothing
     End Sub
 End Class

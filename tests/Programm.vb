@@ -13,19 +13,38 @@ Friend Module Programm
         End Get
     End Property
 
+    Public Function CfgDatei() As String
+        Return Path.Combine(ProgrammOrdner, "Konf", "MikroBibN.cfg")
+    End Function
+
+    ''' <summary>Replaces the line of one key in the cfg file.</summary>
+    Public Sub Cfg(sSchluessel As String, sWert As String)
+        File.WriteAllLines(CfgDatei(), File.ReadAllLines(CfgDatei()).Select(Function(z) If(z.StartsWith(sSchluessel & " "), sSchluessel & " = " & sWert, z)))
+    End Sub
+
     Public Function DbDatei() As String
         Return Path.Combine(sOrdner, "Data", "MikroBibN.accdb")
     End Function
 
     ''' <summary>A fresh database and cfg file; sSql runs on the database first.</summary>
     Public Sub NeueUmgebung(Optional sSql As String = "")
+        ' No loan open and no exit tab: the main form lets itself be closed.
+        mMbnGlobal.nXE = -1
+        mMbnGlobal.flExit = False
         Ui.AllesSchliessen()
+        ' A new start makes new forms, as a new process would.
+        Ui.Auf(Sub()
+                   Dim formen = MikroBibN_17.My.MyProject.Forms
+                   For Each p In formen.GetType().GetProperties().Where(Function(e) GetType(Form).IsAssignableFrom(e.PropertyType))
+                       p.SetValue(formen, Nothing)
+                   Next
+               End Sub)
         sOrdner = Path.Combine(Path.GetTempPath(), "mbn-" & Guid.NewGuid().ToString("N"))
         Directory.CreateDirectory(Path.Combine(sOrdner, "Data"))
         Directory.CreateDirectory(Path.Combine(sOrdner, "Sav"))
         File.Copy(Path.Combine(ProgrammOrdner, "Data", "MikroBibN.accdb"), DbDatei())
         Directory.CreateDirectory(Path.Combine(ProgrammOrdner, "Konf"))
-        File.WriteAllLines(Path.Combine(ProgrammOrdner, "Konf", "MikroBibN.cfg"), {
+        File.WriteAllLines(CfgDatei(), {
             "Datenbank = " & DbDatei(), "Sicherung = " & Path.Combine(sOrdner, "Sav") & "/",
             "DruckerVE = ", "JKwz = 28", "EBwz = 28", "INet = ZACK"})
         If sSql <> "" Then Sql(sSql)

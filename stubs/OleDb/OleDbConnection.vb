@@ -186,24 +186,36 @@ Namespace Global.System.Data.OleDb
 
         Private ReadOnly rd As SqliteDataReader
         Private ReadOnly cn As OleDbConnection
-        Private ReadOnly namen As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
+        Private ReadOnly nummern As New Dictionary(Of String, Integer)(StringComparer.OrdinalIgnoreCase)
         Private flZeile As Boolean
 
         Friend Sub New(leser As SqliteDataReader, verbindung As OleDbConnection)
             rd = leser
             cn = verbindung
             cn.OffeneLeser.Add(Me)
+            ' SQLite names a column taken through a bracketed join "LNR:1"; Access calls it LNR.
             ' A name that occurs twice is known as table.column, as in Access.
             Dim schema As DataTable = Nothing
+            Dim liste = Enumerable.Range(0, rd.FieldCount).Select(Function(k) Regex.Replace(rd.GetName(k), ":\d+$", "")).ToList()
+            ReDim Namen(rd.FieldCount - 1)
             For i = 0 To rd.FieldCount - 1
-                Dim sName = rd.GetName(i)
-                If namen.ContainsKey(sName) OrElse Enumerable.Range(i + 1, rd.FieldCount - i - 1).Any(Function(k) String.Equals(rd.GetName(k), sName, StringComparison.OrdinalIgnoreCase)) Then
+                Dim sName = liste(i)
+                If liste.Where(Function(n) String.Equals(n, sName, StringComparison.OrdinalIgnoreCase)).Count() > 1 Then
                     If schema Is Nothing Then schema = rd.GetSchemaTable()
                     sName = schema.Rows(i)("BaseTableName").ToString & "." & schema.Rows(i)("BaseColumnName").ToString
                 End If
-                namen(sName) = i
+                Namen(i) = sName
+                nummern(sName) = i
             Next
         End Sub
+
+        Friend ReadOnly Namen As String()
+
+        Friend ReadOnly Property Leser As SqliteDataReader
+            Get
+                Return rd
+            End Get
+        End Property
 
         Public ReadOnly Property HasRows As Boolean
             Get
@@ -226,7 +238,7 @@ Namespace Global.System.Data.OleDb
         Default Public ReadOnly Property Item(sName As String) As Object
             Get
                 Dim i As Integer
-                If Not namen.TryGetValue(sName, i) Then Throw New IndexOutOfRangeException(sName)
+                If Not nummern.TryGetValue(sName, i) Then Throw New IndexOutOfRangeException(sName)
                 Return Item(i)
             End Get
         End Property
@@ -270,9 +282,26 @@ Namespace Global.System.Data.OleDb
             End If
         End Sub
 
+        ''' <summary>Adds the rows of the select command to t, and the columns t lacks.</summary>
         Public Function Fill(t As DataTable) As Integer
-            Vorbereiten()
-            Return Sqlite.Fill(t)
+            Dim n As Integer = 0
+            Using rd = SelectCommand.ExecuteReader()
+                For i = 0 To rd.Namen.Length - 1
+                    If Not t.Columns.Contains(rd.Namen(i)) Then t.Columns.Add(rd.Namen(i), rd.Leser.GetFieldType(i))
+                Next
+                t.BeginLoadData()
+                While rd.Leser.Read()
+                    Dim z = t.NewRow()
+                    For i = 0 To rd.Namen.Length - 1
+                        z(rd.Namen(i)) = rd.Leser.GetValue(i)
+                    Next
+                    t.Rows.Add(z)
+                    z.AcceptChanges()
+                    n += 1
+                End While
+                t.EndLoadData()
+            End Using
+            Return n
         End Function
 
         Public Function Update(t As DataTable) As Integer
