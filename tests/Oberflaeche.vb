@@ -5,10 +5,12 @@ Imports System.Threading
 ''' from its own thread: it presses buttons and answers each dialog (MsgBox, InputBox, modal
 ''' forms, file dialogs) that a person would answer.
 ''' </summary>
-Friend NotInheritable Class Ui
+Partial Friend NotInheritable Class Ui
     Private Shared ReadOnly bereit As New ManualResetEvent(False)
     Private Shared ctl As Control
     Private Shared nLaeuft As Integer
+    ' The last started action: Warten waits for it, not for older ones still in a modal loop.
+    Private Shared aktuell As New Threading.ManualResetEvent(True)
     Private Shared fehler As Exception
     Private Shared ReadOnly gesehen As New HashSet(Of Form)
 
@@ -48,6 +50,8 @@ Friend NotInheritable Class Ui
     Public Shared Function Tu(a As Action) As Form
         Starten()
         Interlocked.Increment(nLaeuft)
+        Dim fertig As New Threading.ManualResetEvent(False)
+        aktuell = fertig
         ctl.BeginInvoke(New Action(Sub()
                                        Try
                                            a()
@@ -55,6 +59,7 @@ Friend NotInheritable Class Ui
                                            fehler = ex
                                        Finally
                                            Interlocked.Decrement(nLaeuft)
+                                           fertig.Set()
                                        End Try
                                    End Sub))
         Return Warten()
@@ -65,14 +70,14 @@ Friend NotInheritable Class Ui
         Return Tu(Sub() b.PerformClick())
     End Function
 
-    ''' <summary>Waits for the next dialog, or for the pressed buttons to finish (Nothing).</summary>
+    ''' <summary>Waits for the next dialog, or for the last started action to finish (Nothing).</summary>
     Public Shared Function Warten() As Form
         Dim ende = Date.Now.AddSeconds(60)
         Do
             Thread.Sleep(20)
             Dim d = Auf(Function() NeuerDialog())
             If d IsNot Nothing Then Return d
-            If nLaeuft = 0 Then
+            If aktuell.WaitOne(0) Then
                 Dim ex = Interlocked.Exchange(fehler, Nothing)
                 If ex IsNot Nothing Then Throw New Exception("Fehler in der Oberfläche: " & ex.Message, ex)
                 Return Nothing
