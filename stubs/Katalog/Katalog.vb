@@ -22,7 +22,14 @@ Module Katalog
         Console.WriteLine("Katalog auf http://127.0.0.1:" & nPort & "/ mit " & sDatei)
         Do
             Dim client = server.AcceptTcpClient()
-            ThreadPool.QueueUserWorkItem(Sub(o) Beantworte(client))
+            ThreadPool.QueueUserWorkItem(Sub(o)
+                                             ' A broken request or connection ends only its own answer.
+                                             Try
+                                                 Beantworte(client)
+                                             Catch ex As Exception
+                                                 Console.WriteLine("Fehler: " & ex.Message)
+                                             End Try
+                                         End Sub)
         Loop
     End Sub
 
