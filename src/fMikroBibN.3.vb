@@ -12,7 +12,7 @@ Partial Public Class fMikroBibN
     Public WithEvents cmdAkGebExp As Button
     Public WithEvents cmdAktWeiter As Button
     Private WithEvents FtpUp As Net.WebClient
-    Private WithEvents DrPdDR As Printing.PrintDocument
+    Private WithEvents DrPdDR As New Printing.PrintDocument
 
     Private Sub fMikroBibN_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         CenterToScreen()

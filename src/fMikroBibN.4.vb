@@ -189,6 +189,7 @@ Partial Public Class fMikroBibN
         fMbnDruck.Text = "Entlehnungen drucken"
         fMbnDruck.ShowDialog()
         If hDrInfo.nSMax < 1 Then
+            hDrInfo.sKenn = ""
             MsgBox("Der Druck wurde Abgebrochen!", MsgBoxStyle.Exclamation, "Drucken")
             Exit Sub
         End If

@@ -367,7 +367,9 @@ Partial Public Class fMikroBibN
 
     Private Sub grdMed_SelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdMed.SelectionChanged
         'Reservierung oder Entlehnung ist zu überprüfen, sobald das Medium gefunden ist
-        If grdMed.SelectedRows.Count > 0 Then
+        ' Mono binds the columns only when the grid's handle is made (its tab shown), not when
+        ' the first Fill gives tMed its columns: a refill before that selects a row with empty cells.
+        If grdMed.SelectedRows.Count > 0 AndAlso grdMed.Columns("LesNr").IsDataBound Then
             lblLeserM.Text = grdMed.SelectedRows(0).Cells("LesNr").Value.ToString
             ' Reservierung abfragen
             Dim sMednr As String = grdMed.SelectedRows(0).Cells("BNr").Value.ToString

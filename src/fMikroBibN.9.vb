@@ -240,6 +240,7 @@ Partial Public Class fMikroBibN
         ' cancel.
         hDrInfo.nLang = -1
         hDrInfo.nSMax = 1
+        BibliotheksDatenAnzeigen()
         fMbnDruck.Text = "Gebühren Basisdaten drucken"
         fMbnDruck.ShowDialog()
         If hDrInfo.nSMax < 1 Then
@@ -672,6 +673,7 @@ Partial Public Class fMikroBibN
         ' nSMax is preset to 1, so only the print dialog lowering it below 1 counts as cancel.
         hDrInfo.nLang = -1
         hDrInfo.nSMax = 1
+        ZeigeGebBasis()
         fMbnDruck.Text = "Bibliotheksdaten drucken"
         fMbnDruck.ShowDialog()
         If hDrInfo.nSMax < 1 Then

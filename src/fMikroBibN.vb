@@ -31,7 +31,7 @@ Partial Public Class fMikroBibN
     ''' type; anything used on it must be cast or resolved at run time.
     ''' </summary>
     Private hO As Object
-    Private drDR As DR
+    Private drDR As New DR
     ''' <summary>
     ''' Starts as False, like every Boolean field, until code sets it.
     ''' </summary>

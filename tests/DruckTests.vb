@@ -1,0 +1,130 @@
+''' <summary>
+''' Print jobs on the PDF printer (CUPS with cups-pdf): each job becomes a PDF in ~/PDF, read back
+''' with pdftotext.
+''' </summary>
+Public Class DruckTests
+    Private Shared ReadOnly sPdfOrdner As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+
+    ''' <summary>The database with printing on (administrator's switches "Drucken" and "Drucken am Verleih").</summary>
+    Private Shared Function Leiter(Optional sSql As String = "") As fMikroBibN
+        NeueUmgebung("UPDATE tCfg SET BIBTEL2='drucken', BIBWEB='drucken' WHERE CFGIX=2;" & sSql)
+        Return Anmelden(bLeiter:=True)
+    End Function
+
+    ''' <summary>Presses "Drucken" in the print dialog d; gives the text of the PDF printed then, pages split by form feed.</summary>
+    Private Shared Function Drucke(d As Form, Optional bLang As Boolean = False, Optional sSeiten As String = Nothing) As String
+        Dim dr = Assert.IsType(Of fMbnDruck)(d)
+        Ui.Auf(Sub()
+                   If bLang Then dr.rbtDrLang.Checked = True
+                   If sSeiten IsNot Nothing Then dr.txtSeitenMaximal.Text = sSeiten
+               End Sub)
+        Dim t0 = Date.UtcNow
+        Assert.Null(Ui.Klick(dr.cmdDruck))
+        Return NeuesPdf(t0)
+    End Function
+
+    ''' <summary>The PDFs written since t0.</summary>
+    Private Shared Function Pdfs(t0 As Date) As FileInfo()
+        If Not Directory.Exists(sPdfOrdner) Then Return {}
+        Return New DirectoryInfo(sPdfOrdner).GetFiles("*.pdf").Where(Function(x) x.LastWriteTimeUtc >= t0).OrderBy(Function(x) x.LastWriteTimeUtc).ToArray()
+    End Function
+
+    ''' <summary>The text of the last PDF written since t0, once the queue is empty.</summary>
+    Private Shared Function NeuesPdf(t0 As Date) As String
+        Dim ende = Date.Now.AddSeconds(60)
+        Do
+            Threading.Thread.Sleep(300)
+            Dim f = Pdfs(t0).LastOrDefault()
+            If f IsNot Nothing AndAlso Lauf("lpstat", "-o PDF") = "" Then Return Lauf("pdftotext", "-layout """ & f.FullName & """ -")
+        Loop Until Date.Now > ende
+        Throw New TimeoutException("Kein PDF gedruckt")
+    End Function
+
+    Private Shared Function Lauf(sProg As String, sArg As String) As String
+        Using p = Diagnostics.Process.Start(New Diagnostics.ProcessStartInfo(sProg, sArg) With {.UseShellExecute = False, .RedirectStandardOutput = True})
+            Dim s = p.StandardOutput.ReadToEnd()
+            p.WaitForExit()
+            Return s
+        End Using
+    End Function
+
+    ''' <summary>Presses a button of the main form on its own tab.</summary>
+    Private Shared Function Klick(f As fMikroBibN, b As Button) As Form
+        Ui.Auf(Sub()
+                   Dim c As Control = b
+                   Do Until TypeOf c Is TabPage
+                       c = c.Parent
+                   Loop
+                   f.tbMbN.SelectedTab = CType(c, TabPage)
+               End Sub)
+        Return Ui.Klick(b)
+    End Function
+
+    <Fact>
+    Public Sub Entlehnungen_des_Lesers()
+        Dim f = Leiter("INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A');" &
+                       "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (5, 'ALLG', 'Der Zauberberg', 1, '2026-12-01 00:00:00');")
+        Ui.Auf(Sub() f.txtLNrE.Text = "1")
+        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        Dim s = Drucke(Ui.Klick(f.cmdDruckE))
+        Assert.Contains("Entlehnungen", s)
+        Assert.Contains("Der Zauberberg", s)
+    End Sub
+
+    Private Const Leser As String = "INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, STRASSE, TEL, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'Gasse 1', '0664 123', 'A'), (2, 'Berger', 'Max', 'Musterort', 'Weg 2', '0664 456', 'A');"
+    Private Const Medien As String = "INSERT INTO tBuch (BUCHNR, SYS, TITEL, AUTOR, PLATZ, UMFANG) VALUES (5, 'ALLG', 'Der Zauberberg', 'Mann', 'R1', '300'), (6, 'ALLG', 'Das Schloss', 'Kafka', 'R2', '200');"
+
+    <Fact>
+    Public Sub Leserliste_kurz_und_lang()
+        Dim f = Leiter(Leser)
+        Dim s = Drucke(Klick(f, f.cmdDruckB))
+        Assert.Contains("Benutzerdaten", s)
+        Assert.Contains("Huber", s)
+        Assert.Contains("Berger", s)
+        s = Drucke(Klick(f, f.cmdDruckB), bLang:=True)
+        Assert.Contains("Mitleser", s)
+        Assert.Contains("Berger", s)
+    End Sub
+
+    <Fact>
+    Public Sub Medienliste_kurz_und_lang()
+        Dim f = Leiter(Medien)
+        Dim s = Drucke(Klick(f, f.cmdDruckM))
+        Assert.Contains("Mediendaten", s)
+        Assert.Contains("Der Zauberberg", s)
+        Assert.Contains("Das Schloss", s)
+        s = Drucke(Klick(f, f.cmdDruckM), bLang:=True)
+        Assert.Contains("Kafka", s)
+        Assert.Contains("Das Schloss", s)
+    End Sub
+
+    <Fact>
+    Public Sub Bibliotheksdaten_mit_den_Gebuehren()
+        Dim f = Leiter("UPDATE tCfg SET BIBBEZ='Stadtbücherei Au' WHERE CFGIX=1; INSERT INTO tGeb (KULANZ, EINGEB, JKGEB, GEBZR1) VALUES (0, 0, 0, 3);")
+        Dim s = Drucke(Klick(f, f.cmdBibDruck))
+        Assert.Contains("Bibliotheksinformationen", s)
+        Assert.Contains("Bezeichnung der Bibliothek: Stadtbücherei Au", s)
+        Assert.Contains("Der Entlehnzeitraum 1 beträgt 3 Wochen", s)
+    End Sub
+
+    <Fact>
+    Public Sub Gebuehren_mit_den_Bibliotheksdaten()
+        Dim f = Leiter("UPDATE tCfg SET BIBBEZ='Stadtbücherei Au' WHERE CFGIX=1; INSERT INTO tGeb (KULANZ, EINGEB, JKGEB, GEBZR1) VALUES (0, 0, 0, 3);")
+        Dim s = Drucke(Klick(f, f.cmdDruckGebBasis))
+        Assert.Contains("Bezeichnung der Bibliothek: Stadtbücherei Au", s)
+        Assert.Contains("Der Entlehnzeitraum 1 beträgt 3 Wochen", s)
+    End Sub
+
+    <Fact>
+    Public Sub Abbrechen_druckt_nichts_und_der_naechste_Druck_geht()
+        Dim f = Leiter("INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A');" &
+                       "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (5, 'ALLG', 'Der Zauberberg', 1, '2026-12-01 00:00:00');")
+        Ui.Auf(Sub() f.txtLNrE.Text = "1")
+        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        Dim t0 = Date.UtcNow
+        Dim d = Assert.IsType(Of fMbnDruck)(Ui.Klick(f.cmdDruckE))
+        Assert.Null(Ui.Meldung(Ui.Klick(d.cmdRet), "Der Druck wurde Abgebrochen!"))
+        Assert.Contains("Der Zauberberg", Drucke(Ui.Klick(f.cmdDruckE)))
+        Assert.Single(Pdfs(t0))
+    End Sub
+End Class
