@@ -1141,7 +1141,7 @@ Public Class DR
                     If .nS >= .nSMax Then Exit For
                     ' The page check and the resume point work as in the other lists. The page cap
                     ' ends the list through the lines below.
-                    If J > I Then .nS = -1
+                    If J + 2 > I Then .nS = -1
                     Exit Sub
                 End If
             Next
@@ -1658,7 +1658,7 @@ Public Class DR
         gr.DrawString("Ablaufdatum", F, B, LxX, _hZ, sf)
         _hZ += (mF + 2)     '  24.07.2018 + 2.0 (nur mehr Leerzeile loswerden
 
-        Dim DataTableX As DataTable = dsDB.Tables("tRes")
+        Dim DataTableX As DataTable = hDrInfo.vwX.ToTable()
         mAnz = DataTableX.Rows.Count
         If mAnz > 0 Then
             ' No page-break check is made. All reservations go on this one page.

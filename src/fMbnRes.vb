@@ -108,6 +108,7 @@ Public Class fMbnRes
         End If
         drRV.bQuer = False
         hDrInfo.sKenn = "Reservierungen"
+        hDrInfo.vwX = vRes
         drRV.DruckerEinstellen(DrPdRV)
         DrPdRV.Print()
         Call Me.Close()

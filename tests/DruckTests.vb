@@ -127,4 +127,81 @@ Public Class DruckTests
         Assert.Contains("Der Zauberberg", Drucke(Ui.Klick(f.cmdDruckE)))
         Assert.Single(Pdfs(t0))
     End Sub
+
+    <Fact>
+    Public Sub Reservierungen_des_Lesers()
+        Dim f = Leiter(Leser & Medien & "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 5), (2, 6);")
+        Ui.Auf(Sub() f.txtLNrE.Text = "1")
+        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        Dim r = Assert.IsType(Of fMbnRes)(Ui.Klick(f.cmdResE))
+        Dim s = Drucke(Ui.Klick(r.cmdResDruck))
+        Assert.Contains("Reservierungen", s)
+        Assert.Contains("Der Zauberberg", s)
+        Assert.DoesNotContain("Das Schloss", s)
+    End Sub
+
+    <Fact>
+    Public Sub Gelesene_Medien_des_Lesers()
+        Dim f = Leiter(Leser & Medien & "UPDATE tLeser SET WIDENT=1;" &
+                       "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (6, 1, '" & Today.AddMonths(-2).ToString("yyyy-MM-dd") & " 00:00:00');")
+        Ui.Auf(Sub() f.txtLNrE.Text = "1")
+        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        Dim w = Assert.IsType(Of fMbnWidEnt)(Ui.Klick(f.cmdGelesenE))
+        Dim s = Drucke(Ui.Klick(w.cmdDruck))
+        Assert.Contains("Entlehnungen von Huber Anna", s)
+        Assert.Contains("Das Schloss", s)
+    End Sub
+
+    Private Const Entlehnt As String = "UPDATE tBuch SET LNR=1, VERLDAT='2026-01-10 00:00:00' WHERE BUCHNR=5; UPDATE tBuch SET LNR=2, VERLDAT='2026-01-12 00:00:00' WHERE BUCHNR=6;"
+
+    ''' <summary>The reminder form with all loans before 1.1.2027.</summary>
+    Private Shared Function Mahnliste(f As fMikroBibN) As fMbnMahn
+        Ui.Auf(Sub() f.txtVorDemS.Text = "01.01.2027")
+        Return Assert.IsType(Of fMbnMahn)(Klick(f, f.cmdVorDemS))
+    End Function
+
+    <Fact>
+    Public Sub Mahnliste_und_Mahnzettel()
+        Dim f = Leiter(Leser & Medien & Entlehnt)
+        Dim m = Mahnliste(f)
+        Dim s = Drucke(Ui.Klick(m.cmdDruck))
+        Assert.Contains("Mahnliste für alle Entlehnungen vor dem", s)
+        Assert.Contains("Der Zauberberg", s)
+        Assert.Contains("Das Schloss", s)
+        s = Drucke(Ui.Klick(m.cmdDruckZettel))
+        Assert.Contains("Huber", s)
+        Assert.Contains("Berger", s)
+    End Sub
+
+    ''' <summary>Reader 1 with n lent media "Titel 1" to "Titel n"; the reminder list has n + 3 lines.</summary>
+    Private Shared Function VieleEntlehnt(n As Integer) As String
+        Return "INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A');" &
+               "WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<" & n & ") INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) " &
+               "SELECT 1000+i, 'ALLG', 'Titel ' || i, 1, '2026-01-10 00:00:00' FROM n;"
+    End Function
+
+    Private Shared Function Seiten(s As String) As String()
+        Return s.TrimEnd(ChrW(12)).Split(ChrW(12))
+    End Function
+
+    <Fact>
+    Public Sub Lange_Liste_geht_auf_der_naechsten_Seite_weiter_bis_zur_Seitengrenze()
+        Dim m = Mahnliste(Leiter(VieleEntlehnt(70)))
+        Dim p = Seiten(Drucke(Ui.Klick(m.cmdDruck)))
+        Assert.Equal(2, p.Length)
+        Assert.Contains("Titel 1 {", p(0))
+        ' Page 1 holds the reader's line and Titel 1 to 61 (those below the paper's edge under Mono are cut off).
+        Assert.Contains("Titel 62 {", p(1).Split(ChrW(10)).First(Function(z) z.Contains("Titel")))
+        Assert.Contains("Titel 70 {", p(1))
+        Assert.DoesNotContain("Titel 1 {", p(1))
+        p = Seiten(Drucke(Ui.Klick(m.cmdDruck), sSeiten:="1"))
+        Assert.Single(p)
+        Assert.DoesNotContain("Titel 70 {", p(0))
+    End Sub
+
+    <Fact>
+    Public Sub Liste_die_genau_eine_Seite_fuellt_druckt_keine_leere_Seite()
+        Dim m = Mahnliste(Leiter(VieleEntlehnt(59)))
+        Assert.Single(Seiten(Drucke(Ui.Klick(m.cmdDruck))))
+    End Sub
 End Class
