@@ -1432,9 +1432,7 @@ Public Class DR
             mAnz = fMbnOgrMa.grdMArt.RowCount
             '
             If mAnz > 0 Then
-                ' RowCount includes the new-row placeholder only when the grid allows adding rows.
-                ' The -2 relies on that placeholder being present.
-                For mI = 0 To mAnz - 2   ' eine Zeile steht für * in der Grid !!!
+                For mI = 0 To mAnz - 1
                     sTX = fMbnOgrMa.grdMArt.Rows(mI).Cells("MedArt").Value.ToString
                     .DrawString(sTX, F1, B, _LR, _hZ, sf)
                     _hZ += mF

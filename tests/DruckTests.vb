@@ -204,4 +204,45 @@ Public Class DruckTests
         Dim m = Mahnliste(Leiter(VieleEntlehnt(59)))
         Assert.Single(Seiten(Drucke(Ui.Klick(m.cmdDruck))))
     End Sub
+
+    <Fact>
+    Public Sub Statistik_Medienbestand()
+        Dim f = Leiter(Medien)
+        Ui.Auf(Sub() f.txtVonS.Text = "01.01.2026")
+        Dim st = Assert.IsType(Of fMbnStatistik)(Klick(f, f.cmdMedienS))
+        Dim s = Drucke(Ui.Klick(st.cmdDruck))
+        Assert.Contains("Medienbestand", s)
+        Assert.Contains("ALLG", s)
+    End Sub
+
+    <Fact>
+    Public Sub Systematik_quer()
+        Dim f = Leiter("INSERT INTO tSys (SYS, SYSBEM, OGR, MART, MAHN1, MAHN2, BEZB1N, BEZB2N, BEZB1A, BEZB2A) VALUES ('ROM', 'Romane', 'ALLG', 'Buch', 4, 8, 0, 0, 0, 0);")
+        Dim sy = Assert.IsType(Of fMbnSys)(Klick(f, f.cmdSysGeb))
+        Dim t0 = Date.UtcNow
+        Dim s = Drucke(Ui.Klick(sy.cmdDruck))
+        Assert.Contains("Systematik und Gebühren", s)
+        Assert.Contains("Romane", s)
+        Assert.Contains("841 x 595", Lauf("pdfinfo", """" & Pdfs(t0).Last().FullName & """"))
+    End Sub
+
+    <Fact>
+    Public Sub Obergruppen_und_alle_Medienarten()
+        Dim f = Leiter("INSERT INTO tMedArt (MART) VALUES ('DVD'); INSERT INTO tOgr (OGR, OGRBEM, RESD) VALUES ('KIND', 'Kinderbücher', 2);")
+        Dim o = Assert.IsType(Of fMbnOgrMa)(Klick(f, f.cmdOgrMa))
+        Dim s = Drucke(Ui.Klick(o.cmdDruck))
+        Assert.Contains("Buch", s)
+        Assert.Contains("DVD", s)
+        Assert.Contains("Kinderbücher", s)
+    End Sub
+
+    <Fact>
+    Public Sub Lesergruppen_und_Orte()
+        Dim f = Leiter("INSERT INTO tLgr (LGR, LGRBEM, BEZMP, AKTMP) VALUES ('K', 'Kinder', 1, 1); INSERT INTO tPlz (ORT, PLZ) VALUES ('Au', 6874);")
+        Dim l = Assert.IsType(Of fMbnLgrOrt)(Klick(f, f.cmdLgrOrt))
+        Dim s = Drucke(Ui.Klick(l.cmdDruck))
+        Assert.Contains("Lesergruppen und Orte", s)
+        Assert.Contains("Kinder", s)
+        Assert.Contains("6874", s)
+    End Sub
 End Class
