@@ -2073,7 +2073,7 @@ Public Class DR
         _hZ += (mF + 2)     '  24.07.2018 + 2.0 (nur mehr Leerzeile loswerden
         mAnz = grdAus.RowCount
         If mAnz > 0 Then
-            For mI = 0 To mAnz - 1      ' Grid enthält auch Summenzeile
+            For mI = hDrInfo.iX To mAnz - 1      ' Grid enthält auch Summenzeile
                 With grdAus.Rows(mI)
                     sBN = grdAus(0, mI).Value.ToString
                     sf.Alignment = StringAlignment.Far
@@ -2146,7 +2146,7 @@ Public Class DR
         '
         mAnz = grdJKEB.RowCount
         If mAnz > 0 Then
-            For mI = 0 To mAnz - 1
+            For mI = hDrInfo.iX To mAnz - 1
                 With grdJKEB.Rows(mI)
                     sLNR = grdJKEB(0, mI).Value.ToString
                     sf.Alignment = StringAlignment.Far

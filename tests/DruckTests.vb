@@ -245,4 +245,40 @@ Public Class DruckTests
         Assert.Contains("Kinder", s)
         Assert.Contains("6874", s)
     End Sub
+
+    <Fact>
+    Public Sub Freie_Mediennummern()
+        Dim f = Leiter(Medien)
+        Ui.Auf(Sub()
+                   f.rbtFreieMedien.Checked = True
+                   f.txtVonFN.Text = "1"
+                   f.txtBisFN.Text = "9"
+               End Sub)
+        Dim fn = Assert.IsType(Of fMbnFreiNum)(Klick(f, f.cmdFreieNummern))
+        Dim s = Drucke(Ui.Klick(fn.cmdDruck))
+        Assert.Contains("Nicht belegte Mediennummern von 1 bis 9", s)
+        Assert.Matches("1 +2 +3 +4 +7 +8 +9", s)
+    End Sub
+
+    <Fact>
+    Public Sub Inventur()
+        Dim f = Leiter(Medien & "UPDATE tBuch SET INVENT=1 WHERE BUCHNR=5;")
+        Dim i = Assert.IsType(Of fMbnInventur)(Klick(f, f.cmdInventur))
+        Dim s = Drucke(Ui.Klick(i.cmdDruck))
+        Assert.Contains("Bereits inventarisierte Medien", s)
+        Assert.Contains("Der Zauberberg", s)
+        Assert.DoesNotContain("Das Schloss", s)
+    End Sub
+
+    <Fact>
+    Public Sub Ausgelagerte_Medien_auf_zwei_Seiten()
+        Dim f = Leiter("WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<80) INSERT INTO tBuchWeg (BUCHNR, SYS, TITEL, AUTOR, PLATZEXT, AUSDAT) " &
+                       "SELECT 1000+i, 'ALLG', 'Titel ' || i, 'Autor', 'Lager', '2026-03-01 00:00:00' FROM n;")
+        Dim a = Assert.IsType(Of fMbnAusgelagert)(Klick(f, f.cmdAuslagern))
+        Dim p = Seiten(Drucke(Ui.Klick(a.cmdDruck)))
+        Assert.Equal(2, p.Length)
+        Assert.Contains("Titel 1 ", p(0))
+        Assert.DoesNotContain("Titel 1 ", p(1))
+        Assert.Contains("Titel 80", p(1))
+    End Sub
 End Class
