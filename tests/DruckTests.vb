@@ -281,4 +281,37 @@ Public Class DruckTests
         Assert.DoesNotContain("Titel 1 ", p(1))
         Assert.Contains("Titel 80", p(1))
     End Sub
+
+    <Fact>
+    Public Sub Autorenliste()
+        Dim f = Leiter("INSERT INTO tAutor (AUTOR) VALUES ('Kafka'), ('Mann');")
+        Dim a = Assert.IsType(Of fMbnAutor)(Klick(f, f.cmdAutorenListe))
+        Dim s = Drucke(Ui.Klick(a.cmdDruck))
+        Assert.Contains("Autorenliste", s)
+        Assert.Contains("Kafka", s)
+        Assert.Contains("Mann", s)
+    End Sub
+
+    <Fact>
+    Public Sub Ergaenzungsbibliothek()
+        Dim f = Leiter(Medien & "UPDATE tBuch SET WABU='Land' WHERE BUCHNR=6;")
+        Dim w = Assert.IsType(Of fMbnWabu)(Klick(f, f.cmdKillWabuM))
+        Dim s = Drucke(Ui.Klick(w.cmdDruck))
+        Assert.Contains("Zur Rückgabe bereite Medien", s)
+        Assert.Contains("Das Schloss", s)
+        Assert.DoesNotContain("Der Zauberberg", s)
+    End Sub
+
+    <Fact>
+    Public Sub Auslaufende_Zeitkarten_auf_zwei_Seiten()
+        Dim f = Leiter("WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<80) INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR, JK) " &
+                       "SELECT i, 'Leser' || i, 'X', 'Musterort', 'A', '" & Today.AddDays(10).ToString("yyyy-MM-dd") & " 00:00:00' FROM n;")
+        Dim z = Assert.IsType(Of fMbnZkAus)(Klick(f, f.cmdJkEnd))
+        Dim j = Assert.IsType(Of fMbnJKEB)(Ui.Klick(z.cmdZeitKBald))
+        Dim p = Seiten(Drucke(Ui.Klick(j.cmdDruck)))
+        Assert.Equal(2, p.Length)
+        Assert.Contains("Leser1 X", p(0))
+        Assert.DoesNotContain("Leser1 X", p(1))
+        Assert.Contains("Leser80 X", p(1))
+    End Sub
 End Class
