@@ -314,4 +314,28 @@ Public Class DruckTests
         Assert.DoesNotContain("Leser1 X", p(1))
         Assert.Contains("Leser80 X", p(1))
     End Sub
+
+    <Fact>
+    Public Sub Exportliste()
+        Dim f = Leiter(Leser)
+        Dim x = Assert.IsType(Of fMbnExport)(Klick(f, f.cmdExportB))
+        Assert.Null(Ui.Datei(Ui.Klick(x.cmdExport), Path.Combine(sOrdner, "Benutzer.txt")))
+        Dim s = Drucke(Ui.Klick(x.cmdDruck))
+        Assert.Contains("Benutzerdaten exportieren", s)
+        Assert.Contains("1: Huber Anna", s)
+        Assert.Contains("2: Berger Max", s)
+    End Sub
+
+    <Fact>
+    Public Sub Importliste()
+        Dim f = Leiter(Medien)
+        Dim sDatei = Path.Combine(sOrdner, "Import.txt")
+        File.WriteAllLines(sDatei, {"5" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Doppelt" & New String(ChrW(9), 25),
+                                    "7" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Der Process" & New String(ChrW(9), 25)})
+        Dim i = Assert.IsType(Of fMbnImport)(Klick(f, f.cmdImportM))
+        Assert.Null(Ui.Datei(Ui.Klick(i.cmdImport), sDatei))
+        Dim s = Drucke(Ui.Klick(i.cmdDruck))
+        Assert.Matches("\* +5", s)
+        Assert.Matches("7 Der Process", s)
+    End Sub
 End Class
