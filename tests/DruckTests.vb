@@ -4,6 +4,9 @@
 ''' </summary>
 Public Class DruckTests
     Private Shared ReadOnly sPdfOrdner As String = Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.UserProfile), "PDF")
+    Private Const Leser As String = "INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, STRASSE, TEL, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'Gasse 1', '0664 123', 'A'), (2, 'Berger', 'Max', 'Musterort', 'Weg 2', '0664 456', 'A');"
+    Private Const Medien As String = "INSERT INTO tBuch (BUCHNR, SYS, TITEL, AUTOR, PLATZ, UMFANG) VALUES (5, 'ALLG', 'Der Zauberberg', 'Mann', 'R1', '300'), (6, 'ALLG', 'Das Schloss', 'Kafka', 'R2', '200');"
+    Private Const Entlehnt As String = "UPDATE tBuch SET LNR=1, VERLDAT='2026-01-10 00:00:00' WHERE BUCHNR=5; UPDATE tBuch SET LNR=2, VERLDAT='2026-01-12 00:00:00' WHERE BUCHNR=6;"
 
     ''' <summary>The database with printing on (administrator's switches "Drucken" and "Drucken am Verleih").</summary>
     Private Shared Function Leiter(Optional sSql As String = "") As fMikroBibN
@@ -60,19 +63,21 @@ Public Class DruckTests
         Return Ui.Klick(b)
     End Function
 
-    <Fact>
-    Public Sub Entlehnungen_des_Lesers()
-        Dim f = Leiter("INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A');" &
-                       "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (5, 'ALLG', 'Der Zauberberg', 1, '2026-12-01 00:00:00');")
+    ''' <summary>Reader 1 at the lending desk.</summary>
+    Private Shared Sub AmVerleih(f As fMikroBibN)
         Ui.Auf(Sub() f.txtLNrE.Text = "1")
         Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+    End Sub
+
+    <Fact>
+    Public Sub Entlehnungen_des_Lesers()
+        Dim f = Leiter(Leser & Medien & Entlehnt)
+        AmVerleih(f)
         Dim s = Drucke(Ui.Klick(f.cmdDruckE))
         Assert.Contains("Entlehnungen", s)
         Assert.Contains("Der Zauberberg", s)
+        Assert.DoesNotContain("Das Schloss", s)
     End Sub
-
-    Private Const Leser As String = "INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, STRASSE, TEL, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'Gasse 1', '0664 123', 'A'), (2, 'Berger', 'Max', 'Musterort', 'Weg 2', '0664 456', 'A');"
-    Private Const Medien As String = "INSERT INTO tBuch (BUCHNR, SYS, TITEL, AUTOR, PLATZ, UMFANG) VALUES (5, 'ALLG', 'Der Zauberberg', 'Mann', 'R1', '300'), (6, 'ALLG', 'Das Schloss', 'Kafka', 'R2', '200');"
 
     <Fact>
     Public Sub Leserliste_kurz_und_lang()
@@ -117,10 +122,8 @@ Public Class DruckTests
 
     <Fact>
     Public Sub Abbrechen_druckt_nichts_und_der_naechste_Druck_geht()
-        Dim f = Leiter("INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A');" &
-                       "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (5, 'ALLG', 'Der Zauberberg', 1, '2026-12-01 00:00:00');")
-        Ui.Auf(Sub() f.txtLNrE.Text = "1")
-        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        Dim f = Leiter(Leser & Medien & Entlehnt)
+        AmVerleih(f)
         Dim t0 = Date.UtcNow
         Dim d = Assert.IsType(Of fMbnDruck)(Ui.Klick(f.cmdDruckE))
         Assert.Null(Ui.Meldung(Ui.Klick(d.cmdRet), "Der Druck wurde Abgebrochen!"))
@@ -131,8 +134,7 @@ Public Class DruckTests
     <Fact>
     Public Sub Reservierungen_des_Lesers()
         Dim f = Leiter(Leser & Medien & "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 5), (2, 6);")
-        Ui.Auf(Sub() f.txtLNrE.Text = "1")
-        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        AmVerleih(f)
         Dim r = Assert.IsType(Of fMbnRes)(Ui.Klick(f.cmdResE))
         Dim s = Drucke(Ui.Klick(r.cmdResDruck))
         Assert.Contains("Reservierungen", s)
@@ -144,15 +146,12 @@ Public Class DruckTests
     Public Sub Gelesene_Medien_des_Lesers()
         Dim f = Leiter(Leser & Medien & "UPDATE tLeser SET WIDENT=1;" &
                        "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (6, 1, '" & Today.AddMonths(-2).ToString("yyyy-MM-dd") & " 00:00:00');")
-        Ui.Auf(Sub() f.txtLNrE.Text = "1")
-        Assert.Null(Ui.Taste(f.txtLNrE, Keys.Enter))
+        AmVerleih(f)
         Dim w = Assert.IsType(Of fMbnWidEnt)(Ui.Klick(f.cmdGelesenE))
         Dim s = Drucke(Ui.Klick(w.cmdDruck))
         Assert.Contains("Entlehnungen von Huber Anna", s)
         Assert.Contains("Das Schloss", s)
     End Sub
-
-    Private Const Entlehnt As String = "UPDATE tBuch SET LNR=1, VERLDAT='2026-01-10 00:00:00' WHERE BUCHNR=5; UPDATE tBuch SET LNR=2, VERLDAT='2026-01-12 00:00:00' WHERE BUCHNR=6;"
 
     ''' <summary>The reminder form with all loans before 1.1.2027.</summary>
     Private Shared Function Mahnliste(f As fMikroBibN) As fMbnMahn
