@@ -206,6 +206,8 @@ Partial Public Class fMikroBibN
 
     Private Sub TabellenMitDatenFuellen()                    'Benutzer und Medientabelle auf Bildschirm anzeigen
 
+        ' Mono binds the grid's columns only when it is bound: tBen gets its columns first.
+        Call LadeLeserDaten()
         grdBen.DataSource = vBen
         grdMed.DataSource = vMed
         grdEntl.DataSource = vEntl
