@@ -249,4 +249,198 @@ Public Class LeserTests
         Assert.Equal(0L, Sql("SELECT Count(*) FROM tRes;"))
         Assert.Equal("2", Text(f.lblAnzB))
     End Sub
+
+    <Fact>
+    Public Sub Inaktive_Leser_loeschen()
+        NeueUmgebung(Leser & "UPDATE tLeser SET ZULETZT='2019-05-01 00:00:00' WHERE LNR=1;" &
+                     "UPDATE tLeser SET ZULETZT='2025-03-01 00:00:00' WHERE LNR=2;")
+        Dim f = Benutzer(bLeiter:=True)
+        Dim k = Assert.IsType(Of fMbnStatKill)(Ui.Klick(f.cmdKilOldB))
+        Assert.Equal(CStr(Today.Year - 3), Text(k.txtVorJahr))
+        Ui.Auf(Sub() k.txtVorJahr.Text = "zwei")
+        Assert.Null(Ui.Meldung(Ui.Klick(k.cmdStatKill), "gültige Zahl"))
+        Ui.Auf(Sub() k.txtVorJahr.Text = CStr(Today.Year))
+        Assert.Null(Ui.Meldung(Ui.Klick(k.cmdStatKill), "sinnvolle Zahl"))
+        Ui.Auf(Sub() k.txtVorJahr.Text = "2018")
+        Assert.IsType(Of fMbnMahn)(Ui.Klick(k.cmdStatKill))
+        Assert.Null(Ui.Meldung(Ui.Warten(), "Es gibt keine inaktiven Leser"))
+        k = Assert.IsType(Of fMbnStatKill)(Ui.Klick(f.cmdKilOldB))
+        Ui.Auf(Sub() k.txtVorJahr.Text = "2022")
+        Dim m = Assert.IsType(Of fMbnMahn)(Ui.Taste(k.txtVorJahr, Keys.Enter))
+        Assert.Equal("1", Text(m.lblAnz))
+        Assert.StartsWith("   1 Huber Anna, Hauptstraße 1: Musterort (seit: 01.05.2019)", Ui.Auf(Function() m.lstMahn.Items(0).ToString))
+        Assert.Equal("Alle löschen", Text(m.cmdMZplus))
+        Assert.Null(Ui.Klick(m.cmdMZplus))
+        Assert.Null(Ui.Klick(m.cmdRet))
+        Assert.Equal("2,3", Sql("SELECT group_concat(LNR) FROM tLeser;"))
+        Assert.Equal(2, Ui.Auf(Function() f.grdBen.RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub Leserliste_exportieren()
+        NeueUmgebung(Leser)
+        Dim f = Benutzer(bLeiter:=True)
+        Ui.Auf(Sub() f.txtNameB.Text = "huber")
+        Assert.Null(Ui.Klick(f.cmdSuchB))
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(f.cmdExportB))
+        ' A window manager activates the new dialog (Activated shows the filter); Xvfb has none.
+        Ui.Auf(Sub() GetType(Form).GetMethod("OnActivated", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(x, {EventArgs.Empty}))
+        Assert.Equal("(FNAME Like '%huber%')", Text(x.lblExpFilter))
+        Dim sDatei = Path.Combine(sOrdner, "Leser.txt")
+        Ui.Auf(Sub() x.rbtStrPkt.Checked = True)
+        Assert.Null(Ui.Datei(Ui.Klick(x.cmdExport), sDatei))
+        Assert.Equal("2", Text(x.lblAnz))
+        Dim z = File.ReadAllLines(sDatei)
+        Assert.Equal("*** Mit Filter: (FNAME Like '%huber%')", z(1))
+        Assert.StartsWith("* Ben.Nr.;Name;Adresse;Tel.Nr.;Gruppe;", z(3))
+        Assert.Equal("   1;Huber Anna;Hauptstraße 1, Musterort;---;A;0;?.?.?;31.01.2030;0;0;?.?.?;0,00;Zahlt bar; ;", z(4))
+        Assert.StartsWith("   3;Huber Carl;", z(5))
+        Assert.StartsWith("*** Ende", z(6))
+        Ui.Auf(Sub() x.rbtTab.Checked = True)
+        Assert.Null(Ui.Datei(Ui.Klick(x.cmdExport), sDatei & "2"))
+        Assert.StartsWith("   1" & vbTab & "Huber Anna" & vbTab, File.ReadAllLines(sDatei & "2")(4))
+    End Sub
+
+    Private Function Verwaltung(Optional bLeiter As Boolean = True) As fMikroBibN
+        Dim f = Anmelden(bLeiter)
+        Ui.Auf(Sub() f.tbMbN.SelectedIndex = 5)
+        Return f
+    End Function
+
+    <Fact>
+    Public Sub Lesergruppen_anlegen_aendern_loeschen()
+        NeueUmgebung()
+        Dim f = Verwaltung()
+        Dim g = Assert.IsType(Of fMbnLgrOrt)(Ui.Klick(f.cmdLgrOrt))
+        Ui.Auf(Sub()
+                   g.txtLgr.Text = "K"
+                   g.txtLgrBem.Text = "Kinder"
+                   g.txtBezMp.Text = "0,5"
+                   g.txtAktMp.Text = "0.25"
+               End Sub)
+        Assert.Null(Ui.Klick(g.cmdLgrNeu))
+        Assert.Equal("Kinder|0.5|0.25", Sql("SELECT LGRBEM||'|'||BEZMP||'|'||AKTMP FROM tLgr WHERE LGR='K';"))
+        Ui.Auf(Sub() g.grdLGr.Rows(0).Cells("LgrBem").Value = "Erwachsene")
+        Assert.Null(Ui.Klick(g.cmdResetLgr))
+        Assert.Equal("Allgemein", Ui.Auf(Function() g.grdLGr.Rows(0).Cells("LgrBem").Value))
+        Ui.Auf(Sub()
+                   g.grdLGr.Rows(0).Cells("LgrBem").Value = "Erwachsene"
+                   g.grdLGr.Rows(1).Cells("BezMp").Value = 2
+               End Sub)
+        Assert.Null(Ui.Klick(g.cmdLgrSav))
+        Assert.Equal("Erwachsene", Sql("SELECT LGRBEM FROM tLgr WHERE LGR='A';"))
+        Assert.Equal(2.0, Sql("SELECT BEZMP FROM tLgr WHERE LGR='K';"))
+        Ui.Auf(Sub() g.grdLGr.CurrentCell = g.grdLGr.Rows(1).Cells(0))
+        Assert.Null(Ui.Klick(g.cmdLgrKill))
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdLgrKill), "Die letzte Lesergruppe kann nicht gelöscht werden!"))
+        Assert.Equal("A", Sql("SELECT group_concat(LGR) FROM tLgr;"))
+        Ui.Auf(Sub() g.txtBezMp.Text = "x")
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdLgrNeu), "Keine Lesergruppe definiert!" & vbCrLf &
+                                "Keine Lesergruppenbeschreibung definiert!" & vbCrLf &
+                                "Normaler Multiplikationsfaktor ist ungültig!" & vbCrLf &
+                                "Multiplikationsfaktor für Aktionen ist ungültig!"))
+    End Sub
+
+    <Fact>
+    Public Sub Orte_anlegen_aendern_loeschen()
+        NeueUmgebung()
+        Dim f = Verwaltung()
+        Dim g = Assert.IsType(Of fMbnLgrOrt)(Ui.Klick(f.cmdLgrOrt))
+        Ui.Auf(Sub()
+                   g.txtOrt.Text = "Dorf"
+                   g.txtPlz.Text = "998"
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdPlzNeu), "Die Postleitzahl ist zu klein!"))
+        Ui.Auf(Sub()
+                   g.txtOrt.Text = "Dorf"
+                   g.txtPlz.Text = "4020"
+                   g.txtGemeinde.Text = "Land"
+               End Sub)
+        Assert.Null(Ui.Klick(g.cmdPlzNeu))
+        Assert.Equal("4020|Land", Sql("SELECT PLZ||'|'||GEMEINDE FROM tPlz WHERE ORT='Dorf';"))
+        Ui.Auf(Sub() g.grdPlz.Rows(1).Cells("Plz").Value = 1010)
+        Assert.Null(Ui.Klick(g.cmdPlzSav))
+        Assert.Equal(1010L, Sql("SELECT PLZ FROM tPlz WHERE ORT='Musterort';"))
+        Ui.Auf(Sub() g.grdPlz.Rows(0).Cells("Gemeinde").Value = "Stadt")
+        Assert.Null(Ui.Klick(g.cmdResetPlz))
+        Assert.Equal("Land", Ui.Auf(Function() g.grdPlz.Rows(0).Cells("Gemeinde").Value))
+        Ui.Auf(Sub() g.grdPlz.CurrentCell = g.grdPlz.Rows(0).Cells(0))
+        Assert.Null(Ui.Klick(g.cmdPlzKill))
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdPlzKill), "Der letzte Ort kann nicht gelöscht werden!"))
+        Assert.Equal("Musterort", Sql("SELECT group_concat(ORT) FROM tPlz;"))
+    End Sub
+
+    <Fact>
+    Public Sub Ort_neu_aus_dem_Leserformular()
+        NeueUmgebung(Leser)
+        Dim f = Benutzer(bLeiter:=True)
+        Dim l = Assert.IsType(Of fMbnLeser)(Ui.Klick(f.cmdNeuB))
+        Dim g = Assert.IsType(Of fMbnLgrOrt)(Ui.Klick(l.cmdOrtNeu))
+        Assert.False(Ui.Auf(Function() g.frmLgr.Enabled))
+        Assert.False(Ui.Auf(Function() g.cmdPlzKill.Enabled))
+        Ui.Auf(Sub()
+                   g.txtOrt.Text = "Dorf"
+                   g.txtPlz.Text = "4020"
+               End Sub)
+        Assert.Null(Ui.Klick(g.cmdPlzNeu))
+        Assert.Null(Ui.Klick(g.cmdRet))
+        Assert.Equal({"Dorf, 4020", "Musterort, 1000"}, Ui.Auf(Function() l.lstOrt.Items.Cast(Of String).ToArray()))
+    End Sub
+
+    <Fact>
+    Public Sub Zeitkarten_und_EBook_Listen()
+        NeueUmgebung(Leser & "UPDATE tLeser SET JK='" & Today.AddDays(10).ToString("yyyy-MM-dd") & " 00:00:00' WHERE LNR=2;" &
+                     "UPDATE tLeser SET JK='" & Today.AddDays(-20).ToString("yyyy-MM-dd") & " 00:00:00' WHERE LNR=3;" &
+                     "UPDATE tLeser SET EMED='" & Today.AddDays(-3).ToString("yyyy-MM-dd") & " 00:00:00', EMNR='11' WHERE LNR=1;" &
+                     "UPDATE tLeser SET EMED='" & Today.AddDays(40).ToString("yyyy-MM-dd") & " 00:00:00', EMNR='12' WHERE LNR=2;")
+        Dim f = Verwaltung(bLeiter:=False)
+        Dim z = Assert.IsType(Of fMbnZkAus)(Ui.Klick(f.cmdJkEnd))
+        Dim Liste = Function(b As Button)
+                        Dim j = Assert.IsType(Of fMbnJKEB)(Ui.Klick(b))
+                        Dim s = Ui.Auf(Function() j.Text & ": " & String.Join(",", j.grdAnz.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells("Lnr").Value.ToString)))
+                        Assert.Null(Ui.Klick(j.cmdRet))
+                        Return s
+                    End Function
+        Assert.Equal("Abgelaufene Zeitkarten: 3", Liste(z.cmdZeitKAus))
+        Assert.Equal("Demnächst auslaufende Zeitkarten: 2", Liste(z.cmdZeitKBald))
+        Assert.Equal("Aktive (gültige) Zeitkarten : 2,1", Liste(z.cmdZeitAktiv))
+        Assert.Equal("Abgelaufene E-Book Leser : 1", Liste(z.cmdEBookAus))
+        Assert.Equal("Demnächst auslaufende E-Book Leser : ", Liste(z.cmdEBookBald))
+        Assert.Equal("Aktive E-Book Leser : 2", Liste(z.cmdEBookAktiv))
+        Ui.Auf(Sub() z.txtEBwz.Text = "6")
+        Assert.Null(Ui.Klick(z.cmdVwzOK))
+        Assert.Equal("Demnächst auslaufende E-Book Leser : 2", Liste(z.cmdEBookBald))
+        Ui.Auf(Sub()
+                   z.txtJKwz.Text = "1"
+                   z.txtEBwz.Text = "9"
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(z.cmdVwzOK), "Die Zeit für Zeitkarten muss zwischen 2 und 8 liegen!" & vbCrLf &
+                                "Die Zeit für E-Books muss zwischen 2 und 8 liegen!"))
+        Assert.Equal(42, mMbnGlobal.nEBwz)
+        Assert.Equal(28, mMbnGlobal.nJKwz)
+    End Sub
+
+    <Fact>
+    Public Sub EBook_Leser_anzeigen_und_Karte_loeschen()
+        NeueUmgebung(Leser & "UPDATE tLeser SET EMED='" & Today.AddDays(-3).ToString("yyyy-MM-dd") & " 00:00:00', EMNR='11' WHERE LNR=1;" &
+                     "UPDATE tLeser SET EMED='" & Today.AddDays(40).ToString("yyyy-MM-dd") & " 00:00:00', EMNR='12' WHERE LNR=2;" &
+                     "UPDATE tLeser SET EMED='" & Today.AddDays(60).ToString("yyyy-MM-dd") & " 00:00:00', EMNR='13' WHERE LNR=3;")
+        Dim f = Verwaltung(bLeiter:=False)
+        Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(f.cmdEBook))
+        Dim Zeilen = Function() Ui.Auf(Function() String.Join("|", m.lstMahn.Items.Cast(Of String).Select(Function(s) s.Substring(0, 4).Trim()).Where(Function(s) s <> "")))
+        Assert.Equal("2", Text(m.lblAnz))
+        Assert.Equal("2|3", Zeilen())
+        Assert.Null(Ui.Klick(m.cmdMZplus))
+        Assert.Equal("3|2", Zeilen())
+        Assert.Null(Ui.Klick(m.cmdDruckZettel))
+        Assert.Equal("1", Zeilen())
+        Assert.Null(Ui.Klick(m.cmdDruckZettel))
+        Ui.Auf(Sub() m.lstMahn.SelectedIndex = 1)
+        Assert.Null(Ui.Meldung(Ui.Klick(m.cmdMahnKill), "Sie müssen eine Zeile mit einer Benutzernummer wählen!"))
+        Ui.Auf(Sub() m.lstMahn.SelectedIndex = 2)
+        Assert.Null(Ui.Klick(m.cmdMahnKill))
+        Assert.Equal("3", Zeilen())
+        Assert.Equal("11,13", Sql("SELECT group_concat(EMNR) FROM tLeser;"))
+        Assert.Equal(0L, Sql("SELECT Count(EMED) FROM tLeser WHERE LNR=2;"))
+    End Sub
 End Class
