@@ -464,7 +464,6 @@ Friend Class fMbnLeser
                     '
                     'Wiederentleihung übernehmen
                     chkWEntl.Checked = CBool(dtrLeser.Item("WIDENT"))
-                    chkLMark.Checked = CBool(dtrLeser.Item("LMARK"))
                     'Leser-Bemerkungen eintragen
                     txtLBem.Text = dtrLeser.Item("LBEM").ToString
                     '
@@ -773,7 +772,6 @@ Friend Class fMbnLeser
             Using cmd As New OleDbCommand(sb.ToString, cnDB)
                 cmd.ExecuteNonQuery
             End Using
-            MarkeSpeichern(nLNr)
             dsDB.Tables("tBen").Clear()
             daBen.Fill(dsDB.Tables("tBen"))
         Catch exc As Exception
@@ -866,21 +864,11 @@ Friend Class fMbnLeser
             Using cmd As New OleDbCommand(sb.ToString, cnDB)
                 cmd.ExecuteNonQuery()
             End Using
-            MarkeSpeichern(nLNr)
             dsDB.Tables("tBen").Clear()
             daBen.Fill(dsDB.Tables("tBen"))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Speichern eines neuen Lesers")
         End Try
-    End Sub
-
-    Private Sub MarkeSpeichern(ByVal nLNr As Integer)
-        'Markierung (LMARK) des Lesers speichern
-        Using cmd As New OleDbCommand("UPDATE tLeser SET LMARK=? WHERE LNR=?;", cnDB)
-            cmd.Parameters.AddWithValue("LMARK", chkLMark.Checked)
-            cmd.Parameters.AddWithValue("LNR", nLNr)
-            cmd.ExecuteNonQuery()
-        End Using
     End Sub
 
     Private Sub ZeigeEntlehnungen()

@@ -100,7 +100,6 @@ Public Class LeserTests
                               l.txtSaldo.Focus()
                               l.txtSaldo.Text = "1,50"
                               l.chkWEntl.Checked = True
-                              l.chkLMark.Checked = True
                               l.txtLBem.Text = "Neu"
                           End Sub))
         Assert.Equal("23454", Text(l.txtEMNr))
@@ -109,8 +108,8 @@ Public Class LeserTests
         Assert.Null(Ui.Klick(l.cmdLast))
         Assert.Equal("5", Text(l.txtLNr))
         Assert.Null(Ui.Meldung(Ui.Klick(l.cmdRetB), "ohne diese Daten zu speichern", DialogResult.Yes))
-        Assert.Equal("Frau|Berger|Eva|Platz 4|Musterort|A|0123|eva@example.org|1990-02-01 00:00:00|2|1.5|1|1|Neu|23454",
-                     Sql("SELECT ANREDE||'|'||FNAME||'|'||VNAME||'|'||STRASSE||'|'||ORT||'|'||LGR||'|'||TEL||'|'||EMAIL||'|'||GEBDAT||'|'||MITLESER||'|'||SALDO||'|'||WIDENT||'|'||LMARK||'|'||LBEM||'|'||EMNR FROM tLeser WHERE LNR=4;"))
+        Assert.Equal("Frau|Berger|Eva|Platz 4|Musterort|A|0123|eva@example.org|1990-02-01 00:00:00|2|1.5|1|Neu|23454",
+                     Sql("SELECT ANREDE||'|'||FNAME||'|'||VNAME||'|'||STRASSE||'|'||ORT||'|'||LGR||'|'||TEL||'|'||EMAIL||'|'||GEBDAT||'|'||MITLESER||'|'||SALDO||'|'||WIDENT||'|'||LBEM||'|'||EMNR FROM tLeser WHERE LNR=4;"))
         Assert.Equal(Today.AddYears(1), CDate(Sql("SELECT JK FROM tLeser WHERE LNR=4;")))
         Assert.Equal(Today.AddMonths(6), CDate(Sql("SELECT EMED FROM tLeser WHERE LNR=4;")))
         Assert.Equal(Today, CDate(Sql("SELECT ANDAT FROM tLeser WHERE LNR=4;")))
@@ -148,7 +147,7 @@ Public Class LeserTests
     <Fact>
     Public Sub Leser_bearbeiten_Zeitkarte_rechnet_Entlehnungen_ab()
         Dim sVerl = Today.AddDays(-70).ToString("yyyy-MM-dd 00:00:00")
-        NeueUmgebung(Leser & "UPDATE tSys SET BEZB1N=0.5, BEZB2N=1; UPDATE tLeser SET LMARK=1 WHERE LNR=3;" &
+        NeueUmgebung(Leser & "UPDATE tSys SET BEZB1N=0.5, BEZB2N=1;" &
                      "UPDATE tBuch SET VERLDAT='" & sVerl & "' WHERE BUCHNR=5;")
         Dim f = Benutzer()
         Zeile(f, 3)
@@ -157,15 +156,13 @@ Public Class LeserTests
         Assert.Equal("Musterort, 1000", Text(l.lstOrt))
         Assert.Equal("A: Allgemein", Text(l.lstLgr))
         Assert.Contains("     5 Buch", Ui.Auf(Function() l.lstEntl.Items(0).ToString))
-        Assert.True(Ui.Auf(Function() l.chkLMark.Checked))
         Ui.Auf(Sub()
-                   l.chkLMark.Checked = False
                    l.txtFName.Text = "Hofer"
                    l.txtJK.Text = Datum(Today.AddYears(1))
                End Sub)
         Assert.Null(Ui.Taste(l.txtJK, Keys.Enter))
         Assert.Null(Ui.Klick(l.cmdSav))
-        Assert.Equal("Hofer|0", Sql("SELECT FNAME||'|'||LMARK FROM tLeser WHERE LNR=3;"))
+        Assert.Equal("Hofer", Sql("SELECT FNAME FROM tLeser WHERE LNR=3;"))
         Assert.Equal(Today.AddYears(1), CDate(Sql("SELECT JK FROM tLeser WHERE LNR=3;")))
         Assert.Equal(Today, CDate(Sql("SELECT ARDAT FROM tBuch WHERE BUCHNR=5;")))
         Assert.Equal(9.5, Sql("SELECT ARSALDO FROM tBuch WHERE BUCHNR=5;"))
