@@ -2,7 +2,7 @@
 Public Class LeserTests
     ' Huber Anna (1, note, time card), Maier Bert (2, marked, reservation), Huber Carl (3, a loan).
     Private Const Leser As String =
-        "INSERT INTO tLeser (LNR, FNAME, VNAME, STRASSE, ORT, LGR, LBEM, JK) VALUES (1, 'Huber', 'Anna', 'Hauptstraße 1', 'Musterort', 'A', 'Zahlt bar', '2030-01-31 00:00:00');" &
+        "INSERT INTO tLeser (LNR, FNAME, VNAME, STRASSE, ORT, LGR, LBEM, JK) VALUES (1, 'Huber', 'Anna', 'Hauptstraße 1', 'Musterort', 'A', 'Zahlt bar', '2099-01-31 00:00:00');" &
         "INSERT INTO tLeser (LNR, FNAME, VNAME, STRASSE, ORT, LGR, LMARK) VALUES (2, 'Maier', 'Bert', 'Gasse 2', 'Musterort', 'A', 1);" &
         "INSERT INTO tLeser (LNR, FNAME, VNAME, STRASSE, ORT, LGR) VALUES (3, 'Huber', 'Carl', 'Weg 3', 'Musterort', 'A');" &
         "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (5, 'ALLG', 'Buch', 3, '2026-12-01 00:00:00');" &
@@ -41,7 +41,7 @@ Public Class LeserTests
         Assert.Equal("2", Text(f.lblAnzB))
         Zeile(f, 1)
         Assert.Equal("Zahlt bar", Text(f.lblBemB))
-        Assert.Equal("31.01.2030", Text(f.lblJKB))
+        Assert.Equal("31.01.2099", Text(f.lblJKB))
         Zeile(f, 3)
         Assert.Equal("5", Text(f.lblEntlB))
         Assert.Equal("Bemerkung eintragen", Text(f.cmdBemB))
@@ -290,7 +290,7 @@ Public Class LeserTests
         Dim z = File.ReadAllLines(sDatei)
         Assert.Equal("*** Mit Filter: (FNAME Like '%huber%')", z(1))
         Assert.StartsWith("* Ben.Nr.;Name;Adresse;Tel.Nr.;Gruppe;", z(3))
-        Assert.Equal("   1;Huber Anna;Hauptstraße 1, Musterort;---;A;0;?.?.?;31.01.2030;0;0;?.?.?;0,00;Zahlt bar; ;", z(4))
+        Assert.Equal("   1;Huber Anna;Hauptstraße 1, Musterort;---;A;0;?.?.?;31.01.2099;0;0;?.?.?;0,00;Zahlt bar; ;", z(4))
         Assert.StartsWith("   3;Huber Carl;", z(5))
         Assert.StartsWith("*** Ende", z(6))
         Ui.Auf(Sub() x.rbtTab.Checked = True)
