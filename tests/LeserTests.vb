@@ -248,6 +248,17 @@ Public Class LeserTests
     End Sub
 
     <Fact>
+    Public Sub Alle_markieren_fragt_bei_mehr_als_15_Lesern()
+        NeueUmgebung("WITH RECURSIVE n(i) AS (SELECT 1 UNION ALL SELECT i+1 FROM n WHERE i<16) " &
+                     "INSERT INTO tLeser (LNR, FNAME, ORT, LGR) SELECT i, 'Leser', 'Musterort', 'A' FROM n;")
+        Dim f = Benutzer(bLeiter:=True)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAlleMarkB), "alle angezeigten Benutzer markieren", DialogResult.No))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tLeser WHERE LMARK;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAlleMarkB), "alle angezeigten Benutzer markieren", DialogResult.Yes))
+        Assert.Equal(16L, Sql("SELECT Count(*) FROM tLeser WHERE LMARK;"))
+    End Sub
+
+    <Fact>
     Public Sub Inaktive_Leser_loeschen()
         NeueUmgebung(Leser & "UPDATE tLeser SET ZULETZT='2019-05-01 00:00:00' WHERE LNR=1;" &
                      "UPDATE tLeser SET ZULETZT='2025-03-01 00:00:00' WHERE LNR=2;")
