@@ -340,8 +340,8 @@ Module mMbnVerl
         Dim sEZ3W As String = CStr(CInt(DateDiff(DateInterval.Day, dV, dW2)) \ 21)
 
         Dim sSyst, sOGR, sLGR As String
-        sSyst = vEntl(0).Item("SYS").ToString
-        sOGR = vEntl(0).Item("OGR").ToString
+        sSyst = vBuch(0).Item("SYS").ToString
+        sOGR = vBuch(0).Item("OGR").ToString
         sLGR = vLes(0).Item("LGR").ToString
         sSQL = "INSERT INTO tStat " & _
                                 "(BUCHNR,LNR,VERLDAT,RETDAT,EZ3W,SYS,OGR,LGR) " & _
