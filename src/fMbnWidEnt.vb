@@ -8,9 +8,9 @@ Public Class fMbnWidEnt
     Private WithEvents DrPDWE As New PrintDocument
 
     ''' <summary>
-    ''' A loan to a reader with WIDENT may have added tWE already (Wiederentlehnung); vWE views that shared table.
+    ''' Only this form adds the table tWE to dsDB; vWE views it.
     ''' </summary>
-    Private tT As DataTable = If(dsDB.Tables.Contains("tWE"), dsDB.Tables("tWE"), dsDB.Tables.Add("tWE"))
+    Private tT As DataTable = dsDB.Tables.Add("tWE")
     Private vWE As DataView = New DataView(dsDB.Tables("tWE"))
 
     Private Sub fMbnWidEnt_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load

@@ -492,14 +492,6 @@ Module mMbnVerl
                     adEKT.SelectCommand.Parameters.AddWithValue("LNR", sLNr)
                     adEKT.SelectCommand.Parameters.AddWithValue("BUCHNR", sBNr)
                     Dim ds As New DataTable
-                    'the try-catch locks are to avoid an exception if the table is already in dsDB (as of MikroBibN-XX)
-                    Try
-                        ' When tWE already exists, Add throws and ds stays the standalone table;
-                        ' either way it is cleared before each fill.
-                        ds = dsDB.Tables.Add("tWE")
-                    Catch ex As Exception
-                    End Try
-
                     ds.Clear()
 
                     adEKT.Fill(ds)

@@ -236,6 +236,7 @@ Public Class VerleihTests
         Dim w = Assert.IsType(Of fMbnWidEnt)(Ui.Klick(f.cmdGelesenE))
         Assert.Equal("Entlehnungen von Huber Anna [1]", Text(w))
         Assert.Equal("3", Text(w.lblAnz))
+        Assert.Equal(4, Ui.Auf(Function() w.grdWidEnt.ColumnCount))
         Assert.Equal("Buch fünf", Ui.Auf(Function() w.grdWidEnt.Rows(0).Cells("Titel").Value))
         For Each j In {(w.rbtJ1, "1"), (w.rbtJ2, "2"), (w.rbtJ5, "4")}
             Ohne(Ui.Tu(Sub() j.Item1.Checked = True))
