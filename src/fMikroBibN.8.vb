@@ -413,9 +413,8 @@ Partial Public Class fMikroBibN
 
             sBer = "SG"
             If rbtOgrS.Checked Then sBer = "OG"
-            ' Unlike the other reports, the first date passed is today and the second is the
-            ' entered 'von' date. txtBisS is not read.
-            fMbnStatistik.StatistikErstellen("MB", sBer, dBis, dVon)
+            ' The stock is today's: the heading shows the second date. txtBisS is not read.
+            fMbnStatistik.StatistikErstellen("MB", sBer, dVon, dBis)
         Catch ex As Exception
             MsgBox("Entweder das Feld 'von' oder das Feld 'bis' enthält kein Datum!", MsgBoxStyle.Information, "Fehlerhafte Eingabe")
         End Try

@@ -44,6 +44,7 @@ Namespace Global.System.Data.OleDb
             If Not IO.File.Exists(sDatei) Then Throw New InvalidOperationException("Die Datei '" & sDatei & "' wurde nicht gefunden.")
             If Not flLike Then
                 SqliteFunction.RegisterFunction(GetType(AccessLike))
+                SqliteFunction.RegisterFunction(GetType(AccessVergleich))
                 flLike = True
             End If
             Sqlite = New SqliteConnection("Data Source=" & sDatei & ";Version=3;")
@@ -88,6 +89,18 @@ Namespace Global.System.Data.OleDb
             Dim sMuster = "^" & Regex.Escape(CStr(args(0))).Replace("%", ".*").Replace("_", ".") & "$"
             Return If(Regex.IsMatch(Convert.ToString(args(1), CultureInfo.InvariantCulture), sMuster,
                                     RegexOptions.IgnoreCase Or RegexOptions.Singleline Or RegexOptions.CultureInvariant), 1, 0)
+        End Function
+    End Class
+
+    ''' <summary>Access ignores trailing spaces when it compares text: 'ALLG ' = 'ALLG'. SQLite's
+    ''' NOCASE (the text keys' collation) is replaced by the same comparison of the trimmed texts.</summary>
+    <SqliteFunction(Name:="NOCASE", FuncType:=FunctionType.Collation)>
+    Friend Class AccessVergleich
+        Inherits SqliteFunction
+
+        Public Overrides Function Compare(s1 As String, s2 As String) As Integer
+            Dim Klein = Function(s As String) New String(s.TrimEnd(" "c).Select(Function(c) If(c >= "A"c AndAlso c <= "Z"c, ChrW(AscW(c) + 32), c)).ToArray())
+            Return String.CompareOrdinal(Klein(s1), Klein(s2))
         End Function
     End Class
 
