@@ -95,8 +95,9 @@ Partial Public Class fMikroBibN
     End Sub
 
     Private Sub fMikroBibN_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Closing this form also closes fMbnStart, which is already open by this point.
-        fMbnStart.Close()
+        ' Closing this form also closes fMbnStart, which is already open by this point. Mono
+        ' ignores a Close while this modal form is still the active one: it runs after the dialog.
+        fMbnStart.BeginInvoke(New MethodInvoker(AddressOf fMbnStart.Close))
     End Sub
 
 

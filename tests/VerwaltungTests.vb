@@ -23,6 +23,19 @@ Public Class VerwaltungTests
         Return Ui.Auf(Function() l.Items.Cast(Of Object).Select(Function(o) String.Join(" ", o.ToString.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToList())
     End Function
 
+    ''' <summary>Waits until the dialog's modal loop has ended: what opened it may go on after it closes.</summary>
+    Private Shared Sub Zu(d As Form)
+        Do While Ui.Auf(Function() d.Modal)
+            Threading.Thread.Sleep(20)
+        Loop
+    End Sub
+
+    Private Shared Sub Schliessen(b As Button)
+        Dim d = Ui.Auf(Function() b.FindForm())
+        Assert.Null(Ui.Klick(b))
+        Zu(d)
+    End Sub
+
     Private Shared Function Reiter(f As fMikroBibN, n As Integer) As fMikroBibN
         Ui.Auf(Sub() f.tbMbN.SelectedIndex = n)
         Return f
@@ -64,7 +77,7 @@ Public Class VerwaltungTests
         Dim Liste = Function() As String
                         Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(f.cmdMahnS))
                         Dim s = String.Join("|", Zeilen(m.lstMahn).Where(Function(z) z <> "" AndAlso Char.IsDigit(z(0))).Select(Function(z) z.Split(" "c)(1)))
-                        Assert.Null(Ui.Klick(m.cmdRet))
+                        Schliessen(m.cmdRet)
                         Return s
                     End Function
         Assert.Equal("Huber|Maier", Liste())
@@ -124,7 +137,7 @@ Public Class VerwaltungTests
         Dim s = Assert.IsType(Of fMbnStatistik)(Ui.Klick(b))
         Dim z = Zeilen(s.lstStat)
         z.Insert(0, Ui.Auf(Function() s.lblStat.Text & " / " & s.lblDat.Text))
-        Assert.Null(Ui.Klick(s.cmdRet))
+        Schliessen(s.cmdRet)
         Return z
     End Function
 
@@ -222,5 +235,143 @@ Public Class VerwaltungTests
         Assert.Null(Ui.Meldung(d, "Statistikdaten gelöscht"))
         Assert.Equal(6L, Sql("SELECT BUCHNR FROM tStat;"))
         Assert.Equal(1L, Sql("SELECT Count(*) FROM tStat;"))
+    End Sub
+
+    ' ---------------------------------------------------------------- Systematik, Gebühren
+
+    ''' <summary>Ends the program with "Ende ohne Sicherung" and starts it again; gives the first dialog.</summary>
+    Private Shared Function Neustart(f As fMikroBibN, ByRef start As fMbnStart) As Form
+        Assert.Null(Ui.Klick(Reiter(f, 6).cmdEnde))
+        Assert.Equal(0, Ui.Auf(Function() Application.OpenForms.Count))
+        Return Starten(start)
+    End Function
+
+    Private Shared Function Weiter(start As fMbnStart, Optional bLeiter As Boolean = True, Optional sPw As String = "") As Form
+        Ui.Auf(Sub()
+                   start.rbtLeiter.Checked = bLeiter
+                   start.rbtMitarbeiter.Checked = Not bLeiter
+                   start.txtPw.Text = sPw
+               End Sub)
+        Return Ui.Klick(start.cmdWeiter)
+    End Function
+
+    Private Const GEBUEHREN As String =
+        "INSERT INTO tGeb (KULANZ, VORAUS, EINGEB, JKGEB, NOEURO, GEBZR1) VALUES (0, 0, 0, 0, 0, 1);" &
+        "UPDATE tSys SET BEZB1N=0.5, BEZB2N=1, BEZB1A=0.2, BEZB2A=0.4;"
+
+    <Fact>
+    Public Sub Aktion_speichern_mit_Pruefungen_beginnt_beim_naechsten_Start()
+        NeueUmgebung(GEBUEHREN & Leser(1, "Huber") & Buch(5, "ALLG", 1, 40))
+        Dim f = Reiter(Anmelden(), 4)
+        Assert.Equal("keine Aktion", Ui.Auf(Function() f.txtAktName.Text))
+        Dim Speichern = Function(sName As String, sAnf As String, sEnd As String)
+                            Ui.Auf(Sub()
+                                       f.txtAktName.Text = sName
+                                       f.txtAktAnf.Text = sAnf
+                                       f.txtAktEnd.Text = sEnd
+                                   End Sub)
+                            Return Ui.Klick(f.cmdAktSav)
+                        End Function
+        Dim sHeute = Today.ToShortDateString
+        Assert.Null(Ui.Meldung(Speichern(" ", sHeute, sHeute), "Einige Angaben zur Aktion sind ungültig oder fehlen!"))
+        Assert.Null(Ui.Meldung(Speichern("keine Aktion", sHeute, sHeute), "Einige Angaben zur Aktion sind ungültig oder fehlen!"))
+        Assert.Null(Ui.Meldung(Speichern("Sommer", "31.2.2020", sHeute), "Mindestens ein Datum ist ungültig!"))
+        Assert.Null(Ui.Meldung(Speichern("Sommer", sHeute, Today.AddDays(-1).ToShortDateString), "Der Aktionsbeginn muss vor dem Aktionsanfang liegen!"))
+        Assert.Equal("keine Aktion", Sql("SELECT AKTNAM FROM tAkt;"))
+        Assert.Null(Ui.Meldung(Speichern("Sommer", sHeute, Today.AddDays(10).ToShortDateString), "erst ab dem nächsten" & vbCrLf & "NEUSTART"))
+        Assert.Equal("Sommer|" & Tag(0) & "|" & Tag(10) & "|0", Sql("SELECT AKTNAM || '|''' || AKTSTART || '''|''' || AKTEND || '''|' || AKTAKT FROM tAkt;"))
+        Assert.False(mMbnGlobal.flAktion)
+        Dim start As fMbnStart = Nothing
+        Assert.Null(Ui.Meldung(Neustart(f, start), "Ab heute beginnt die Aktion:" & vbCrLf & "Sommer"))
+        Assert.True(mMbnGlobal.flAktion)
+        Assert.Equal(Today, Sql("SELECT ARDAT FROM tBuch;"))
+        Assert.True(CDbl(Sql("SELECT ARSALDO FROM tBuch;")) > 0)
+        Assert.Equal(True, Sql("SELECT AKTAKT FROM tAkt;"))
+        f = Reiter(Assert.IsType(Of fMikroBibN)(Weiter(start)), 4)
+        Assert.Equal("Aktion aktiv", Ui.Auf(Function() f.lblAkt.Text))
+        Assert.False(Ui.Auf(Function() f.cmdAktSav.Enabled))
+    End Sub
+
+    <Fact>
+    Public Sub Aktion_verlaengern_und_beenden_endet_beim_naechsten_Start()
+        NeueUmgebung("UPDATE tAkt SET AKTNAM='Sommer', AKTSTART=" & Tag(-5) & ", AKTEND=" & Tag(5) & ", AKTAKT=1;")
+        Dim f = Reiter(Anmelden(), 4)
+        Assert.True(Ui.Auf(Function() f.cmdAktWeiter.Enabled))
+        Dim d = Ui.Klick(f.cmdAktWeiter)
+        Assert.Null(Ui.Meldung(Ui.Antworte(d, DialogResult.OK, "bald"), "Sie haben kein gültiges Datum eingegeben!"))
+        d = Ui.Antworte(Ui.Klick(f.cmdAktWeiter), DialogResult.OK, Today.AddDays(5).ToShortDateString)
+        Assert.Null(Ui.Meldung(d, "nach dem bisherigen Aktionsende liegen!"))
+        d = Ui.Antworte(Ui.Klick(f.cmdAktWeiter), DialogResult.OK, Today.AddDays(20).ToShortDateString)
+        Assert.Null(Ui.Meldung(d, "Die Verlängerung der aktuellen Aktion"))
+        Assert.Equal(Today.AddDays(20), Sql("SELECT AKTEND FROM tAkt;"))
+        Assert.Equal(Today.AddDays(20).ToShortDateString, Ui.Auf(Function() f.txtAktEnd.Text))
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAktEnd), "mit dem heutigen Datum beenden", DialogResult.No))
+        Assert.Equal("Sommer", Sql("SELECT AKTNAM FROM tAkt;"))
+        d = Ui.Meldung(Ui.Klick(f.cmdAktEnd), "mit dem heutigen Datum beenden", DialogResult.Yes)
+        Assert.Null(Ui.Meldung(d, "Die Beendigung der Aktion"))
+        Assert.Equal("keine Aktion|2000-01-01 00:00:00|2000-01-01 00:00:00", Sql("SELECT AKTNAM || '|' || AKTSTART || '|' || AKTEND FROM tAkt;"))
+        Dim start As fMbnStart = Nothing
+        Assert.Null(Ui.Meldung(Neustart(f, start), "Ab heute endet die Aktion:" & vbCrLf & "keine Aktion"))
+        Assert.Equal(False, Sql("SELECT AKTAKT FROM tAkt;"))
+    End Sub
+
+    <Fact>
+    Public Sub Gebuehren_Grunddaten_mit_Pruefung_gelten_nach_dem_Neustart()
+        NeueUmgebung()
+        Dim f = Reiter(Anmelden(True), 4)
+        Ui.Auf(Sub()
+                   f.txtEinGeb.Text = "zwei"
+                   f.txtJkGeb.Text = "15"
+                   f.txtKulanz.Text = "-1"
+                   f.txtGebZr1.Text = "2"
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdSavGebBasis), "Die Einschreibgebühr ist ungültig!" & vbCrLf & "Der Kulanzzeitraum ist ungültig!" & vbCrLf & "Die Daten werden nicht gespeichert!"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tGeb;"))
+        Ui.Auf(Sub()
+                   f.txtEinGeb.Text = "2,5"
+                   f.txtKulanz.Text = "3"
+                   f.chkVoraus.Checked = True
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdSavGebBasis), "nach einem NEUSTART von MikroBibN wirksam!"))
+        Assert.Equal("3|1|2.5|15.0|0|2", Sql("SELECT KULANZ || '|' || VORAUS || '|' || EINGEB || '|' || JKGEB || '|' || NOEURO || '|' || GEBZR1 FROM tGeb;"))
+        Assert.False(mMbnGlobal.flVoraus)
+        Dim start As fMbnStart = Nothing
+        Assert.Null(Neustart(f, start))
+        Assert.True(Ui.Auf(Function() start.lblVoraus.Visible))
+        f = Reiter(Assert.IsType(Of fMikroBibN)(Weiter(start)), 4)
+        Assert.Equal({"2,50", "15,00", "3", "2"}, Ui.Auf(Function() {f.txtEinGeb.Text, f.txtJkGeb.Text, f.txtKulanz.Text, f.txtGebZr1.Text}))
+        Assert.True(Ui.Auf(Function() f.chkVoraus.Checked))
+    End Sub
+
+    <Fact>
+    Public Sub Aktionsgebuehren_exportieren_und_importieren()
+        NeueUmgebung("UPDATE tSys SET BEZB1A=0.5, BEZB2A=1.25;")
+        Dim sName = "T" & Guid.NewGuid().ToString("N").Substring(0, 8)
+        Dim sDatei = Path.Combine(ProgrammOrdner, "Konf", sName & ".agt")
+        Dim f = Reiter(Anmelden(True), 4)
+        Dim g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebExp))
+        Ui.Auf(Sub() g.txtDateiName.Text = "ab")
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "mehr als drei und ohne Sonderzeichen"))
+        Ui.Auf(Sub() g.txtDateiName.Text = sName)
+        Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "Die Aktionsgebühren wurden gespeichert!"))
+        Zu(g)
+        Try
+            Assert.Equal({"*** Aktionsgebühren Export (<keine Aktion>) vom " & Today.ToShortDateString & " ***", "ALLG" & vbTab & "0,5" & vbTab & "1,25",
+                          "*** Ende der Systematiktabelle ******"}, File.ReadAllLines(sDatei))
+            g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebExp))
+            Ui.Auf(Sub() g.txtDateiName.Text = sName)
+            Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "Die gewünschte Exportdatei existiert bereits!", DialogResult.No))
+            Schliessen(g.cmdRet)
+            Sql("UPDATE tSys SET BEZB1A=0, BEZB2A=0;")
+            g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebImp))
+            Assert.True(Ui.Auf(Function() g.txtDateiName.ReadOnly))
+            Dim d = Ui.Tu(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.txtDateiName, {EventArgs.Empty}))
+            Assert.Null(Ui.Datei(d, sDatei))
+            d = Ui.Meldung(Ui.Klick(g.cmdExImp), "wirklich durch die Neuen ersetzt werden", DialogResult.Yes)
+            Assert.Null(Ui.Meldung(d, "Die Aktionsgebühren wurden ersetzt!"))
+            Assert.Equal("0.5|1.25", Sql("SELECT BEZB1A || '|' || BEZB2A FROM tSys;"))
+        Finally
+            File.Delete(sDatei)
+        End Try
     End Sub
 End Class
