@@ -112,11 +112,7 @@ Public Class fMbnFreiNum
             mcm.Parameters.AddWithValue("@bis", CInt(ssR))
 
             With mcm.ExecuteReader
-                If Not .HasRows Then
-                    MsgBox("Es wurden keine freien Nummern gefunden!", MsgBoxStyle.Information, "Freie Nummern suchen")
-                    .Close()
-                    Close()
-                Else
+                ' With no number in use (no row) every number of the range is free.
                     Cursor = Cursors.WaitCursor
                     ' iZ starts at 1 and a row is flushed once it passes 10, so each list row
                     ' holds ten numbers of seven characters each, 70 in all.
@@ -141,7 +137,6 @@ Public Class fMbnFreiNum
                     If Trim(sB.ToString) <> "" Then lstNr.Items.Add(sB.ToString)
 
                     .Close()
-                End If
             End With
         End Using
 

@@ -82,7 +82,7 @@ Public Class fMbnRes
                     End If
                 Else
                     ' das ist die letzte 
-                    grdRes.CurrentCell = grdRes.Rows(grdRes.RowCount).Cells(0)
+                    grdRes.CurrentCell = grdRes.Rows(grdRes.RowCount - 1).Cells(0)
                 End If
         End Select
     End Sub

@@ -27,6 +27,7 @@ Partial Public Class fMikroBibN
            "ISBN " & t1 & "VERLAG " & t1 & "VERLORT " & t1 & "AUFL " & t1 & "EJAHR " & t1 & "BEILAG " & t1 &
            "ZUDAT " & t1 & "LNR " & t1 & "VERLDAT " & t1 & "ARDAT " & t1 & "ENTLA " & t1 & "ENTLJ " & t1 &
            "WABU " & t1 & "INVENT " & t1 & "BMARK " & t1 & "ANNOT " & t1 & "SCHLW " & t1 & "BBEM" & t1 & "ARSALDO"
+        swDat.WriteLine(sHeader)
 
         sSQL = "SELECT * FROM tBuch ORDER BY BUCHNR;"
         Using myCommandBu As New OleDb.OleDbCommand(sSQL, cnDB)
@@ -649,6 +650,7 @@ Partial Public Class fMikroBibN
                     sbRecord.Append(myReaderStat("VERLDAT") & " " & t1)
                     sbRecord.Append(myReaderStat("RETDAT") & " " & t1)
                     sbRecord.Append(myReaderStat("EZ3W") & " " & t1)
+                    sbRecord.Append(myReaderStat("SYS") & " " & t1)
                     sbRecord.Append(myReaderStat("OGR") & " " & t1)
                     sbRecord.Append(myReaderStat("LGR"))
                     swDat.WriteLine(sbRecord.ToString)

@@ -374,4 +374,283 @@ Public Class VerwaltungTests
             File.Delete(sDatei)
         End Try
     End Sub
+    ' ---------------------------------------------------------------- Verwaltung, Lesergruppen
+
+    Private Shared Function Reservierungen(f As fMikroBibN, r As RadioButton) As fMbnRes
+        Ui.Auf(Sub() r.Checked = True)
+        Return Assert.IsType(Of fMbnRes)(Ui.Klick(f.cmdRes))
+    End Function
+
+    Private Shared Function Zeilen(g As DataGridView) As String
+        Return Ui.Auf(Function() String.Join("|", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(0).Value & "-" & r.Cells(2).Value)))
+    End Function
+
+    <Fact>
+    Public Sub Reservierungen_bereitliegende_oder_alle_und_loeschen()
+        NeueUmgebung(Leser(1, "Huber") & Leser(2, "Maier") & Leser(3, "Berger") & Buch(5, "ALLG") & Buch(6, "ALLG", 1, 3) &
+                     "INSERT INTO tRes (LNR, BUCHNR, RESDAT) VALUES (1, 5, " & Tag(7) & ");" &
+                     "INSERT INTO tRes (LNR, BUCHNR, RESDAT) VALUES (2, 6, NULL);" &
+                     "INSERT INTO tRes (LNR, BUCHNR, RESDAT) VALUES (3, 6, NULL);")
+        Dim f = Reiter(Anmelden(), 5)
+        Dim r = Reservierungen(f, f.rbtRes)
+        Assert.Equal(" Reservierte Medien die zur Ausgabe bereit liegen", Ui.Auf(Function() r.Text))
+        Assert.Equal("1-5", Zeilen(r.grdRes))
+        Schliessen(r.cmdResRet)
+        r = Reservierungen(f, f.rbtResAlle)
+        Assert.Equal("1-5|2-6|3-6", Zeilen(r.grdRes))
+        ' The last row goes, and with it every reservation of its medium.
+        Ui.Auf(Sub() r.grdRes.CurrentCell = r.grdRes.Rows(2).Cells(0))
+        Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.No))
+        Assert.Equal(3L, Sql("SELECT Count(*) FROM tRes;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
+        Assert.Equal("1-5", Zeilen(r.grdRes))
+        Assert.Equal(1L, Sql("SELECT Count(*) FROM tRes;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
+        Assert.Equal("", Zeilen(r.grdRes))
+        Schliessen(r.cmdResRet)
+        Ui.Auf(Sub() f.rbtRes.Checked = True)
+        ' The message comes from the form's Load: the form may be seen first.
+        Dim d = Ui.Klick(f.cmdRes)
+        If TypeOf d Is fMbnRes Then d = Ui.Warten()
+        Assert.Null(Ui.Meldung(d, "Zur Zeit gibt es keine Reservierungen!"))
+    End Sub
+
+    <Fact>
+    Public Sub Freie_Medien_und_Benutzernummern()
+        NeueUmgebung(Buch(2, "ALLG") & Buch(5, "ALLG") & Buch(13, "ALLG") & Leser(1, "Huber"))
+        Dim f = Reiter(Anmelden(), 5)
+        Dim Frei = Function(r As RadioButton, sVon As String, sBis As String)
+                       Ui.Auf(Sub()
+                                  r.Checked = True
+                                  f.txtVonFN.Text = sVon
+                                  f.txtBisFN.Text = sBis
+                              End Sub)
+                       Dim n = Assert.IsType(Of fMbnFreiNum)(Ui.Klick(f.cmdFreieNummern))
+                       Dim s = Ui.Auf(Function() n.Text & ": " & String.Join("|", Zeilen(n.lstNr)) & " (" & n.lblAnz.Text & ")")
+                       Schliessen(n.cmdRet)
+                       Return s
+                   End Function
+        Assert.Equal("Nicht belegte Mediennummern von 1 bis 12: 1 3 4 6 7 8 9 10 11 12 (10)", Frei(f.rbtFreieMedien, "1", "12"))
+        Assert.Equal("Nicht belegte Mediennummern von 12 bis 14: 12 14 (2)", Frei(f.rbtFreieMedien, "12", "14"))
+        ' A range with no number in use: every number is free.
+        Assert.Equal("Nicht belegte Benutzernummern von 20 bis 25: 20 21 22 23 24 25 (6)", Frei(f.rbtFreieBenutzer, "20", "25"))
+    End Sub
+
+    <Fact>
+    Public Sub Passwoerter_aendern_gelten_bei_der_naechsten_Anmeldung()
+        NeueUmgebung()
+        Dim f = Reiter(Anmelden(True), 5)
+        Dim Passwort = Function(b As Button, s1 As String, s2 As String)
+                           Dim p = Assert.IsType(Of fMbnPassw)(Ui.Klick(b))
+                           Ui.Auf(Sub()
+                                      p.txtPW1.Text = s1
+                                      p.txtPW2.Text = s2
+                                  End Sub)
+                           Return p
+                       End Function
+        Dim w = Passwort(f.cmdPwU, "geheim", "Geheim")
+        Assert.Equal("Neues Passwort für Bibliotheksmitarbeiter", Ui.Auf(Function() w.Text))
+        Assert.Null(Ui.Meldung(Ui.Klick(w.cmdOK), "Die Eingaben in den beiden Passwortfeldern stimmen nicht überein!"))
+        Schliessen(w.cmdEnd)
+        Assert.Equal(DBNull.Value, Sql("SELECT PWBETR FROM tCfg WHERE CFGIX=1;"))
+        Schliessen(Passwort(f.cmdPwU, "geheim", "geheim").cmdOK)
+        w = Passwort(f.cmdPwA, "chef", "chef")
+        Assert.Equal("Neues Passwort für Bibliotheksleiter", Ui.Auf(Function() w.Text))
+        Schliessen(w.cmdOK)
+        Assert.Equal("geheim|chef", Sql("SELECT PWBETR || '|' || PWADMIN FROM tCfg WHERE CFGIX=1;"))
+        Dim start As fMbnStart = Nothing
+        Assert.Null(Neustart(f, start))
+        Assert.Null(Ui.Meldung(Weiter(start, False), "Ungültiges Passwort, Zugang verweigert!"))
+        Assert.IsType(Of fMikroBibN)(Weiter(start, False, "geheim"))
+        Assert.True(mMbnGlobal.bMitA)
+    End Sub
+
+    <Fact>
+    Public Sub Jahresabschluss_setzt_zurueck_loescht_Statistik_und_inaktive_Leser()
+        Dim nJahr = Today.Year - 1
+        NeueUmgebung(Leser(1, "Huber", ", LENTLJ, ZULETZT", ", 7, " & Tag(-3)) &
+                     Leser(2, "Maier", ", ZULETZT", ", '" & (nJahr - 2) & "-06-01 00:00:00'") & Buch(5, "ALLG") &
+                     "UPDATE tBuch SET ENTLJ=4, ENTLA=9; UPDATE tCfg SET BIBENTL=11 WHERE CFGIX=1;" &
+                     "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, '" & nJahr & "-12-31 00:00:00');" &
+                     "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, " & Tag(0) & ");")
+        Dim f = Reiter(Anmelden(True), 5)
+        Dim j = Assert.IsType(Of fMbnJahrEnd)(Ui.Klick(f.cmdJahrAb))
+        Dim d = Ui.Meldung(Ui.Klick(j.cmdEntlHeuer0), "auf Null setzen?", DialogResult.Yes)
+        Assert.Null(Ui.Meldung(d, "Anzahl der Entlehnungen im heurige Jahr auf 0 gesetzt"))
+        Assert.Equal("0|0|9|0", Sql("SELECT (SELECT Sum(LENTLJ) FROM tLeser) || '|' || ENTLJ || '|' || ENTLA || '|' || (SELECT BIBENTL FROM tCfg WHERE CFGIX=1) FROM tBuch;"))
+        Ui.Auf(Sub() j.txtVorJahr.Text = "x")
+        d = Ui.Klick(j.cmdStatKill)
+        Assert.Equal("Die Jahreszahl ist ungültig (4)", Ui.Auf(Function() d.Text))
+        Assert.Null(Ui.Antworte(d))
+        Ui.Auf(Sub() j.txtVorJahr.Text = CStr(nJahr))
+        d = Ui.Meldung(Ui.Klick(j.cmdStatKill), "vor dem 31.12." & nJahr, DialogResult.Yes)
+        Assert.Null(Ui.Meldung(d, "Statistikdaten gelöscht"))
+        Assert.Equal(1L, Sql("SELECT Count(*) FROM tStat;"))
+        Ui.Auf(Sub() j.txtLeserJahr.Text = CStr(Today.Year))
+        Assert.Null(Ui.Meldung(Ui.Klick(j.cmd1JahresLeser), "Sie müssen für das Jahr eine sinnvolle Zahl eingeben!"))
+        Ui.Auf(Sub() j.txtLeserJahr.Text = CStr(nJahr))
+        Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(j.cmd1JahresLeser))
+        Assert.Equal("Benutzer die seit dem Jahr " & nJahr & " nichts mehr entlehnt haben", Ui.Auf(Function() m.Text))
+        Assert.Equal({"2 Maier Eva, Gasse 2: Musterort (seit: 01.06." & (nJahr - 2) & ")"}, Zeilen(m.lstMahn))
+        Assert.Null(Ui.Klick(m.cmdMZplus))
+        Assert.Equal(1L, Sql("SELECT Count(*) FROM tLeser WHERE LNR>0;"))
+        Schliessen(m.cmdRet)
+        Schliessen(j.cmdRet)
+    End Sub
+
+    <Fact>
+    Public Sub Datenexport_schreibt_jede_Tabelle_in_den_Ordner_Exp()
+        NeueUmgebung(Leser(1, "Huber") & Buch(5, "ALLG") & Stat(5, 1, 10, 1, "ALLG", "ALLG", "A"))
+        Dim f = Reiter(Anmelden(True), 5)
+        Dim sExp = Path.Combine(sOrdner, "Data", "Exp")
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdExport), "Wollen Sie den Export jetzt starten ?", DialogResult.No))
+        Assert.False(Directory.Exists(sExp))
+        Dim d = Ui.Meldung(Ui.Klick(f.cmdExport), "Wollen Sie den Export jetzt starten ?", DialogResult.Yes)
+        Assert.Null(Ui.Meldung(d, "Der Datenexport wurde erfolgreich abgeschlossen"))
+        Assert.Equal({"tAkt", "tAutor", "tBuch", "tBuchLager", "tCfg", "tGeb", "tLeser", "tLgr", "tMedArt", "tOgr", "tPlz", "tRes", "tStat", "tSys"},
+                     Directory.GetFiles(sExp).Select(Function(s) Path.GetFileNameWithoutExtension(s)).OrderBy(Function(s) s, StringComparer.Ordinal))
+        Dim Zeile = Function(sTab As String, n As Integer) String.Join("|", File.ReadAllLines(Path.Combine(sExp, sTab & ".txt"))(n).Split(vbTab(0)).Select(Function(s) s.Trim()))
+        Assert.StartsWith("BUCHNR|SYS|PLATZ|", Zeile("tBuch", 0).TrimStart(ChrW(&HFEFF)))
+        Assert.StartsWith("5|ALLG||", Zeile("tBuch", 1))
+        Assert.Equal("BUCHNR|LNR|VERLDAT|RETDAT|EZ3W|SYS|OGR|LGR", Zeile("tStat", 0).TrimStart(ChrW(&HFEFF)))
+        Assert.Equal("5|1|" & Today.AddDays(-10).ToString("dd.MM.yyyy") & "|" & Today.AddDays(-3).ToString("dd.MM.yyyy") & "|1|ALLG|ALLG|A", Zeile("tStat", 1))
+        Assert.StartsWith("1|Bibliothek|", Zeile("tCfg", 1))
+    End Sub
+
+    <Fact>
+    Public Sub Bibliotheksdaten_und_Schalter_speichern()
+        NeueUmgebung()
+        Dim f = Reiter(Anmelden(True), 5)
+        Ui.Auf(Sub()
+                   f.txtBibBez.Text = ""
+                   f.txtBibOrt.Text = " "
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdBibSav), "Es ist keine Bibliotheksbezeichnung definiert!" & vbCrLf & "Es ist kein Bibliotheksort definiert!" & vbCrLf & "Die Bibliotheksdaten werden nicht gespeichert"))
+        Assert.Equal("Bibliothek", Sql("SELECT BIBBEZ FROM tCfg WHERE CFGIX=1;"))
+        Ui.Auf(Sub()
+                   f.txtBibBez.Text = "Bücherei Au"
+                   f.txtBibOrt.Text = "Au"
+                   f.txtBibAdr.Text = "Platz 1"
+                   f.txtBibTel1.Text = "01 234"
+                   f.txtBibMail.Text = "au@example.at"
+                   f.txtBkz.Text = "345"
+                   f.txtTma.Text = "7"
+                   f.txtEBookKenn.Text = "2001"
+                   f.txtTraeger.Text = "Gemeinde"
+                   f.txtBibBem.Text = "Regal 3"
+                   f.chkDruck.Checked = True
+                   f.chkInet.Checked = True
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdBibSav), "nach einem NEUSTART von MikroBibN wirksam!"))
+        Assert.Equal("Bücherei Au|Au|Platz 1|01 234||au@example.at||345|7|Gemeinde|Regal 3",
+                     Sql("SELECT BIBBEZ || '|' || BIBORT || '|' || BIBADR || '|' || BIBTEL || '|' || BIBTEL2 || '|' || BIBMAIL || '|' || BIBWEB || '|' || BKZ || '|' || TMA || '|' || TRAEGER || '|' || BIBBEM FROM tCfg WHERE CFGIX=1;"))
+        Assert.Equal("drucken|internet||2001", Sql("SELECT BIBTEL2 || '|' || BIBMAIL || '|' || BIBWEB || '|' || BKZ FROM tCfg WHERE CFGIX=2;"))
+        Dim start As fMbnStart = Nothing
+        Dim d = Neustart(f, start)
+        Assert.Contains("Regal 3", Ui.Text(d))
+        Assert.Null(Ui.Antworte(d, DialogResult.No))
+        Assert.Equal("Bücherei Au (345-007)", Ui.Auf(Function() start.lblBibName.Text))
+        Assert.True(mMbnGlobal.flInterNet)
+        f = Reiter(Assert.IsType(Of fMikroBibN)(Weiter(start)), 5)
+        Assert.Equal({"Bücherei Au", "2001", "True", "False", "True"}, Ui.Auf(Function() {f.txtBibBez.Text, f.txtEBookKenn.Text, CStr(f.chkDruck.Checked), CStr(f.chkDruckV.Checked), CStr(f.chkInet.Checked)}))
+    End Sub
+
+    ' ---------------------------------------------------------------- Ende
+
+    Private Shared Function Sicherung() As String
+        Return Today.ToString("MMdd") & "MikroBibN.accdb"
+    End Function
+
+    <Fact>
+    Public Sub Sichern_und_beenden_kopiert_die_Datenbank_und_loescht_alte_Dateien()
+        NeueUmgebung(Leser(1, "Huber"))
+        Dim sSav = Path.Combine(sOrdner, "Sav")
+        File.WriteAllText(Path.Combine(sSav, "alt.txt"), "")
+        File.SetLastWriteTime(Path.Combine(sSav, "alt.txt"), Today.AddMonths(-6))
+        File.WriteAllText(Path.Combine(sSav, "neu.txt"), "")
+        Dim f = Reiter(Anmelden(), 6)
+        File.Delete(CfgDatei())
+        Assert.Null(Ui.Klick(f.cmdSichern))
+        Assert.Equal(0, Ui.Auf(Function() Application.OpenForms.Count))
+        Assert.Equal({"neu.txt", Sicherung()}, Directory.GetFiles(sSav).Select(Function(s) Path.GetFileName(s)).OrderBy(Function(s) s, StringComparer.Ordinal).Reverse())
+        Assert.Equal(File.ReadAllBytes(DbDatei()), File.ReadAllBytes(Path.Combine(sSav, Sicherung())))
+        Assert.True(File.Exists(CfgDatei()))
+    End Sub
+
+    <Fact>
+    Public Sub Sichern_in_einen_fehlenden_Ordner_meldet_den_Fehler()
+        NeueUmgebung()
+        Cfg("Sicherung", Path.Combine(sOrdner, "fehlt") & "/")
+        Dim f = Reiter(Anmelden(), 6)
+        Dim d = Ui.Klick(f.cmdSichern)
+        Assert.Equal("Fehler beim Löschen alter Dateien!", Ui.Auf(Function() d.Text))
+        Assert.Null(Ui.Meldung(Ui.Antworte(d), "Bitte beenden Sie das Programm mit [Ende ohne Sicherung]."))
+        Assert.True(Ui.Auf(Function() f.Visible))
+    End Sub
+
+    <Fact>
+    Public Sub Anderen_Sicherungsordner_waehlen_und_in_der_Cfg_behalten()
+        NeueUmgebung()
+        Dim sNeu = Path.Combine(sOrdner, "Neu")
+        Directory.CreateDirectory(sNeu)
+        Dim f = Reiter(Anmelden(True), 6)
+        Dim d = Ui.Klick(f.cmdSichernNeu)
+        Assert.Null(Ui.Meldung(Ui.Ordner(d, sNeu), "Bitte vergessen Sie nicht die Daten noch zu sichern."))
+        Assert.Equal(sNeu, Ui.Auf(Function() f.lblSav.Text))
+        Assert.Null(Ui.Klick(f.cmdSichern))
+        Assert.True(File.Exists(Path.Combine(sNeu, Sicherung())))
+        Assert.Contains(File.ReadAllLines(CfgDatei()), Function(z) z.StartsWith("Sicherung = " & sNeu))
+    End Sub
+
+    <Fact>
+    Public Sub Datenbank_bereinigen_ueber_DAO_und_sichern()
+        NeueUmgebung(Leser(1, "Huber"))
+        Dim f = Reiter(Anmelden(True), 6)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKompakt), "Die Datenbank wurde komprimiert, bereinigt und gesichert."))
+        Dim sSav = Path.Combine(sOrdner, "Sav")
+        Assert.Equal(File.ReadAllBytes(Path.Combine(sSav, "TmpMikroBibN.accdb")), File.ReadAllBytes(DbDatei()))
+        Assert.Equal(File.ReadAllBytes(DbDatei()), File.ReadAllBytes(Path.Combine(sSav, Sicherung())))
+        Assert.Equal("Huber", Sql("SELECT FNAME FROM tLeser;"))
+        Assert.False(Ui.Auf(Function() f.cmdKompakt.Enabled OrElse f.cmdSichern.Enabled OrElse f.cmdSichernNeu.Enabled))
+        Assert.Null(Ui.Klick(f.cmdEnde))
+        Assert.Equal(0, Ui.Auf(Function() Application.OpenForms.Count))
+    End Sub
+
+    <Fact>
+    Public Sub Mdb_Datenbank_wird_ueber_JRO_bereinigt()
+        NeueUmgebung(Leser(1, "Huber"))
+        Dim sMdb = Path.ChangeExtension(DbDatei(), ".mdb")
+        File.Move(DbDatei(), sMdb)
+        Cfg("Datenbank", sMdb)
+        Dim f = Reiter(Anmelden(True), 6)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKompakt), "Die Datenbank wurde komprimiert, bereinigt und gesichert."))
+        Dim sSav = Path.Combine(sOrdner, "Sav")
+        Assert.True(File.Exists(Path.Combine(sSav, "TmpMikroBibN.mdb")))
+        Assert.Equal(File.ReadAllBytes(sMdb), File.ReadAllBytes(Path.Combine(sSav, Today.ToString("MMdd") & "MikroBibN.mdb")))
+    End Sub
+
+    <Fact>
+    Public Sub Schliessen_zeigt_das_Ende_und_Ende_ohne_Sicherung_beendet()
+        NeueUmgebung()
+        Dim f = Anmelden()
+        Ui.Auf(Sub() f.Close())
+        Assert.Equal(6, Ui.Auf(Function() f.tbMbN.SelectedIndex))
+        Assert.True(Ui.Auf(Function() f.Visible))
+        File.Delete(CfgDatei())
+        Assert.Null(Ui.Klick(f.cmdEnde))
+        Assert.Equal(0, Ui.Auf(Function() Application.OpenForms.Count))
+        Assert.Contains("Sicherung = " & Path.Combine(sOrdner, "Sav") & "/", File.ReadAllLines(CfgDatei()))
+    End Sub
+End Class
+
+''' <summary>Answers Mono's folder browser (FolderBrowserDialog) with a folder, as a user picks one.</summary>
+Partial Friend NotInheritable Class Ui
+    Public Shared Function Ordner(d As Form, sPfad As String) As Form
+        Return Tu(Sub()
+                      Dim tv = Alle(d).OfType(Of TreeView).First()
+                      Dim dlg = CType(tv.GetType().GetField("parentDialog", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(tv), FolderBrowserDialog)
+                      dlg.SelectedPath = sPfad
+                      Alle(d).OfType(Of Button).First(Function(b) b.Text = "OK").PerformClick()
+                  End Sub)
+    End Function
 End Class
