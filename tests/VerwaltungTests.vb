@@ -59,7 +59,7 @@ Public Class VerwaltungTests
         Assert.Null(Ui.Datei(Ui.Klick(m.cmdDateiExport), sDatei))
         ' Read on the UI thread: the export goes on there after the file dialog closes.
         Dim sInhalt = Ui.Auf(Function() File.ReadAllLines(sDatei))
-        Assert.Equal(m.Text, sInhalt(0))
+        Assert.Equal("Mahnliste für alle Entlehnungen vor der Mahnfrist 1 (alle Medien)", sInhalt(0))
         Assert.Equal("Erstellt am " & Today.ToString("dd.MM.yyyy"), sInhalt(1))
         Assert.Equal("   1 Huber Eva, Gasse 1, Musterort", sInhalt(3))
         Assert.Null(Ui.Klick(m.cmdMahnKill))
@@ -468,7 +468,7 @@ Public Class VerwaltungTests
     <Fact>
     Public Sub Jahresabschluss_setzt_zurueck_loescht_Statistik_und_inaktive_Leser()
         Dim nJahr = Today.Year - 1
-        NeueUmgebung(Leser(1, "Huber", ", LENTLJ, ZULETZT", ", 7, " & Tag(-3)) &
+        NeueUmgebung(Leser(1, "Huber", ", LENTLJ, ZULETZT", ", 7, " & Tag(0)) &
                      Leser(2, "Maier", ", ZULETZT", ", '" & (nJahr - 2) & "-06-01 00:00:00'") & Buch(5, "ALLG") &
                      "UPDATE tBuch SET ENTLJ=4, ENTLA=9; UPDATE tCfg SET BIBENTL=11 WHERE CFGIX=1;" &
                      "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, '" & nJahr & "-12-31 00:00:00');" &
