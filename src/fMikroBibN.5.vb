@@ -281,9 +281,7 @@ Partial Public Class fMikroBibN
         Dim sMsg As String
         Dim n As Integer
         Dim sbd As New Text.StringBuilder
-        ' Mono binds the columns only when the grid's handle is made (its tab shown), not when
-        ' the first Fill gives tBen its columns: a refill before that selects a row with empty cells.
-        If grdBen.SelectedRows.Count > 0 AndAlso grdBen.Columns("LNr").IsDataBound Then
+        If grdBen.SelectedRows.Count > 0 Then
 
             ' LNr is put into the SQL unquoted, so it must be numeric.
             sBnr = grdBen.SelectedRows(0).Cells("LNr").Value.ToString
