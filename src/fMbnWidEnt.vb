@@ -8,7 +8,7 @@ Public Class fMbnWidEnt
     Private WithEvents DrPDWE As New PrintDocument
 
     ''' <summary>
-    ''' Adding fails if dsDB already holds a table named tWE; vWE views that shared table.
+    ''' Only this form adds the table tWE to dsDB; vWE views it.
     ''' </summary>
     Private tT As DataTable = dsDB.Tables.Add("tWE")
     Private vWE As DataView = New DataView(dsDB.Tables("tWE"))

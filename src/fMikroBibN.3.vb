@@ -95,8 +95,9 @@ Partial Public Class fMikroBibN
     End Sub
 
     Private Sub fMikroBibN_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
-        ' Closing this form also closes fMbnStart, which is already open by this point.
-        fMbnStart.Close()
+        ' Closing this form also closes fMbnStart, which is already open by this point. Mono
+        ' ignores a Close while this modal form is still the active one: it runs after the dialog.
+        fMbnStart.BeginInvoke(New MethodInvoker(AddressOf fMbnStart.Close))
     End Sub
 
 
@@ -206,6 +207,9 @@ Partial Public Class fMikroBibN
 
     Private Sub TabellenMitDatenFuellen()                    'Benutzer und Medientabelle auf Bildschirm anzeigen
 
+        ' Mono binds the grid's columns only when it is bound: tBen and tMed get their columns first.
+        Call LadeLeserDaten()
+        Call LadeBuchDaten()
         grdBen.DataSource = vBen
         grdMed.DataSource = vMed
         grdEntl.DataSource = vEntl

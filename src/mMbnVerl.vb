@@ -340,8 +340,8 @@ Module mMbnVerl
         Dim sEZ3W As String = CStr(CInt(DateDiff(DateInterval.Day, dV, dW2)) \ 21)
 
         Dim sSyst, sOGR, sLGR As String
-        sSyst = vEntl(0).Item("SYS").ToString
-        sOGR = vEntl(0).Item("OGR").ToString
+        sSyst = vBuch(0).Item("SYS").ToString
+        sOGR = vBuch(0).Item("OGR").ToString
         sLGR = vLes(0).Item("LGR").ToString
         sSQL = "INSERT INTO tStat " & _
                                 "(BUCHNR,LNR,VERLDAT,RETDAT,EZ3W,SYS,OGR,LGR) " & _
@@ -492,14 +492,6 @@ Module mMbnVerl
                     adEKT.SelectCommand.Parameters.AddWithValue("LNR", sLNr)
                     adEKT.SelectCommand.Parameters.AddWithValue("BUCHNR", sBNr)
                     Dim ds As New DataTable
-                    'the try-catch locks are to avoid an exception if the table is already in dsDB (as of MikroBibN-XX)
-                    Try
-                        ' When tWE already exists, Add throws and ds stays the standalone table;
-                        ' either way it is cleared before each fill.
-                        ds = dsDB.Tables.Add("tWE")
-                    Catch ex As Exception
-                    End Try
-
                     ds.Clear()
 
                     adEKT.Fill(ds)
