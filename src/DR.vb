@@ -148,6 +148,8 @@ Public Class DR
         sSeitenNr = Now.ToShortDateString _
            & "   Seite " & (hDrInfo.nS + 1).ToString
         With gr
+            ' Mono draws the page's units (1/100 inch) as points: scaled back, the page fits the paper.
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then .Transform = New Matrix(0.72F, 0, 0, 0.72F, 0, 0)
             ' Text
             .SmoothingMode = SmoothingMode.AntiAlias
             .TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
@@ -167,6 +169,7 @@ Public Class DR
 
     Public Sub NeueSeiteOhneText(ByRef gr As Graphics)
         With gr
+            If Type.GetType("Mono.Runtime") IsNot Nothing Then .Transform = New Matrix(0.72F, 0, 0, 0.72F, 0, 0)
             .SmoothingMode = SmoothingMode.AntiAlias
             .TextRenderingHint = Drawing.Text.TextRenderingHint.AntiAlias
         End With
