@@ -108,6 +108,8 @@ Partial Friend Class fMbnMedium
             Me.Text = "Mediedaten anzeigen und ändern"
             Call MedienFelderNormalFarbe()    ' Datenfelder mit Normalfarbe beschicken
             txtBNr.ReadOnly = True
+            ' Mono validates every field when the form closes: the shown number is no new one to check.
+            txtBNr.CausesValidation = False
             cmdNext.Enabled = False
             cmdLast.Enabled = False
             cmdAW1.Enabled = False

@@ -248,6 +248,8 @@ Partial Friend Class fMbnMedium
 	End Sub
 
 	Private Sub MedienFelderLeeren() 'neue Medien
+		' Mono keeps the selected index when the text is emptied: the same type could not be chosen again.
+		lstMedArt.SelectedIndex = -1
 		lstMedArt.Text = ""
 		txtZudat.Text = ""
 		lblLeser.Text = ""

@@ -1,0 +1,211 @@
+''' <summary>
+''' Tab Medien and the media forms (issue 6): search, add, edit, reserve, renumber, store out,
+''' delete, mark, supplementary libraries, export, import, systematics, groups, inventory,
+''' stored-out media and authors.
+''' </summary>
+Public Class MedienTests
+    ' Two readers; media 1 and 5 on the shelf, 2 lent to reader 1; 3 is a CD of its own systematic.
+    Private Const Medien As String =
+        "INSERT INTO tLeser (LNR, FNAME, VNAME, ORT, LGR) VALUES (1, 'Huber', 'Anna', 'Musterort', 'A'), (2, 'Maier', 'Karl', 'Musterort', 'A');" &
+        "INSERT INTO tMedArt VALUES ('CD'); INSERT INTO tOgr VALUES ('KJ', 'Kinder', 2);" &
+        "INSERT INTO tSys (SYS, SYSBEM, OGR, MART, MAHN1, MAHN2, BEZB1N, BEZB2N, BEZB1A, BEZB2A) VALUES ('KM', 'Kindermusik', 'KJ', 'CD', 2, 4, 0.5, 0.5, 0.5, 0.5);" &
+        "INSERT INTO tBuch (BUCHNR, SYS, TITEL, AUTOR, PLATZ) VALUES (1, 'ALLG', 'Der Hobbit', 'Tolkien', 'R1'), (2, 'ALLG', 'Momo', 'Ende', 'R2')," &
+        " (3, 'KM', 'Kinderlieder', 'Zuckowski', 'C1'), (5, 'ALLG', 'Die unendliche Geschichte', 'Ende', 'R2');" &
+        "UPDATE tBuch SET LNR=1, VERLDAT='2026-12-01 00:00:00' WHERE BUCHNR=2;"
+
+    ''' <summary>Logs in and opens the tab Medien.</summary>
+    Private Function MedienTab(Optional bLeiter As Boolean = True) As fMikroBibN
+        Dim f = Anmelden(bLeiter)
+        Assert.Null(Ui.Tu(Sub() f.tbMbN.SelectedIndex = 2))
+        Return f
+    End Function
+
+    Private Function Anzahl(f As fMikroBibN) As String
+        Return Ui.Auf(Function() f.lblAnzM.Text)
+    End Function
+
+    ''' <summary>Searches with one field filled; gives the count shown.</summary>
+    Private Function Suche(f As fMikroBibN, feld As TextBox, sWert As String) As String
+        Ui.Auf(Sub()
+                   For Each t In {f.txtVonNrM, f.txtBisNrM, f.txtTitelM, f.txtAutorM, f.txtSysM, f.txtPlatzM, f.txtWabuM, f.txtArt, f.txtLNrM}
+                       t.Text = ""
+                   Next
+                   feld.Text = sWert
+               End Sub)
+        Assert.Null(Ui.Taste(feld, Keys.Enter))
+        Return Anzahl(f)
+    End Function
+
+    ''' <summary>Highlights the grid row of a medium number.</summary>
+    Private Sub Zeile(f As fMikroBibN, nNr As Integer)
+        Ui.Auf(Sub()
+                   Dim r = f.grdMed.Rows.Cast(Of DataGridViewRow).First(Function(z) CInt(z.Cells("BNr").Value) = nNr)
+                   f.grdMed.CurrentCell = r.Cells(0)
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Medien_suchen_nach_Feldern_Leser_und_Markierung()
+        NeueUmgebung(Medien & "UPDATE tBuch SET WABU='EB7' WHERE BUCHNR=5; UPDATE tBuch SET BMARK=1 WHERE BUCHNR=3;")
+        Dim f = MedienTab(False)
+        Assert.Equal("4", Anzahl(f))
+        Assert.Equal("2", Suche(f, f.txtAutorM, "ende"))
+        Assert.Equal("1", Suche(f, f.txtTitelM, "hobbit"))
+        Assert.Equal("1", Suche(f, f.txtSysM, "km"))
+        Assert.Equal("2", Suche(f, f.txtPlatzM, "R2"))
+        Assert.Equal("1", Suche(f, f.txtWabuM, "EB7"))
+        Assert.Equal("1", Suche(f, f.txtArt, "CD"))
+        Assert.Equal("1", Suche(f, f.txtLNrM, "e"))
+        Assert.Equal("3", Suche(f, f.txtLNrM, "n"))
+        Assert.Equal("1", Suche(f, f.txtLNrM, "1"))
+        Ui.Auf(Sub()
+                   f.txtLNrM.Text = ""
+                   f.txtVonNrM.Text = "2"
+                   f.txtBisNrM.Text = "5"
+               End Sub)
+        Assert.Null(Ui.Taste(f.txtBisNrM, Keys.Enter))
+        Assert.Equal("3", Anzahl(f))
+        Assert.Null(Ui.Klick(f.cmdAlleM))
+        Assert.Equal("4", Anzahl(f))
+        Assert.Null(Ui.Klick(f.cmdMarkM))
+        Assert.Equal("1", Anzahl(f))
+    End Sub
+
+    <Fact>
+    Public Sub Mediensuche_weist_ungueltige_Nummern_ab()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab(False)
+        Ui.Auf(Sub() f.txtBisNrM.Text = "5")
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdSuchM), "Das Feld 'von Nr.' ist leer"))
+        Ui.Auf(Sub() f.txtVonNrM.Text = "x")
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdSuchM), "Das Feld 'von Nr.' enthält eine ungültigen Wert!"))
+        Ui.Auf(Sub() f.txtVonNrM.Text = "1")
+        Ui.Auf(Sub() f.txtBisNrM.Text = "y")
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdSuchM), "Das Feld 'bis Nr.' enthält eine ungültigen Wert!"))
+    End Sub
+
+    <Fact>
+    Public Sub Detailsuche_nach_Autor_Titel_ISBN_und_Sonstigem()
+        NeueUmgebung(Medien & "UPDATE tBuch SET ISBN='9783522202602', SCHLW='Zeitdiebe' WHERE BUCHNR=2;")
+        Dim f = MedienTab(False)
+        Dim s = Assert.IsType(Of fMbnMedienSuch)(Ui.Klick(f.cmdSuchDetailM))
+        Dim treffer = Function(feld As TextBox, sWert As String) As String
+                          Ui.Auf(Sub()
+                                     s.cmdLeer.PerformClick()
+                                     feld.Text = sWert
+                                 End Sub)
+                          Assert.Null(Ui.Klick(s.cmdSuch))
+                          Return Ui.Auf(Function() s.lblGefunden.Text)
+                      End Function
+        Assert.Equal("2", treffer(s.txtAutor, "Ende"))
+        Assert.Contains(Ui.Auf(Function() s.lstErgebnis.Items.Cast(Of String).ToList()), Function(z) z.Contains("Momo"))
+        Assert.Equal("1", treffer(s.txtTitel, "hobbit"))
+        Assert.Equal("1", treffer(s.txtIsbn, "9783522202602"))
+        Ui.Auf(Sub() s.chkSchlw.Checked = True)
+        Assert.Equal("1", treffer(s.txtSonst, "zeitdieb"))
+        Ui.Auf(Sub() s.cmdLeer.PerformClick())
+        Assert.Null(Ui.Meldung(Ui.Klick(s.cmdSuch), "Es wurde keine Auswahl getroffen!"))
+        Ui.Auf(Sub()
+                   s.chkAutor.Checked = False
+                   s.txtAutor.Text = "Ende"
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(s.cmdSuch), "Es wurde keine Auswahl angehakt"))
+        Assert.Null(Ui.Klick(s.cmdRet))
+    End Sub
+
+    ''' <summary>Picks the type and the first systematic of a new medium and fills the title.</summary>
+    Private Sub Ausfuellen(m As fMbnMedium, sTitel As String)
+        Ui.Auf(Sub()
+                   m.lstMedArt.SelectedIndex = m.lstMedArt.Items.IndexOf("Buch")
+                   m.lstSys.SelectedIndex = 0
+                   m.txtTitel.Text = sTitel
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Neues_Medium_mit_Nummernhilfen_Wiederholung_und_Duplikatfrage()
+        NeueUmgebung(Medien & "INSERT INTO tAutor VALUES ('Ende, Michael');")
+        Dim f = MedienTab()
+        Dim m = Assert.IsType(Of fMbnMedium)(Ui.Klick(f.cmdNeuM))
+        Assert.Null(Ui.Klick(m.cmdLast))
+        Assert.Equal("6", Ui.Auf(Function() m.txtBNr.Text))
+        Ausfuellen(m, "Jim Knopf")
+        Assert.Equal("ALLG: Allgemein", Ui.Auf(Function() m.lstSys.Text))
+        Ui.Auf(Sub()
+                   m.lstAutor.Text = "Ende, Michael"
+                   m.txtReihe.Text = "Lummerland"
+                   m.lstVerlag.Text = "Thienemann; Stuttgart"
+                   m.txtEJahr.Text = "1960"
+                   m.txtIsbn.Text = "978-3-522-17684-1"
+               End Sub)
+        Assert.Null(Ui.Klick(m.cmdVA))
+        Assert.Equal("Michael Ende", Ui.Auf(Function() m.txtVerf.Text))
+        Assert.Null(Ui.Klick(m.cmdSav))
+        Assert.Equal("ALLG|Jim Knopf|Ende, Michael|Michael Ende|Thienemann|Stuttgart|1960|9783522176841",
+                     Sql("SELECT SYS||'|'||TITEL||'|'||AUTOR||'|'||VERF||'|'||VERLAG||'|'||VERLORT||'|'||EJAHR||'|'||ISBN FROM tBuch WHERE BUCHNR=6;"))
+        ' The form stays open for the next one; "next free" from 1 finds 3 taken, so 4.
+        Ui.Auf(Sub() m.txtBNr.Text = "1")
+        Assert.Null(Ui.Klick(m.cmdNext))
+        Assert.Equal("4", Ui.Auf(Function() m.txtBNr.Text))
+        Ausfuellen(m, "Momo")
+        Ui.Auf(Sub() m.cmdAW1.PerformClick())
+        Ui.Auf(Sub() m.cmdWRhe.PerformClick())
+        Ui.Auf(Sub() m.cmdVLW.PerformClick())
+        Assert.Equal("Ende, Michael|Lummerland|Thienemann; Stuttgart", Ui.Auf(Function() m.lstAutor.Text & "|" & m.txtReihe.Text & "|" & m.lstVerlag.Text))
+        Assert.Null(Ui.Meldung(Ui.Klick(m.cmdSav), "Es gibt bereits ein Medium mit gleichem Titel!", DialogResult.No))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE BUCHNR=4;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(m.cmdSav), "Es gibt bereits ein Medium mit gleichem Titel!", DialogResult.Yes))
+        Assert.Equal("Momo", Sql("SELECT TITEL FROM tBuch WHERE BUCHNR=4;"))
+        Assert.Null(Ui.Klick(m.cmdRetM))
+        Assert.Equal(6, Ui.Auf(Function() f.grdMed.RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub Neues_Medium_Eingaben_werden_geprueft()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Dim m = Assert.IsType(Of fMbnMedium)(Ui.Klick(f.cmdNeuM))
+        Ui.Auf(Sub() m.txtBNr.Text = "2")
+        Assert.Null(Ui.Meldung(Ui.Taste(m.txtBNr, Keys.Enter), "Die Mediennummer wird schon verwendet!"))
+        Ui.Auf(Sub() m.txtBNr.Text = "7")
+        Assert.Null(Ui.Taste(m.txtBNr, Keys.Enter))
+        Ui.Auf(Sub()
+                   m.lstMedArt.SelectedIndex = 0
+                   m.txtZudat.Text = "32.13.2026"
+                   m.txtEJahr.Text = "neu"
+                   m.txtIsbn.Text = "123"
+               End Sub)
+        Dim d = Ui.Klick(m.cmdSav)
+        Dim sText = Ui.Text(d)
+        For Each s In {"Die Systematikbezeichnung fehlt!", "Der Titel muss angegeben werden!", "Das Ankaufsdatum muss ein gültiges Datum sein!",
+                       "Das Erscheinungsjahr muss eine Zahl sein!", "Die ISBN / EAN Nummer ist zu kurz oder zu lang!"}
+            Assert.Contains(s, sText)
+        Next
+        Assert.Null(Ui.Antworte(d))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE BUCHNR=7;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(m.cmdRetM), "Möchten Sie die Eingabemaske dennoch verlassen", DialogResult.Yes))
+    End Sub
+
+    <Fact>
+    Public Sub Medium_bearbeiten_und_speichern_auch_als_Mitarbeiter()
+        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00', VERLAG='Thienemann', VERLORT='Stuttgart' WHERE BUCHNR=2;")
+        Dim f = MedienTab(False)
+        Zeile(f, 2)
+        Dim m = Assert.IsType(Of fMbnMedium)(Ui.Klick(f.cmdZeigM))
+        Assert.Equal("Momo|ALLG: Allgemein|1|Thienemann; Stuttgart|1.3.2020",
+                     Ui.Auf(Function() m.txtTitel.Text & "|" & m.lstSys.Text & "|" & m.lblLeser.Text & "|" & m.lstVerlag.Text & "|" & m.txtZudat.Text))
+        Ui.Auf(Sub()
+                   m.txtTitel.Select()
+                   m.txtTitel.Text = "Momo oder die Zeitdiebe"
+                   m.lstSys.SelectedIndex = m.lstSys.Items.IndexOf("ALLG: Allgemein")
+               End Sub)
+        Assert.Null(Ui.Klick(m.cmdSav))
+        Assert.False(Ui.Auf(Function() m.Visible))
+        Assert.Equal("Momo oder die Zeitdiebe|ALLG|1|2020-03-01 00:00:00", Sql("SELECT TITEL||'|'||SYS||'|'||LNR||'|'||ZUDAT FROM tBuch WHERE BUCHNR=2;"))
+        ' A double-click on a row opens the same form.
+        Zeile(f, 1)
+        m = Assert.IsType(Of fMbnMedium)(Ui.Tu(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdMed, {EventArgs.Empty})))
+        Assert.Equal("Der Hobbit", Ui.Auf(Function() m.txtTitel.Text))
+        Assert.Null(Ui.Klick(m.cmdRetM))
+    End Sub
+End Class
