@@ -208,4 +208,153 @@ Public Class MedienTests
         Assert.Equal("Der Hobbit", Ui.Auf(Function() m.txtTitel.Text))
         Assert.Null(Ui.Klick(m.cmdRetM))
     End Sub
+
+    <Fact>
+    Public Sub Ausgewaehltes_Medium_fuer_einen_Leser_reservieren()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab(False)
+        Zeile(f, 2)
+        Dim d = Ui.Klick(f.cmdResM)
+        Assert.Contains("für den Benutzer mit der nachfolgenden Nummer reservieren", Ui.Text(d))
+        Assert.Null(Ui.Antworte(d, DialogResult.OK, "2"))
+        Assert.Equal(1L, Sql("SELECT Count(*) FROM tRes WHERE BUCHNR=2 AND LNR=2;"))
+        Zeile(f, 1)
+        Zeile(f, 2)
+        Assert.Equal("2", Ui.Auf(Function() f.lblResM.Text))
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdResM), "ist bereits für den Leser Nr:Maier Karl [2]  reserviert!"))
+    End Sub
+
+    <Fact>
+    Public Sub Reservierung_wird_geprueft()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab(False)
+        Zeile(f, 1)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdResM), "ist nicht entliehen!"))
+        Zeile(f, 2)
+        Assert.Null(Ui.Meldung(Ui.Antworte(Ui.Klick(f.cmdResM), DialogResult.OK, "abc"), "keine gültige Benutzernummer"))
+        Assert.Null(Ui.Meldung(Ui.Antworte(Ui.Klick(f.cmdResM), DialogResult.OK, "77"), "NICHT Mitglied in dieser Bibliothek"))
+        Assert.Null(Ui.Meldung(Ui.Antworte(Ui.Klick(f.cmdResM), DialogResult.OK, "1"), "hat das Medium zur Zeit selbst entlehnt!"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tRes;"))
+    End Sub
+
+    <Fact>
+    Public Sub Mediennummer_tauschen_auch_in_der_Statistik()
+        NeueUmgebung(Medien & "INSERT INTO tStat (BUCHNR, LNR, SYS) VALUES (1, 2, 'ALLG');")
+        Dim f = MedienTab()
+        Zeile(f, 1)
+        Dim d = Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "Sind Sie sicher, dass Sie die Mediennummer 1 durch eine andere ersetzen wollen?", DialogResult.Yes)
+        Assert.Null(Ui.Antworte(d, DialogResult.OK, "9"))
+        Assert.Equal("Der Hobbit", Sql("SELECT TITEL FROM tBuch WHERE BUCHNR=9;"))
+        Assert.Equal(9L, Sql("SELECT BUCHNR FROM tStat;"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE BUCHNR=1;"))
+        Assert.Equal(4, Ui.Auf(Function() f.grdMed.RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub Mediennummer_tauschen_wird_abgelehnt()
+        NeueUmgebung(Medien & "UPDATE tBuch SET WABU='EB7' WHERE BUCHNR=3; INSERT INTO tRes (BUCHNR, LNR) VALUES (5, 2);" &
+                     "INSERT INTO tBuchWeg (BUCHNR, SYS, TITEL) VALUES (8, 'ALLG', 'Alt'); INSERT INTO tBuchWeg (BUCHNR, SYS, TITEL) VALUES (1, 'ALLG', 'Alt');")
+        Dim f = MedienTab()
+        Zeile(f, 2)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "ist zur Zeit entlehnt!"))
+        Zeile(f, 3)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "gehört einer Ergänzungsbücherei!"))
+        Zeile(f, 5)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "ist reserviert!"))
+        Zeile(f, 1)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "ist ausgelagert!"))
+        Sql("DELETE FROM tBuchWeg WHERE BUCHNR=1;")
+        Dim neu = Function(sNr As String) Ui.Antworte(Ui.Meldung(Ui.Klick(f.cmdMedNrNeuM), "Sind Sie sicher", DialogResult.Yes), DialogResult.OK, sNr)
+        Assert.Null(Ui.Meldung(neu("x"), "Die eingegebene Mediennummer ist keine Zahl!"))
+        Assert.Null(Ui.Meldung(neu("5"), "Das Medium mit der Nummer 5 ist schon vorhanden!"))
+        Assert.Null(Ui.Meldung(neu("8"), "Das Medium mit der Nummer 8 ist ausgelagert!"))
+        Assert.Null(Ui.Antworte(Ui.Klick(f.cmdMedNrNeuM), DialogResult.No))
+        Assert.Equal(1L, Sql("SELECT Count(*) FROM tBuch WHERE BUCHNR=1;"))
+    End Sub
+
+    ''' <summary>Ticks the mark box of a medium in the grid, as a click in the column "M" does.</summary>
+    Private Sub Ankreuzen(f As fMikroBibN, nNr As Integer)
+        Zeile(f, nNr)
+        Ui.Auf(Sub()
+                   f.grdMed.CurrentCell = f.grdMed.CurrentRow.Cells("BM")
+                   For Each s In {"OnKeyDown", "OnKeyUp"}
+                       GetType(DataGridView).GetMethod(s, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdMed, {New KeyEventArgs(Keys.Space)})
+                   Next
+               End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub Markierte_Medien_auslagern_entlehnte_bleiben()
+        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00', BBEM='Rücken geklebt' WHERE BUCHNR=1;")
+        Dim f = MedienTab(False)
+        Ankreuzen(f, 1)
+        Ankreuzen(f, 2)
+        Dim d = Ui.Klick(f.cmdAusM)
+        Assert.Contains("Auslagerungsort:", Ui.Text(d))
+        d = Ui.Meldung(Ui.Antworte(d, DialogResult.OK, "Keller"), "Es werden 2 Medien ausgelagert.")
+        d = Ui.Meldung(d, "Das Medium 2 ist zur Zeit entliehen!")
+        Assert.Null(Ui.Meldung(d, "Es wurden 1 Medien ausgelagert." & vbCrLf & "1 Medien konnten nicht ausgelagert werden."))
+        Assert.Equal("Der Hobbit|Keller|2020-03-01 00:00:00|Rücken geklebt|" & Today.ToString("yyyy-MM-dd") & " 00:00:00",
+                     Sql("SELECT TITEL||'|'||PLATZEXT||'|'||ZUDAT||'|'||BBEM||'|'||AUSDAT FROM tBuchWeg WHERE BUCHNR=1;"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE BUCHNR=1;"))
+        Assert.Equal("3", Anzahl(f))
+    End Sub
+
+    <Fact>
+    Public Sub Auslagern_ohne_Markierung_oder_Ort_bricht_ab()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab(False)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAusM), "Es gibt keine markierten Medien!"))
+        Ankreuzen(f, 1)
+        Assert.Null(Ui.Meldung(Ui.Antworte(Ui.Klick(f.cmdAusM), DialogResult.Cancel), "Es wird nichts ausgelagert."))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuchWeg;"))
+    End Sub
+
+    <Fact>
+    Public Sub Hervorgehobenes_Medium_loeschen_mit_Sperren()
+        NeueUmgebung(Medien & "UPDATE tBuch SET WABU='EB7' WHERE BUCHNR=3; INSERT INTO tRes (BUCHNR, LNR) VALUES (5, 2);")
+        Dim f = MedienTab()
+        Zeile(f, 2)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillM), "ist noch entlehnt"))
+        Zeile(f, 5)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillM), "ist noch reserviert."))
+        Zeile(f, 3)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillM), "Ergänzungsbibliothek mit der Kennung: EB7", DialogResult.No))
+        Assert.Equal(4L, Sql("SELECT Count(*) FROM tBuch;"))
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillM), "Soll es trotzdem gelöscht werden?", DialogResult.Yes))
+        Zeile(f, 1)
+        Assert.Null(Ui.Klick(f.cmdKillM))
+        Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch;"))
+        Assert.Equal("2", Anzahl(f))
+    End Sub
+
+    <Fact>
+    Public Sub Angezeigte_markieren_demarkieren_und_markierte_loeschen()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Assert.Equal("2", Suche(f, f.txtAutorM, "Ende"))
+        Assert.Null(Ui.Klick(f.cmdAlleMarkM))
+        Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BMARK;"))
+        Assert.Null(Ui.Klick(f.cmdDemarkM))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE BMARK;"))
+        Assert.Null(Ui.Klick(f.cmdAlleM))
+        Ankreuzen(f, 1)
+        Ankreuzen(f, 3)
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillListM), "Sollen die 2 markierten", DialogResult.Yes))
+        Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch;"))
+        Assert.Equal("2", Anzahl(f))
+    End Sub
+
+    <Fact>
+    Public Sub Markierte_loeschen_wird_abgebrochen()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillListM), "Es wurden keine Medien markiert"))
+        Ankreuzen(f, 1)
+        Ankreuzen(f, 2)
+        Assert.Null(Ui.Meldung(Ui.Meldung(Ui.Klick(f.cmdKillListM), "Sollen die 2 markierten", DialogResult.Yes), "sind 1 noch entliehen"))
+        Assert.Equal(4L, Sql("SELECT Count(*) FROM tBuch;"))
+        Assert.Equal("1", Suche(f, f.txtLNrM, "1"))
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAlleMarkM), "Sie können die Medien eines Lesers nicht markieren!"))
+    End Sub
 End Class
