@@ -501,9 +501,9 @@ Public Class fMbnExport
             lstExport.Items.Clear()
             For nL = 0 To (nN - 1)
                sb.Remove(0, sb.Length)
-               nI = CInt(vMed(nL).Item("BUCHNR"))
+               nI = CInt(vm(nL).Item("BUCHNR"))
                sb.Append(nI.ToString.PadLeft(8) & ": ")
-               sb.Append(vMed(nL).Item("TITEL"))
+               sb.Append(vm(nL).Item("TITEL"))
                lstExport.Items.Add(sb.ToString)
                sb.Remove(0, sb.Length)
                ' The record already ends with vbCrLf, so WriteLine adds a blank line between

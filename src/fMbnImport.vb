@@ -145,11 +145,11 @@ Public Class fMbnImport
             Try
                 ' cnDB must already be open; this form never opens it.
                 Using myCmd = New OleDb.OleDbCommand(sSQL, cnDB)
-                    nNr = CInt(myCmd.ExecuteScalar) + 1
+                    nNr = CInt(myCmd.ExecuteScalar)
                 End Using
             Catch ex As Exception
-                ' Any failure, including an empty table whose Max is NULL, starts counting from 1.
-                nNr = 1
+                ' Any failure, including an empty table whose Max is NULL, starts counting from 0.
+                nNr = 0
             End Try
         End If
         ' --------------------------------------------------------------------
@@ -192,8 +192,8 @@ Public Class fMbnImport
                         '   Aktuelle Spalte füllen
                         ' -----------
                         Select Case nZelle
-                            ' With "append", nNr already holds the highest number plus 1 and is
-                            ' raised again here: highest 500 gives 502 for the first medium.
+                            ' With "append", nNr holds the highest number and is raised here:
+                            ' highest 500 gives 501 for the first medium.
                             Case 0
                                 If rbtHinten.Checked Then
                                     'Mediennummer einsetzen hinten anfügen

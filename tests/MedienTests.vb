@@ -357,4 +357,143 @@ Public Class MedienTests
         Assert.Equal("1", Suche(f, f.txtLNrM, "1"))
         Assert.Null(Ui.Meldung(Ui.Klick(f.cmdAlleMarkM), "Sie können die Medien eines Lesers nicht markieren!"))
     End Sub
+
+    <Fact>
+    Public Sub Medien_einer_Ergaenzungsbibliothek_entfernen()
+        NeueUmgebung(Medien & "UPDATE tBuch SET WABU='EB1' WHERE BUCHNR IN (1, 2); UPDATE tBuch SET WABU='EB2' WHERE BUCHNR=5;")
+        Dim f = MedienTab()
+        Dim w = Assert.IsType(Of fMbnWabu)(Ui.Klick(f.cmdKillWabuM))
+        Assert.Equal("3|1|2", Ui.Auf(Function() w.lblSum.Text & "|" & w.lblEntl.Text & "|" & w.lblRet.Text))
+        Ui.Auf(Sub() w.lstWabuArt.SelectedIndex = w.lstWabuArt.Items.IndexOf("EB1"))
+        Ui.Auf(Sub() w.rbtEntl.Checked = True)
+        Assert.Equal({"     2: Momo"}, Ui.Auf(Function() w.lstWaBu.Items.Cast(Of String).ToArray()))
+        Ui.Auf(Sub() w.rbtRet.Checked = True)
+        Assert.Equal({"     1: Der Hobbit"}, Ui.Auf(Function() w.lstWaBu.Items.Cast(Of String).ToArray()))
+        Assert.Null(Ui.Klick(w.cmdKill))
+        Assert.Equal("2,3,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch;"))
+        Assert.Null(Ui.Klick(w.cmdRet))
+        Assert.Equal(3, Ui.Auf(Function() f.grdMed.RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub Ohne_Ergaenzungsbibliothek_schliesst_sich_die_Liste()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        ' The list form is shown before its Load reports that there is nothing to list.
+        Dim d = Ui.Klick(f.cmdKillWabuM)
+        If TypeOf d Is fMbnWabu Then d = Ui.Warten()
+        Assert.Null(Ui.Meldung(d, "Es gibt keine Medien die einer"))
+        Assert.False(Ui.Auf(Function() MikroBibN_17.My.MyProject.Forms.fMbnWabu.Visible))
+    End Sub
+
+    ''' <summary>Exports from the open export form in the chosen format; gives the file's lines.</summary>
+    Private Function Exportieren(x As fMbnExport, rbt As RadioButton, sDatei As String) As String()
+        Ui.Auf(Sub() rbt.Checked = True)
+        Assert.Null(Ui.Datei(Ui.Klick(x.cmdExport), sDatei))
+        Return File.ReadAllLines(sDatei)
+    End Function
+
+    <Fact>
+    Public Sub Medien_als_Text_und_MAB2_exportieren()
+        NeueUmgebung(Medien & "UPDATE tBuch SET ISBN='9783522202602', ZUDAT='2020-03-01 00:00:00' WHERE BUCHNR=2;")
+        Dim f = MedienTab()
+        Assert.Equal("2", Suche(f, f.txtAutorM, "Ende"))
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(f.cmdExportM))
+        Dim z = Exportieren(x, x.rbtStrPkt, Path.Combine(sOrdner, "Medien.txt"))
+        Assert.Equal("*** Mit Filter: (AUTOR Like '%Ende%')", z(1))
+        Assert.StartsWith("* Med.Nr.;Syst.;Platz;Autor1;", z(3))
+        Assert.Equal("       2;ALLG;R2;Ende;;;;Momo;;;;;;;;;9783522202602;;;;;;01.03.2020;01.12.2026;?.?.?;0;0;;;;;", z(4))
+        Assert.StartsWith("       5;", z(5))
+        Assert.Equal("2", Ui.Auf(Function() x.lblAnz.Text))
+        Ui.Auf(Sub() x.txtWabu.Text = "EB9")
+        z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "EB9.txt"))
+        Assert.Contains(vbTab & "EB9" & vbTab, z(4))
+        z = Exportieren(x, x.rbtMAB, Path.Combine(sOrdner, "Medien.mab"))
+        Assert.Equal({"### " & "2".PadLeft(8), "  100  Ende", "  331  Momo", "  501a 9783522202602", "", "### " & "5".PadLeft(8)}, z.Skip(3).Take(6).ToArray())
+        Assert.Null(Ui.Klick(x.cmdRet))
+    End Sub
+
+    <Fact>
+    Public Sub MAB2_Export_schreibt_jede_Nummer_zu_ihrem_Medium()
+        ' Medium 4's systematic was deleted: it is not listed, but the export reads tBuch itself.
+        NeueUmgebung(Medien & "INSERT INTO tBuch (BUCHNR, SYS, TITEL) VALUES (4, 'XX', 'Ohne Systematik');")
+        Dim f = MedienTab()
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(f.cmdExportM))
+        Dim z = Exportieren(x, x.rbtMAB, Path.Combine(sOrdner, "Medien.mab"))
+        Dim nummern = z.Where(Function(s) s.StartsWith("### ")).Select(Function(s) s.Substring(4).Trim())
+        Dim titel = z.Where(Function(s) s.StartsWith("  331  ")).Select(Function(s) s.Substring(7))
+        Assert.Equal({"1 Der Hobbit", "2 Momo", "3 Kinderlieder", "4 Ohne Systematik", "5 Die unendliche Geschichte"},
+                     nummern.Zip(titel, Function(n, t) n & " " & t).OrderBy(Function(s) s).ToArray())
+        Assert.Equal("*** Ende ----------------------------------------------", z.Last())
+    End Sub
+
+    <Fact>
+    Public Sub Nur_markierte_Medien_exportieren_wenn_gewuenscht()
+        NeueUmgebung(Medien & "UPDATE tBuch SET BMARK=1 WHERE BUCHNR IN (1, 3);")
+        Dim f = MedienTab()
+        Assert.Null(Ui.Meldung(Ui.Klick(f.cmdExportM), "Es gibt 2 markierte Medien!", DialogResult.No))
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Meldung(Ui.Klick(f.cmdExportM), "Es gibt 2 markierte Medien!", DialogResult.Yes))
+        Dim z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Markiert.txt"))
+        Assert.Equal({"1", "3"}, z.Skip(4).Take(2).Select(Function(s) s.Split(CChar(vbTab))(0).Trim()).ToArray())
+        Assert.Equal("*** Ende ----------------------------------------------", z(6))
+        Assert.Null(Ui.Klick(x.cmdRet))
+        Sql("UPDATE tBuch SET BMARK=1 WHERE BUCHNR=2;")
+        Assert.Null(Ui.Klick(f.cmdAlleM))
+        Assert.Null(Ui.Klick(f.cmdAlleM))
+    End Sub
+
+    ''' <summary>A line of the text export: number, systematic, title and the other fields, each closed by the separator.</summary>
+    Private Function ImportZeile(sNr As String, sSys As String, sTitel As String, Optional sTrenner As String = vbTab) As String
+        Dim felder(31) As String
+        felder(0) = sNr : felder(1) = sSys : felder(2) = "R9" : felder(3) = "Autor " & sNr : felder(7) = sTitel : felder(20) = "1999"
+        Return String.Join(sTrenner, felder.Select(Function(s) If(s, ""))) & sTrenner
+    End Function
+
+    Private Function Importieren(i As fMbnImport, sZeilen As String()) As Form
+        Dim sDatei = Path.Combine(sOrdner, "Import.txt")
+        File.WriteAllLines(sDatei, sZeilen)
+        Return Ui.Datei(Ui.Klick(i.cmdImport), sDatei)
+    End Function
+
+    <Fact>
+    Public Sub Medien_importieren_ueberspringen_versetzen_anhaengen()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Dim i = Assert.IsType(Of fMbnImport)(Ui.Klick(f.cmdImportM))
+        Assert.Null(Importieren(i, {"*** Kopfzeile", ImportZeile("1", "ALLG", "Doppelt"), ImportZeile("20", "KM", "Neu")}))
+        Assert.Equal({"*      1", "     20 Neu"}, Ui.Auf(Function() i.lstImport.Items.Cast(Of String).ToArray()))
+        Assert.Equal("1|1", Ui.Auf(Function() i.lblAnzOk.Text & "|" & i.lblAnzX.Text))
+        Assert.Equal("KM|R9|Autor 20|Neu|1999|" & Today.ToString("yyyy-MM-dd") & " 00:00:00|",
+                     Sql("SELECT SYS||'|'||PLATZ||'|'||AUTOR||'|'||TITEL||'|'||EJAHR||'|'||ZUDAT||'|'||WABU FROM tBuch WHERE BUCHNR=20;"))
+        Ui.Auf(Sub()
+                   i.rbtVersatz.Checked = True
+                   i.txtVersatz.Text = "100"
+                   i.rbtStrPkt.Checked = True
+                   i.txtWabu.Text = "EB3"
+               End Sub)
+        Assert.Null(Importieren(i, {ImportZeile("1", "ALLG", "Versetzt", ";")}))
+        Assert.Equal("Versetzt|EB3", Sql("SELECT TITEL||'|'||WABU FROM tBuch WHERE BUCHNR=101;"))
+        Ui.Auf(Sub()
+                   i.rbtHinten.Checked = True
+                   i.rbtTab.Checked = True
+                   i.txtWabu.Text = ""
+               End Sub)
+        Assert.Null(Importieren(i, {ImportZeile("1", "ALLG", "Hinten")}))
+        Assert.Equal("Hinten", Sql("SELECT TITEL FROM tBuch WHERE BUCHNR=102;"))
+        Assert.Null(Ui.Klick(i.cmdRet))
+        Assert.Equal(7, Ui.Auf(Function() f.grdMed.RowCount))
+    End Sub
+
+    <Fact>
+    Public Sub Import_bricht_ohne_Titel_oder_Systematik_ab()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Dim i = Assert.IsType(Of fMbnImport)(Ui.Klick(f.cmdImportM))
+        Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("30", "ALLG", "Gut"), ImportZeile("31", "ALLG", ""), ImportZeile("32", "ALLG", "Nie")}),
+                               "Der Titel fehlt in der Importdatei!"))
+        Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("33", "", "Ohne")}), "Die Systematik fehlt in der Importdatei!"))
+        Assert.Equal("30", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BUCHNR>=30;"))
+        Dim d = Ui.Meldung(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes)
+        Assert.Null(d)
+    End Sub
 End Class
