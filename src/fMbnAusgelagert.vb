@@ -288,6 +288,8 @@ Public Class fMbnAusgelagert
         ' Export der angezeigten Bücher
         '------------------------------------------------
         fMbnExport.Export("Ausgelagert", vAL, sSrtAL)
+        ' The export refills tAL with the filtered rows only: the list is loaded again in full.
+        DatenAuffrischen()
     End Sub
 
     Private Sub cmdMark_Click(sender As Object, e As EventArgs) Handles cmdMark.Click

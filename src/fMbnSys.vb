@@ -540,7 +540,9 @@ Public Class fMbnSys
 
         Catch
         Finally
-            ' Fill also runs in Finally, so it is attempted even when adding the table threw.
+            ' Fill also runs in Finally, so it is attempted even when adding the table threw; at a
+            ' second opening the table is still there and is emptied first.
+            tSysB.Clear()
             daSysB.Fill(tSysB)
         End Try
 

@@ -493,7 +493,271 @@ Public Class MedienTests
                                "Der Titel fehlt in der Importdatei!"))
         Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("33", "", "Ohne")}), "Die Systematik fehlt in der Importdatei!"))
         Assert.Equal("30", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BUCHNR>=30;"))
-        Dim d = Ui.Meldung(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes)
+        ' Cancel returns at once; the question follows when the dialog has closed.
+        Dim d1 = Ui.Datei(Ui.Klick(i.cmdImport), Nothing)
+        For n = 1 To 100
+            If d1 IsNot Nothing Then Exit For
+            Threading.Thread.Sleep(50)
+            d1 = Ui.Warten()
+        Next
+        Dim d = Ui.Meldung(d1, "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes)
         Assert.Null(d)
+    End Sub
+
+    ''' <summary>Logs in and opens a tab of the main form.</summary>
+    Private Function Tab(iTab As Integer, Optional bLeiter As Boolean = True) As fMikroBibN
+        Dim f = Anmelden(bLeiter)
+        Assert.Null(Ui.Tu(Sub() f.tbMbN.SelectedIndex = iTab))
+        Return f
+    End Function
+
+    ''' <summary>Types a value into a grid cell as a user does, and leaves the cell.</summary>
+    Private Sub Eintippen(g As DataGridView, iZeile As Integer, sSpalte As String, sWert As String)
+        Ui.Auf(Sub()
+                   g.CurrentCell = g.Rows(iZeile).Cells(sSpalte)
+                   g.BeginEdit(True)
+                   g.EditingControl.Text = sWert
+                   g.EndEdit()
+               End Sub)
+    End Sub
+
+    Private Function Spalte(g As DataGridView, sSpalte As String) As String
+        Return Ui.Auf(Function() String.Join(",", g.Rows.Cast(Of DataGridViewRow).Select(Function(r) r.Cells(sSpalte).FormattedValue.ToString())))
+    End Function
+
+    <Fact>
+    Public Sub Systematik_neu_bearbeiten_zuruecknehmen_loeschen_und_angleichen()
+        NeueUmgebung(Medien)
+        Dim f = Tab(4)
+        Dim y = Assert.IsType(Of fMbnSys)(Ui.Klick(f.cmdSysGeb))
+        Assert.Equal("ALLG,KM", Spalte(y.grdSys, "Sys"))
+        Assert.Equal("2", Ui.Auf(Function() y.lblAnz.Text))
+        Ui.Auf(Sub()
+                   y.txtSys.Text = "ROM"
+                   y.txtSysBem.Text = "Romane"
+                   y.lstMedArt.SelectedIndex = y.lstMedArt.Items.IndexOf("Buch")
+                   y.lstOgr.SelectedIndex = 0
+                   y.txtMahn1.Text = "3"
+                   y.txtMahn2.Text = "5"
+                   y.txtB1N.Text = "0,5"
+                   y.txtB2N.Text = "1"
+                   y.txtB1A.Text = "0,2"
+                   y.txtB2A.Text = "0,4"
+               End Sub)
+        Assert.Null(Ui.Klick(y.cmdSav))
+        Assert.Equal("Romane|ALLG|Buch|3|5|0.5|1.0|0.2|0.4", Sql("SELECT SYSBEM||'|'||OGR||'|'||MART||'|'||MAHN1||'|'||MAHN2||'|'||BEZB1N||'|'||BEZB2N||'|'||BEZB1A||'|'||BEZB2A FROM tSys WHERE SYS='ROM';"))
+        Assert.Equal("ALLG,KM,ROM", Spalte(y.grdSys, "Sys"))
+        ' Edit in the grid and save; undo an edit that was not saved.
+        Eintippen(y.grdSys, 2, "SysBem", "Romane, Erzählungen")
+        Assert.Null(Ui.Klick(y.cmdSavTab))
+        Assert.Equal("Romane, Erzählungen", Sql("SELECT SYSBEM FROM tSys WHERE SYS='ROM';"))
+        Eintippen(y.grdSys, 2, "Mahn1", "9")
+        Assert.Null(Ui.Klick(y.cmdResetTab))
+        Assert.Equal("2,2,3", Spalte(y.grdSys, "Mahn1").Replace("4", "2"))
+        ' The highlighted row's periods and fees go to every row.
+        Ui.Auf(Sub() y.grdSys.CurrentCell = y.grdSys.Rows(2).Cells(0))
+        Assert.Null(Ui.Meldung(Ui.Klick(y.cmdAllMahn), "Mahnzeiträume", DialogResult.Yes))
+        Ui.Auf(Sub() y.grdSys.CurrentCell = y.grdSys.Rows(2).Cells(0))
+        Assert.Null(Ui.Meldung(Ui.Klick(y.cmdAllGeb), "Gebühren", DialogResult.Yes))
+        Assert.Equal(3L, Sql("SELECT Count(*) FROM tSys WHERE MAHN1=3 AND MAHN2=5 AND BEZB1N=0.5 AND BEZB2N=1 AND BEZB1A=0.2 AND BEZB2A=0.4;"))
+        Ui.Auf(Sub() y.grdSys.CurrentCell = y.grdSys.Rows(2).Cells(0))
+        Assert.Null(Ui.Klick(y.cmdKill))
+        Assert.Equal("ALLG,KM", Spalte(y.grdSys, "Sys"))
+        Assert.Null(Ui.Klick(y.cmdRet))
+        ' Opened again, every systematic is listed once.
+        y = Assert.IsType(Of fMbnSys)(Ui.Klick(f.cmdSysGeb))
+        Assert.Equal("ALLG,KM", Spalte(y.grdSys, "Sys"))
+        Assert.Equal("2", Ui.Auf(Function() y.lblAnz.Text))
+        Assert.Null(Ui.Klick(y.cmdRet))
+    End Sub
+
+    <Fact>
+    Public Sub Systematik_Eingaben_und_Speicherfehler_werden_gemeldet()
+        NeueUmgebung(Medien)
+        Dim f = Tab(4)
+        Dim y = Assert.IsType(Of fMbnSys)(Ui.Klick(f.cmdSysGeb))
+        Ui.Auf(Sub()
+                   y.txtSys.Text = "VIEL_ZU_LANGE_SYS"
+                   y.txtMahn1.Text = "53"
+                   y.txtMahn2.Text = "x"
+                   y.txtB1N.Text = "11"
+               End Sub)
+        Dim d = Ui.Klick(y.cmdSav)
+        Dim sText = Ui.Text(d)
+        For Each s In {"Die Systematik darf nur 12 Zeichen haben!", "Es ist keine Beschreibung definiert!", "Es ist keine Medienart definiert!",
+                       "Der Mahnzeitraum 1 ist länger als 1 Jahr!", "Der Mahnzeitraum 2 ist ungültig!", "Die Gebühr 1N ist > 10 €!"}
+            Assert.Contains(s, sText)
+        Next
+        Assert.Null(Ui.Antworte(d))
+        NeueUmgebung(Medien)
+        f = Tab(4)
+        y = Assert.IsType(Of fMbnSys)(Ui.Klick(f.cmdSysGeb))
+        ' A row changed by someone else meanwhile is not overwritten: the save counts it as failed.
+        Eintippen(y.grdSys, 1, "SysBem", "Musik für Kinder")
+        Eintippen(y.grdSys, 0, "SysBem", "Alles")
+        Sql("UPDATE tSys SET SYSBEM='Anders' WHERE SYS='KM';")
+        Assert.Null(Ui.Meldung(Ui.Klick(y.cmdSavTab), "Beim Speichern ist 1 Fehler aufgetreten!"))
+        Assert.Equal("Alles|Anders", Sql("SELECT group_concat(SYSBEM, '|') FROM tSys;"))
+    End Sub
+
+    <Fact>
+    Public Sub Systematik_ist_fuer_Mitarbeiter_nur_zu_sehen()
+        NeueUmgebung(Medien)
+        Dim f = Tab(4, False)
+        Dim y = Assert.IsType(Of fMbnSys)(Ui.Klick(f.cmdSysGeb))
+        Assert.False(Ui.Auf(Function() y.cmdSav.Enabled Or y.cmdSavTab.Enabled Or y.cmdKill.Enabled Or y.cmdAllGeb.Enabled Or y.cmdAllMahn.Enabled))
+        Assert.Null(Ui.Klick(y.cmdRet))
+    End Sub
+
+    <Fact>
+    Public Sub Obergruppen_und_Medienarten_pflegen()
+        NeueUmgebung(Medien)
+        Dim f = Tab(4)
+        Dim o = Assert.IsType(Of fMbnOgrMa)(Ui.Klick(f.cmdOgrMa))
+        Assert.Equal("ALLG,KJ", Spalte(o.grdOgr, "Ogr"))
+        Ui.Auf(Sub()
+                   o.txtOgr.Text = "SACH"
+                   o.txtOgrBem.Text = "Sachbuch"
+                   o.txtResD.Text = "4"
+               End Sub)
+        Assert.Null(Ui.Klick(o.cmdOgrNeu))
+        Assert.Equal("Sachbuch|4", Sql("SELECT OGRBEM||'|'||RESD FROM tOgr WHERE OGR='SACH';"))
+        Eintippen(o.grdOgr, 2, "OgrBem", "Sachbücher")
+        Assert.Null(Ui.Klick(o.cmdOgrSav))
+        Assert.Equal("Sachbücher", Sql("SELECT OGRBEM FROM tOgr WHERE OGR='SACH';"))
+        Eintippen(o.grdOgr, 2, "ResD", "9")
+        Assert.Null(Ui.Klick(o.cmdResetOgr))
+        Assert.Equal("3,2,4", Spalte(o.grdOgr, "ResD"))
+        Ui.Auf(Sub() o.grdOgr.CurrentCell = o.grdOgr.Rows(2).Cells(0))
+        Assert.Null(Ui.Klick(o.cmdOgrKill))
+        Assert.Equal("ALLG,KJ", Spalte(o.grdOgr, "Ogr"))
+        Assert.Null(Ui.Meldung(Ui.Klick(o.cmdOgrNeu), "Es ist keine Obergruppe definiert!"))
+        ' Media types: new, an empty one is refused, delete; the last of each cannot be deleted.
+        Ui.Auf(Sub() o.txtMArt.Text = "DVD")
+        Assert.Null(Ui.Klick(o.cmdMaNeu))
+        Assert.Equal("Buch,CD,DVD", Spalte(o.grdMArt, "MedArt"))
+        Assert.Null(Ui.Meldung(Ui.Klick(o.cmdMaNeu), "Das Feld Medieart darf nicht leer sein!"))
+        Ui.Auf(Sub() o.grdMArt.CurrentCell = o.grdMArt.Rows(2).Cells(0))
+        Assert.Null(Ui.Klick(o.cmdMaKill))
+        Assert.Equal("Buch,CD", Spalte(o.grdMArt, "MedArt"))
+        Sql("DELETE FROM tMedArt WHERE MART='CD'; DELETE FROM tOgr WHERE OGR='KJ';")
+        Assert.Null(Ui.Klick(o.cmdRet))
+        o = Assert.IsType(Of fMbnOgrMa)(Ui.Klick(f.cmdOgrMa))
+        Assert.Null(Ui.Meldung(Ui.Klick(o.cmdOgrKill), "Die letzte Obergruppe kann nicht gelöscht werden!"))
+        Assert.Null(Ui.Meldung(Ui.Klick(o.cmdMaKill), "Die letzte Medienart kann nicht gelöscht werden!"))
+        Assert.Null(Ui.Klick(o.cmdRet))
+    End Sub
+
+    ''' <summary>Scans a number in the inventory; gives the warning shown, or Nothing.</summary>
+    Private Function Scannen(v As fMbnInventur, sNr As String) As String
+        Ui.Auf(Sub() v.txtMedium.Text = sNr)
+        Dim d = Ui.Taste(v.txtMedium, Keys.Return)
+        If d Is Nothing Then Return Nothing
+        Dim s = Ui.Text(d)
+        Assert.Null(Ui.Klick(CType(d, fMbnWarnung).cmdEnd))
+        Return s
+    End Function
+
+    <Fact>
+    Public Sub Inventur_beginnen_scannen_und_suchen()
+        NeueUmgebung(Medien & "UPDATE tBuch SET INVENT=1 WHERE BUCHNR=3;")
+        Dim f = Tab(5, False)
+        Dim v = Assert.IsType(Of fMbnInventur)(Ui.Klick(f.cmdInventur))
+        Dim d = Ui.Meldung(Ui.Klick(v.cmdInvNeu), "Sind Sie sicher, dass Sie eine Inventur NEU beginnen wollen?", DialogResult.Yes)
+        Assert.Null(Ui.Meldung(d, "Die Inventur kann jetzt gestartet werden."))
+        Assert.Equal("2", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE INVENT;"))
+        Assert.Null(Scannen(v, "5"))
+        Assert.Equal("Die unendliche Geschichte|2", Ui.Auf(Function() v.lblTitel.Text & "|" & v.lblAnzIV.Text))
+        Assert.Contains("ist bereits inventarisiert!", Scannen(v, "5"))
+        Assert.Contains("ist nicht im Bestand der Bibliothek!", Scannen(v, "77"))
+        Assert.Contains("Der Mediencode wurde nicht angenommen!", Scannen(v, "x"))
+        Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE INVENT;"))
+        ' The missing ones, then a search among them.
+        Ui.Auf(Sub() v.rbtNI.Checked = True)
+        Assert.Equal("1,3", Spalte(v.grdInv, "BNr"))
+        Ui.Auf(Sub() v.txtTitel.Text = "hobbit")
+        Assert.Null(Ui.Klick(v.cmdSuch))
+        Assert.Equal("1", Spalte(v.grdInv, "BNr"))
+        Assert.Null(Ui.Klick(v.cmdAlle))
+        Assert.Equal("2", Ui.Auf(Function() v.lblAnz.Text))
+        Assert.Null(Ui.Klick(v.cmdRet))
+    End Sub
+
+    <Fact>
+    Public Sub Ausgelagerte_Medien_auslagern_zurueckholen_suchen_loeschen_exportieren()
+        NeueUmgebung(Medien & "INSERT INTO tRes (BUCHNR, LNR) VALUES (5, 2);")
+        Dim f = Tab(5, False)
+        Dim a = Assert.IsType(Of fMbnAusgelagert)(Ui.Klick(f.cmdAuslagern))
+        Ui.Auf(Sub()
+                   a.rbtAus.Checked = True
+                   a.txtAPlatz.Text = "Dachboden"
+                   a.txtMedium.Text = "1"
+               End Sub)
+        Assert.Null(Ui.Taste(a.txtMedium, Keys.Return))
+        Ui.Auf(Sub() a.txtMedium.Text = "3")
+        Assert.Null(Ui.Klick(a.cmdAuslagerung))
+        Assert.Equal("1,3", Sql("SELECT group_concat(BUCHNR) FROM tBuchWeg WHERE PLATZEXT='Dachboden';"))
+        Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch;"))
+        Assert.Equal("1,3", Spalte(a.grdMed, "BNr"))
+        ' On loan, reserved or already out: refused.
+        For Each s In {"2", "5", "1"}
+            Ui.Auf(Sub() a.txtMedium.Text = s)
+            Dim d = Ui.Taste(a.txtMedium, Keys.Return)
+            Assert.NotNull(d)
+            Assert.Null(Ui.Antworte(d))
+        Next
+        ' Bring one back (a second time is refused), search, export, delete one and the marked ones.
+        Ui.Auf(Sub()
+                   a.rbtEin.Checked = True
+                   a.txtMedium.Text = "3"
+               End Sub)
+        Assert.Null(Ui.Taste(a.txtMedium, Keys.Return))
+        Assert.Equal("Kinderlieder|KM", Sql("SELECT TITEL||'|'||SYS FROM tBuch WHERE BUCHNR=3;"))
+        Ui.Auf(Sub() a.txtMedium.Text = "3")
+        Assert.Null(Ui.Antworte(Ui.Taste(a.txtMedium, Keys.Return)))
+        Ui.Auf(Sub()
+                   a.rbtAus.Checked = True
+                   a.txtMedium.Text = "3"
+               End Sub)
+        Assert.Null(Ui.Taste(a.txtMedium, Keys.Return))
+        Ui.Auf(Sub() a.txtTitel.Text = "hobbit")
+        Assert.Null(Ui.Klick(a.cmdSuch))
+        Assert.Equal("1", Spalte(a.grdMed, "BNr"))
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(a.cmdExport))
+        Assert.StartsWith("       1" & vbTab & "ALLG" & vbTab & "R1", Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Lager.txt"))(4))
+        Assert.Null(Ui.Klick(x.cmdRet))
+        Assert.Null(Ui.Klick(a.cmdAlle))
+        Assert.Equal("1,3", Spalte(a.grdMed, "BNr"))
+        Ui.Auf(Sub() a.grdMed.CurrentCell = a.grdMed.Rows(0).Cells(0))
+        Assert.Null(Ui.Klick(a.cmdKill))
+        Assert.Equal("3", Spalte(a.grdMed, "BNr"))
+        Assert.Null(Ui.Klick(a.cmdAlleMark))
+        Assert.Null(Ui.Meldung(Ui.Klick(a.cmdKillM), "Sollen die 1 markierten", DialogResult.Yes))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuchWeg;"))
+        Assert.Null(Ui.Klick(a.cmdRet))
+    End Sub
+
+    <Fact>
+    Public Sub Autorenliste_suchen_ergaenzen_und_loeschen()
+        NeueUmgebung(Medien & "UPDATE tBuch SET AUTOR2='Tolkien, Christopher' WHERE BUCHNR=1; INSERT INTO tAutor VALUES ('Ende');")
+        Dim f = Tab(5)
+        Dim a = Assert.IsType(Of fMbnAutor)(Ui.Klick(f.cmdAutorenListe))
+        Assert.Null(Ui.Antworte(Ui.Klick(a.cmdAutor), DialogResult.OK, "Lindgren, Astrid"))
+        Assert.Null(Ui.Klick(a.cmdAutorAlle))
+        Assert.Equal("Ende,Lindgren, Astrid,Tolkien,Tolkien, Christopher,Zuckowski", Sql("SELECT group_concat(AUTOR) FROM (SELECT AUTOR FROM tAutor ORDER BY AUTOR);"))
+        Ui.Auf(Sub() a.txtSuch.Text = "tolk")
+        Assert.Null(Ui.Klick(a.cmdSuch))
+        Assert.Equal("Tolkien,Tolkien, Christopher", Spalte(a.grdAutor, "Autor"))
+        Ui.Auf(Sub() a.grdAutor.CurrentCell = a.grdAutor.Rows(1).Cells(0))
+        Assert.Null(Ui.Klick(a.cmdAutorKill))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tAutor WHERE AUTOR='Tolkien, Christopher';"))
+        Assert.Null(Ui.Klick(a.cmdSuchAlle))
+        Assert.Equal("4", Ui.Auf(Function() a.lblAnz.Text))
+        Assert.Null(Ui.Meldung(Ui.Klick(a.cmdAotorKillAll), "vollständig löschen", DialogResult.Yes))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tAutor;"))
+        Assert.Null(Ui.Klick(a.cmdRet))
+        ' Opened again the list is loaded anew.
+        a = Assert.IsType(Of fMbnAutor)(Ui.Klick(f.cmdAutorenListe))
+        Assert.Null(Ui.Klick(a.cmdRet))
     End Sub
 End Class
