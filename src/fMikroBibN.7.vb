@@ -353,6 +353,8 @@ Partial Public Class fMikroBibN
         ' This holds the data column of the last clicked header and is passed to the export as its
         ' sort.
         sSrtMed = grdMed.Columns(e.ColumnIndex).DataPropertyName
+        ' The title column shows the computed TitRe; tBuch itself is sorted by TITEL.
+        If sSrtMed = "TitRe" Then sSrtMed = "TITEL"
     End Sub
 
     Private Sub grdMed_DoubleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles grdMed.DoubleClick
@@ -496,7 +498,12 @@ Partial Public Class fMikroBibN
         sWrodt = Trim(txtArt.Text)
         If sWrodt <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(MART Like '%" + FilterWert(sWrodt) + "%')")
+            ' tBuch has no MART: the type's systematics are listed instead, valid in the view and in SQL.
+            Dim sSysArt As String = "''"
+            For Each r As DataRow In dsDB.Tables("tSys").Select("MART Like '%" + FilterWert(sWrodt) + "%'")
+                sSysArt &= ",'" & FilterWert(r("SYS").ToString) & "'"
+            Next
+            sbF.Append("(SYS IN (" & sSysArt & "))")
             bHatF = True
         End If
         ' With no criteria the result is "", which shows all titles.

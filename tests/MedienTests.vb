@@ -760,4 +760,22 @@ Public Class MedienTests
         a = Assert.IsType(Of fMbnAutor)(Ui.Klick(f.cmdAutorenListe))
         Assert.Null(Ui.Klick(a.cmdRet))
     End Sub
+
+    <Fact>
+    Public Sub Nach_Medienart_gesucht_markieren_und_nach_Titel_sortiert_exportieren()
+        NeueUmgebung(Medien)
+        Dim f = MedienTab()
+        Assert.Equal("1", Suche(f, f.txtArt, "cd"))
+        Assert.Null(Ui.Klick(f.cmdAlleMarkM))
+        Assert.Equal("3", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BMARK;"))
+        Assert.Null(Ui.Klick(f.cmdDemarkM))
+        Assert.Equal("3", Suche(f, f.txtArt, "buch"))
+        ' A click on the title header sorts the list; the export follows that order.
+        Ui.Auf(Sub() GetType(DataGridView).GetMethod("OnColumnHeaderMouseClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).
+                   Invoke(f.grdMed, {New DataGridViewCellMouseEventArgs(f.grdMed.Columns("BTitel").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))}))
+        Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(f.cmdExportM))
+        Dim z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Buecher.txt"))
+        Assert.Equal({"1", "5", "2"}, z.Skip(4).Take(3).Select(Function(s) s.Split(CChar(vbTab))(0).Trim()).ToArray())
+        Assert.Null(Ui.Klick(x.cmdRet))
+    End Sub
 End Class
