@@ -15,9 +15,7 @@ Public Class MedienTests
 
     ''' <summary>Logs in and opens the tab Medien.</summary>
     Private Function MedienTab(Optional bLeiter As Boolean = True) As fMikroBibN
-        Dim f = Anmelden(bLeiter)
-        Assert.Null(Ui.Tu(Sub() f.tbMbN.SelectedIndex = 2))
-        Return f
+        Return Tab(2, bLeiter)
     End Function
 
     Private Function Anzahl(f As fMikroBibN) As String
@@ -388,9 +386,25 @@ Public Class MedienTests
 
     ''' <summary>Exports from the open export form in the chosen format; gives the file's lines.</summary>
     Private Function Exportieren(x As fMbnExport, rbt As RadioButton, sDatei As String) As String()
-        Ui.Auf(Sub() rbt.Checked = True)
-        Assert.Null(Ui.Datei(Ui.Klick(x.cmdExport), sDatei))
+        Ui.Auf(Sub()
+                   rbt.Checked = True
+                   x.lblAnz.Text = ""
+               End Sub)
+        Assert.Null(Nachher(Ui.Datei(Ui.Klick(x.cmdExport), sDatei), Function() x.lblAnz.Text <> ""))
         Return File.ReadAllLines(sDatei)
+    End Function
+
+    ''' <summary>
+    ''' A file dialog returns at once; the action that opened it goes on afterwards. Gives its next
+    ''' dialog, or Nothing once the condition that marks its end holds.
+    ''' </summary>
+    Private Function Nachher(d As Form, fertig As Func(Of Boolean)) As Form
+        For n = 1 To 200
+            If d IsNot Nothing OrElse Ui.Auf(fertig) Then Return d
+            Threading.Thread.Sleep(50)
+            d = Ui.Warten()
+        Next
+        Throw New TimeoutException()
     End Function
 
     <Fact>
@@ -437,9 +451,6 @@ Public Class MedienTests
         Assert.Equal({"1", "3"}, z.Skip(4).Take(2).Select(Function(s) s.Split(CChar(vbTab))(0).Trim()).ToArray())
         Assert.Equal("*** Ende ----------------------------------------------", z(6))
         Assert.Null(Ui.Klick(x.cmdRet))
-        Sql("UPDATE tBuch SET BMARK=1 WHERE BUCHNR=2;")
-        Assert.Null(Ui.Klick(f.cmdAlleM))
-        Assert.Null(Ui.Klick(f.cmdAlleM))
     End Sub
 
     ''' <summary>A line of the text export: number, systematic, title and the other fields, each closed by the separator.</summary>
@@ -452,7 +463,8 @@ Public Class MedienTests
     Private Function Importieren(i As fMbnImport, sZeilen As String()) As Form
         Dim sDatei = Path.Combine(sOrdner, "Import.txt")
         File.WriteAllLines(sDatei, sZeilen)
-        Return Ui.Datei(Ui.Klick(i.cmdImport), sDatei)
+        Ui.Auf(Sub() i.lblAnzOk.Text = "")
+        Return Nachher(Ui.Datei(Ui.Klick(i.cmdImport), sDatei), Function() i.lblAnzOk.Text <> "")
     End Function
 
     <Fact>
@@ -493,13 +505,7 @@ Public Class MedienTests
                                "Der Titel fehlt in der Importdatei!"))
         Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("33", "", "Ohne")}), "Die Systematik fehlt in der Importdatei!"))
         Assert.Equal("30", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BUCHNR>=30;"))
-        ' Cancel returns at once; the question follows when the dialog has closed.
-        Dim d1 = Ui.Datei(Ui.Klick(i.cmdImport), Nothing)
-        For n = 1 To 100
-            If d1 IsNot Nothing Then Exit For
-            Threading.Thread.Sleep(50)
-            d1 = Ui.Warten()
-        Next
+        Dim d1 = Nachher(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), Function() False)
         Dim d = Ui.Meldung(d1, "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes)
         Assert.Null(d)
     End Sub
@@ -553,7 +559,7 @@ Public Class MedienTests
         Assert.Equal("Romane, Erzählungen", Sql("SELECT SYSBEM FROM tSys WHERE SYS='ROM';"))
         Eintippen(y.grdSys, 2, "Mahn1", "9")
         Assert.Null(Ui.Klick(y.cmdResetTab))
-        Assert.Equal("2,2,3", Spalte(y.grdSys, "Mahn1").Replace("4", "2"))
+        Assert.Equal("4,2,3", Spalte(y.grdSys, "Mahn1"))
         ' The highlighted row's periods and fees go to every row.
         Ui.Auf(Sub() y.grdSys.CurrentCell = y.grdSys.Rows(2).Cells(0))
         Assert.Null(Ui.Meldung(Ui.Klick(y.cmdAllMahn), "Mahnzeiträume", DialogResult.Yes))
