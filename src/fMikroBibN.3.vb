@@ -118,11 +118,7 @@ Partial Public Class fMikroBibN
 
             Case = 2
                 Text = " MikroBibN - Medien"
-                ' Bound again after the load: Mono's grid maps its columns only when bound, and
-                ' tMed has no columns before its first load.
-                grdMed.DataSource = Nothing
                 Call LadeBuchDaten()
-                grdMed.DataSource = vMed
                 lblAnzM.Text = vMed.Count.ToString
                 txtVonNrM.Select()
 
