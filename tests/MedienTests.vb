@@ -394,17 +394,11 @@ Public Class MedienTests
         Return File.ReadAllLines(sDatei)
     End Function
 
-    ''' <summary>
-    ''' A file dialog returns at once; the action that opened it goes on afterwards. Gives its next
-    ''' dialog, or Nothing once the condition that marks its end holds.
-    ''' </summary>
+    ''' <summary>The next dialog after a file dialog, or Nothing once the action that opened it ended as
+    ''' the condition says.</summary>
     Private Function Nachher(d As Form, fertig As Func(Of Boolean)) As Form
-        For n = 1 To 200
-            If d IsNot Nothing OrElse Ui.Auf(fertig) Then Return d
-            Threading.Thread.Sleep(50)
-            d = Ui.Warten()
-        Next
-        Throw New TimeoutException()
+        If d Is Nothing Then Assert.True(Ui.Auf(fertig))
+        Return d
     End Function
 
     <Fact>

@@ -11,6 +11,9 @@ Partial Friend NotInheritable Class Ui
     Private Shared nLaeuft As Integer
     ' The last started action: Warten waits for it, not for older ones still in a modal loop.
     Private Shared aktuell As New Threading.ManualResetEvent(True)
+    ' Each dialog found, with the action that opened it: once the dialog is closed, that action
+    ' goes on, and Warten waits for it in turn.
+    Private Shared ReadOnly oeffner As New List(Of KeyValuePair(Of Form, ManualResetEvent))
     Private Shared fehler As Exception
     Private Shared ReadOnly gesehen As New HashSet(Of Form)
 
@@ -70,14 +73,27 @@ Partial Friend NotInheritable Class Ui
         Return Tu(Sub() b.PerformClick())
     End Function
 
-    ''' <summary>Waits for the next dialog, or for the last started action to finish (Nothing).</summary>
+    ''' <summary>Waits for the next dialog, or for the last started action to finish (Nothing),
+    ''' and then for the actions whose dialogs it closed.</summary>
     Public Shared Function Warten() As Form
         Dim ende = Date.Now.AddSeconds(60)
         Do
             Thread.Sleep(20)
             Dim d = Auf(Function() NeuerDialog())
-            If d IsNot Nothing Then Return d
+            If d IsNot Nothing Then
+                ' Dialogs closed before this one was opened need no more waiting.
+                Auf(Sub() oeffner.RemoveAll(Function(p) p.Key Is d OrElse p.Key.IsDisposed OrElse Not p.Key.Visible))
+                oeffner.Add(New KeyValuePair(Of Form, ManualResetEvent)(d, aktuell))
+                Return d
+            End If
             If aktuell.WaitOne(0) Then
+                Dim weiter = Auf(Function() oeffner.Where(Function(p) p.Key.IsDisposed OrElse Not p.Key.Visible).ToList())
+                oeffner.RemoveAll(Function(p) weiter.Contains(p))
+                Dim offen = weiter.LastOrDefault(Function(p) Not p.Value.WaitOne(0))
+                If offen.Value IsNot Nothing Then
+                    aktuell = offen.Value
+                    Continue Do
+                End If
                 Dim ex = Interlocked.Exchange(fehler, Nothing)
                 If ex IsNot Nothing Then Throw New Exception("Fehler in der Oberfläche: " & ex.Message, ex)
                 Return Nothing
@@ -165,6 +181,7 @@ Partial Friend NotInheritable Class Ui
         Auf(Sub()
                 If Application.OpenForms.Count > 0 Then Throw New InvalidOperationException("Noch offen: " & Application.OpenForms(0).Text)
                 gesehen.Clear()
+                oeffner.Clear()
             End Sub)
         fehler = Nothing
     End Sub

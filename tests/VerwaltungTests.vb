@@ -23,19 +23,6 @@ Public Class VerwaltungTests
         Return Ui.Auf(Function() l.Items.Cast(Of Object).Select(Function(o) String.Join(" ", o.ToString.Split({" "c}, StringSplitOptions.RemoveEmptyEntries))).ToList())
     End Function
 
-    ''' <summary>Waits until the dialog's modal loop has ended: what opened it may go on after it closes.</summary>
-    Private Shared Sub Zu(d As Form)
-        Do While Ui.Auf(Function() d.Modal)
-            Threading.Thread.Sleep(20)
-        Loop
-    End Sub
-
-    Private Shared Sub Schliessen(b As Button)
-        Dim d = Ui.Auf(Function() b.FindForm())
-        Assert.Null(Ui.Klick(b))
-        Zu(d)
-    End Sub
-
     Private Shared Function Reiter(f As fMikroBibN, n As Integer) As fMikroBibN
         Ui.Auf(Sub() f.tbMbN.SelectedIndex = n)
         Return f
@@ -57,8 +44,7 @@ Public Class VerwaltungTests
         Assert.False(Ui.Auf(Function() m.cmdMZplus.Enabled))
         Dim sDatei = Path.Combine(sOrdner, "Mahnungen.txt")
         Assert.Null(Ui.Datei(Ui.Klick(m.cmdDateiExport), sDatei))
-        ' Read on the UI thread: the export goes on there after the file dialog closes.
-        Dim sInhalt = Ui.Auf(Function() File.ReadAllLines(sDatei))
+        Dim sInhalt = File.ReadAllLines(sDatei)
         Assert.Equal("Mahnliste für alle Entlehnungen vor der Mahnfrist 1 (alle Medien)", sInhalt(0))
         Assert.Equal("Erstellt am " & Today.ToString("dd.MM.yyyy"), sInhalt(1))
         Assert.Equal("   1 Huber Eva, Gasse 1, Musterort", sInhalt(3))
@@ -77,7 +63,7 @@ Public Class VerwaltungTests
         Dim Liste = Function() As String
                         Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(f.cmdMahnS))
                         Dim s = String.Join("|", Zeilen(m.lstMahn).Where(Function(z) z <> "" AndAlso Char.IsDigit(z(0))).Select(Function(z) z.Split(" "c)(1)))
-                        Schliessen(m.cmdRet)
+                        Assert.Null(Ui.Klick(m.cmdRet))
                         Return s
                     End Function
         Assert.Equal("Huber|Maier", Liste())
@@ -137,7 +123,7 @@ Public Class VerwaltungTests
         Dim s = Assert.IsType(Of fMbnStatistik)(Ui.Klick(b))
         Dim z = Zeilen(s.lstStat)
         z.Insert(0, Ui.Auf(Function() s.lblStat.Text & " / " & s.lblDat.Text))
-        Schliessen(s.cmdRet)
+        Assert.Null(Ui.Klick(s.cmdRet))
         Return z
     End Function
 
@@ -354,14 +340,13 @@ Public Class VerwaltungTests
         Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "mehr als drei und ohne Sonderzeichen"))
         Ui.Auf(Sub() g.txtDateiName.Text = sName)
         Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "Die Aktionsgebühren wurden gespeichert!"))
-        Zu(g)
         Try
             Assert.Equal({"*** Aktionsgebühren Export (<keine Aktion>) vom " & Today.ToShortDateString & " ***", "ALLG" & vbTab & "0,5" & vbTab & "1,25",
                           "*** Ende der Systematiktabelle ******"}, File.ReadAllLines(sDatei))
             g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebExp))
             Ui.Auf(Sub() g.txtDateiName.Text = sName)
             Assert.Null(Ui.Meldung(Ui.Klick(g.cmdExImp), "Die gewünschte Exportdatei existiert bereits!", DialogResult.No))
-            Schliessen(g.cmdRet)
+            Assert.Null(Ui.Klick(g.cmdRet))
             Sql("UPDATE tSys SET BEZB1A=0, BEZB2A=0;")
             g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebImp))
             Assert.True(Ui.Auf(Function() g.txtDateiName.ReadOnly))
@@ -395,7 +380,7 @@ Public Class VerwaltungTests
         Dim r = Reservierungen(f, f.rbtRes)
         Assert.Equal(" Reservierte Medien die zur Ausgabe bereit liegen", Ui.Auf(Function() r.Text))
         Assert.Equal("1-5", Zeilen(r.grdRes))
-        Schliessen(r.cmdResRet)
+        Assert.Null(Ui.Klick(r.cmdResRet))
         r = Reservierungen(f, f.rbtResAlle)
         Assert.Equal("1-5|2-6|3-6", Zeilen(r.grdRes))
         ' The last row goes, and with it every reservation of its medium.
@@ -407,7 +392,7 @@ Public Class VerwaltungTests
         Assert.Equal(1L, Sql("SELECT Count(*) FROM tRes;"))
         Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
         Assert.Equal("", Zeilen(r.grdRes))
-        Schliessen(r.cmdResRet)
+        Assert.Null(Ui.Klick(r.cmdResRet))
         Ui.Auf(Sub() f.rbtRes.Checked = True)
         ' The message comes from the form's Load: the form may be seen first.
         Dim d = Ui.Klick(f.cmdRes)
@@ -427,7 +412,7 @@ Public Class VerwaltungTests
                               End Sub)
                        Dim n = Assert.IsType(Of fMbnFreiNum)(Ui.Klick(f.cmdFreieNummern))
                        Dim s = Ui.Auf(Function() n.Text & ": " & String.Join("|", Zeilen(n.lstNr)) & " (" & n.lblAnz.Text & ")")
-                       Schliessen(n.cmdRet)
+                       Assert.Null(Ui.Klick(n.cmdRet))
                        Return s
                    End Function
         Assert.Equal("Nicht belegte Mediennummern von 1 bis 12: 1 3 4 6 7 8 9 10 11 12 (10)", Frei(f.rbtFreieMedien, "1", "12"))
@@ -451,12 +436,12 @@ Public Class VerwaltungTests
         Dim w = Passwort(f.cmdPwU, "geheim", "Geheim")
         Assert.Equal("Neues Passwort für Bibliotheksmitarbeiter", Ui.Auf(Function() w.Text))
         Assert.Null(Ui.Meldung(Ui.Klick(w.cmdOK), "Die Eingaben in den beiden Passwortfeldern stimmen nicht überein!"))
-        Schliessen(w.cmdEnd)
+        Assert.Null(Ui.Klick(w.cmdEnd))
         Assert.Equal(DBNull.Value, Sql("SELECT PWBETR FROM tCfg WHERE CFGIX=1;"))
-        Schliessen(Passwort(f.cmdPwU, "geheim", "geheim").cmdOK)
+        Assert.Null(Ui.Klick(Passwort(f.cmdPwU, "geheim", "geheim").cmdOK))
         w = Passwort(f.cmdPwA, "chef", "chef")
         Assert.Equal("Neues Passwort für Bibliotheksleiter", Ui.Auf(Function() w.Text))
-        Schliessen(w.cmdOK)
+        Assert.Null(Ui.Klick(w.cmdOK))
         Assert.Equal("geheim|chef", Sql("SELECT PWBETR || '|' || PWADMIN FROM tCfg WHERE CFGIX=1;"))
         Dim start As fMbnStart = Nothing
         Assert.Null(Neustart(f, start))
@@ -494,8 +479,8 @@ Public Class VerwaltungTests
         Assert.Equal({"2 Maier Eva, Gasse 2: Musterort (seit: 01.06." & (nJahr - 2) & ")"}, Zeilen(m.lstMahn))
         Assert.Null(Ui.Klick(m.cmdMZplus))
         Assert.Equal(1L, Sql("SELECT Count(*) FROM tLeser WHERE LNR>0;"))
-        Schliessen(m.cmdRet)
-        Schliessen(j.cmdRet)
+        Assert.Null(Ui.Klick(m.cmdRet))
+        Assert.Null(Ui.Klick(j.cmdRet))
     End Sub
 
     <Fact>
