@@ -221,9 +221,11 @@ Friend Class fMbnLeser
         txtStrasse.Text = ""                    'txt-Feld für Straße löschen
         txtStrasse.BackColor = cGRAU
         txtStrasse.Enabled = False
+        lstOrt.SelectedIndex = -1
         lstOrt.Text = ""                        'lst-Feld für Ort leeren
         lstOrt.BackColor = cGRAU
         lstOrt.Enabled = False
+        lstLgr.SelectedIndex = -1
         lstLgr.Text = ""                        'lst-Feldlst für Lesergruppe leeren
         lstLgr.BackColor = cGRAU
         lstLgr.Enabled = False

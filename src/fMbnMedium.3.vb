@@ -448,10 +448,10 @@ Partial Friend Class fMbnMedium
 		rV.sVL = ""
 		rV.sVO = ""
 		iP = InStr(1, sVrlOrt, ";", CompareMethod.Text)
-		' iP is 1-based. iP = 1 means the text starts with the semicolon, and then the whole text
-		' becomes the publisher. Example: "Abc; Ort" gives sVL "Abc" and sVO "Ort". Mid limits the
+		' iP is 1-based. iP = 1 means the text starts with the semicolon: no publisher, only the
+		' place after it. Example: "Abc; Ort" gives sVL "Abc" and sVO "Ort". Mid limits the
 		' place to 255 characters.
-		If iP > 1 Then
+		If iP > 0 Then
 			rV.sVL = Trim(sVrlOrt.Substring(0, iP - 1))
 			rV.sVO = Trim(Mid(sVrlOrt, iP + 1, 255))
 		Else

@@ -107,13 +107,22 @@ Public Class LeserTests
         Assert.Equal("", Text(l.txtLNr))
         Assert.Null(Ui.Klick(l.cmdLast))
         Assert.Equal("5", Text(l.txtLNr))
+        ' The next reader takes the same place and group from the lists.
+        Assert.Null(Ui.Tu(Sub()
+                              l.txtFName.Text = "Moser"
+                              l.lstOrt.SelectedIndex = 0
+                              l.lstLgr.SelectedIndex = 0
+                          End Sub))
+        Assert.Null(Ui.Klick(l.cmdSav))
+        Assert.Equal("Moser|Musterort|A", Sql("SELECT FNAME||'|'||ORT||'|'||LGR FROM tLeser WHERE LNR=5;"))
+        Assert.Null(Ui.Klick(l.cmdLast))
         Assert.Null(Ui.Meldung(Ui.Klick(l.cmdRetB), "ohne diese Daten zu speichern", DialogResult.Yes))
         Assert.Equal("Frau|Berger|Eva|Platz 4|Musterort|A|0123|eva@example.org|1990-02-01 00:00:00|2|1.5|1|Neu|23454",
                      Sql("SELECT ANREDE||'|'||FNAME||'|'||VNAME||'|'||STRASSE||'|'||ORT||'|'||LGR||'|'||TEL||'|'||EMAIL||'|'||GEBDAT||'|'||MITLESER||'|'||SALDO||'|'||WIDENT||'|'||LBEM||'|'||EMNR FROM tLeser WHERE LNR=4;"))
         Assert.Equal(Today.AddYears(1), CDate(Sql("SELECT JK FROM tLeser WHERE LNR=4;")))
         Assert.Equal(Today.AddMonths(6), CDate(Sql("SELECT EMED FROM tLeser WHERE LNR=4;")))
         Assert.Equal(Today, CDate(Sql("SELECT ANDAT FROM tLeser WHERE LNR=4;")))
-        Assert.Equal(4, Ui.Auf(Function() f.grdBen.RowCount))
+        Assert.Equal(5, Ui.Auf(Function() f.grdBen.RowCount))
     End Sub
 
     <Fact>

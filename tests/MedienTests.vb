@@ -186,7 +186,7 @@ Public Class MedienTests
 
     <Fact>
     Public Sub Medium_bearbeiten_und_speichern_auch_als_Mitarbeiter()
-        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00', VERLAG='Thienemann', VERLORT='Stuttgart' WHERE BUCHNR=2;")
+        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00'; UPDATE tBuch SET VERLAG='Thienemann', VERLORT='Stuttgart' WHERE BUCHNR=2;")
         Dim f = MedienTab(False)
         Zeile(f, 2)
         Dim m = Assert.IsType(Of fMbnMedium)(Ui.Klick(f.cmdZeigM))
@@ -199,12 +199,18 @@ Public Class MedienTests
                End Sub)
         Assert.Null(Ui.Klick(m.cmdSav))
         Assert.False(Ui.Auf(Function() m.Visible))
-        Assert.Equal("Momo oder die Zeitdiebe|ALLG|1|2020-03-01 00:00:00", Sql("SELECT TITEL||'|'||SYS||'|'||LNR||'|'||ZUDAT FROM tBuch WHERE BUCHNR=2;"))
+        Assert.Equal("Momo oder die Zeitdiebe|ALLG|1|2020-03-01 00:00:00|Thienemann|Stuttgart", Sql("SELECT TITEL||'|'||SYS||'|'||LNR||'|'||ZUDAT||'|'||VERLAG||'|'||VERLORT FROM tBuch WHERE BUCHNR=2;"))
         ' A double-click on a row opens the same form.
         Zeile(f, 1)
         m = Assert.IsType(Of fMbnMedium)(Ui.Tu(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdMed, {EventArgs.Empty})))
         Assert.Equal("Der Hobbit", Ui.Auf(Function() m.txtTitel.Text))
-        Assert.Null(Ui.Klick(m.cmdRetM))
+        ' A medium without publisher and place keeps both empty.
+        Ui.Auf(Sub()
+                   m.txtTitel.Select()
+                   m.txtTitel.Text = "Der kleine Hobbit"
+               End Sub)
+        Assert.Null(Ui.Klick(m.cmdSav))
+        Assert.Equal("Der kleine Hobbit||", Sql("SELECT TITEL||'|'||ifnull(VERLAG,'')||'|'||ifnull(VERLORT,'') FROM tBuch WHERE BUCHNR=1;"))
     End Sub
 
     <Fact>
