@@ -177,6 +177,15 @@ Public Class DR
         ' drawing must set its own start position.
         hDrInfo.nS += 1   ' Seitenzähler erhöhen
     End Sub
+
+    ' A line across the text width at _hZ. Mono brings a line's units to the paper itself, unlike
+    ' text: the page's scale from NeueSeite must not act on it a second time.
+    Private Sub Linie(ByRef gr As Graphics)
+        Dim mT As Matrix = gr.Transform
+        gr.ResetTransform()
+        gr.DrawLine(Pens.Black, _LR, _hZ, _RR, _hZ)
+        gr.Transform = mT
+    End Sub
     '
     ' Datenbereich beschreiben
     '
@@ -751,7 +760,7 @@ Public Class DR
         _hZ += dZeilenabst : gr.DrawString(sVerf, F, B, LtX, _hZ, sf)
 
         _hZ += (dZeilenabst + M2P * 2)     '  24.07.2018 + 2.0 (nur mehr Leerzeile loswerden
-        gr.DrawLine(Pens.Black, _LR, _hZ, _RR, _hZ) : _hZ += M2P * 2     '  24.07.2018 + 2.0 (nur mehr Leerzeile loswerden
+        Linie(gr) : _hZ += M2P * 2     '  24.07.2018 + 2.0 (nur mehr Leerzeile loswerden
 
         mAnzahl = vwX.Count
         If mAnzahl > 0 Then
@@ -911,7 +920,7 @@ Public Class DR
                     ' The separator line sits 1 mm (3.92 units) below the last line, and the next
                     ' record starts another 1 mm lower.
                     _hZ += (dZeilenabst + M2P)
-                    gr.DrawLine(Pens.Black, _LR, _hZ, _RR, _hZ) : _hZ += M2P
+                    Linie(gr) : _hZ += M2P
                     ' The page check follows the whole block and its separator, so a record is
                     ' never split across two pages.
                     If _hZ >= _UR Then
@@ -1869,8 +1878,6 @@ Public Class DR
             LmF = gr.MeasureString("8.888.888", F).Width  ' Feldbreite Buchnummer
             LsX = _LR + LmF
             LtX = LsX + 3 * M2P
-            ' The title column starts 83 mm (325.49 units) right of the number column's edge.
-            LtX = LtX + 80 * M2P   ' Buchtitel rechts
             LuX = LtX + 50 * M2P     '  Buchtitel
             LvX = LuX + 40 * M2P    ' Medienart
 

@@ -358,6 +358,7 @@ Public Class fMbnImport
         drIM.NeueSeite(e.Graphics)  ' Ausdruck initialisieren
         drIM.Titel(e.Graphics)
         drIM.DrExportImport(e.Graphics, lstImport)
+        If hDrInfo.nS > 0 Then e.HasMorePages = True
     End Sub
     Private Sub DrPdIM_EndPrint(ByVal sender As Object, _
                                  ByVal e As System.Drawing.Printing.PrintEventArgs) _

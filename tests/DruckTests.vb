@@ -98,10 +98,49 @@ Public Class DruckTests
         Assert.Contains("Mediendaten", s)
         Assert.Contains("Der Zauberberg", s)
         Assert.Contains("Das Schloss", s)
+        Dim t0 = Date.UtcNow
         s = Drucke(Klick(f, f.cmdDruckM), bLang:=True)
         Assert.Contains("Kafka", s)
         Assert.Contains("Das Schloss", s)
+        ' The lines under the heading and under the first medium lie between the text lines and span the text's width.
+        Dim sPdf = Pdfs(t0).Last().FullName
+        Dim l = Linien(sPdf)
+        Assert.InRange(l(0).Y, Wort(sPdf, "Auflage").Bottom, Wort(sPdf, "Zauberberg").Top)
+        Assert.InRange(l(1).Y, Wort(sPdf, "300").Bottom, Wort(sPdf, "Schloss").Top)
+        Assert.InRange(l(0).Left, Wort(sPdf, "Bibliothek").Left - 3, Wort(sPdf, "Bibliothek").Left + 3)
+        Assert.InRange(l(0).Right, Wort(sPdf, "Platz").Right - 3, Wort(sPdf, "Platz").Right + 6)
     End Sub
+
+    ''' <summary>A word's box on page 1 of a PDF, in points.</summary>
+    Private Shared Function Wort(sPdf As String, sWort As String) As Drawing.RectangleF
+        Dim m = Text.RegularExpressions.Regex.Match(Lauf("pdftotext", "-bbox -f 1 -l 1 """ & sPdf & """ -"),
+                                                    "xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">" & sWort & "<")
+        Dim z = Function(i As Integer) Single.Parse(m.Groups(i).Value, Globalization.CultureInfo.InvariantCulture)
+        Return Drawing.RectangleF.FromLTRB(z(1), z(2), z(3), z(4))
+    End Function
+
+    ''' <summary>The horizontal lines on page 1 of a PDF, top down, in points.</summary>
+    Private Shared Function Linien(sPdf As String) As List(Of Drawing.RectangleF)
+        Dim sBild = Path.Combine(sOrdner, "Seite")
+        Lauf("pdftoppm", "-r 144 -f 1 -l 1 -singlefile -gray -png """ & sPdf & """ """ & sBild & """")
+        Dim l As New List(Of Drawing.RectangleF), bVorher = False
+        Using bm As New Drawing.Bitmap(sBild & ".png")
+            For y = 0 To bm.Height - 1
+                ' 200 dark pixels (100 points) in a row are a line; the rows right below it belong to it.
+                Dim n = 0, iVon = -1, iBis = -1
+                For x = 0 To bm.Width - 1
+                    n = If(bm.GetPixel(x, y).GetBrightness() < 0.6F, n + 1, 0)
+                    If n >= 200 Then
+                        If iVon < 0 Then iVon = x - 199
+                        iBis = x + 1
+                    End If
+                Next
+                If iVon >= 0 And Not bVorher Then l.Add(Drawing.RectangleF.FromLTRB(iVon / 2.0F, y / 2.0F, iBis / 2.0F, y / 2.0F))
+                bVorher = iVon >= 0
+            Next
+        End Using
+        Return l
+    End Function
 
     <Fact>
     Public Sub Bibliotheksdaten_mit_den_Gebuehren()
@@ -265,7 +304,9 @@ Public Class DruckTests
         Dim i = Assert.IsType(Of fMbnInventur)(Klick(f, f.cmdInventur))
         Dim s = Drucke(Ui.Klick(i.cmdDruck))
         Assert.Contains("Bereits inventarisierte Medien", s)
-        Assert.Contains("Der Zauberberg", s)
+        ' Every column on the paper, the last one ("Syst." before "Platz") whole.
+        Assert.Matches("Buch Nr\. +Titel +Autor +Syst\. +Platz", s)
+        Assert.Matches("5 +Der Zauberberg +Mann +ALLG +R1", s)
         Assert.DoesNotContain("Das Schloss", s)
     End Sub
 
@@ -330,11 +371,15 @@ Public Class DruckTests
         Dim f = Leiter(Medien)
         Dim sDatei = Path.Combine(sOrdner, "Import.txt")
         File.WriteAllLines(sDatei, {"5" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Doppelt" & New String(ChrW(9), 25),
-                                    "7" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Der Process" & New String(ChrW(9), 25)})
+                                    "7" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Der Process" & New String(ChrW(9), 25)}.
+                       Concat(Enumerable.Range(8, 79).Select(Function(n) n & vbTab & "ALLG" & New String(ChrW(9), 6) & "Titel " & n & New String(ChrW(9), 25))))
         Dim i = Assert.IsType(Of fMbnImport)(Klick(f, f.cmdImportM))
         Assert.Null(Ui.Datei(Ui.Klick(i.cmdImport), sDatei))
-        Dim s = Drucke(Ui.Klick(i.cmdDruck))
-        Assert.Matches("\* +5", s)
-        Assert.Matches("7 Der Process", s)
+        ' 81 lines go on on a second page.
+        Dim p = Seiten(Drucke(Ui.Klick(i.cmdDruck)))
+        Assert.Equal(2, p.Length)
+        Assert.Matches("\* +5", p(0))
+        Assert.Matches("7 Der Process", p(0))
+        Assert.Matches("86 Titel 86", p(1))
     End Sub
 End Class
