@@ -1078,6 +1078,9 @@ Public Class fMbnStart
 
                 dsyyL.RowFilter = ""
             Next
+            ' tEntl was loaded before the recalculation: refilled, it shows the new ARSALDO and ARDAT.
+            dsDB.Tables("tEntl").Clear()
+            daEntl.Fill(dsDB.Tables("tEntl"))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + vbCritical, "Fehler in Erstabrechnung()")
         End Try

@@ -16,6 +16,9 @@ Partial Friend NotInheritable Class Ui
     Private Shared ReadOnly oeffner As New List(Of KeyValuePair(Of Form, ManualResetEvent))
     Private Shared fehler As Exception
     Private Shared ReadOnly gesehen As New HashSet(Of Form)
+    ' Dialogs answered here: Mono hides one only when its modal loop ends, and the action that
+    ' opened it goes on after that.
+    Private Shared ReadOnly beantwortet As New HashSet(Of Form)
 
     ''' <summary>Starts the UI thread once (not in a Shared Sub New: the thread reads these fields).</summary>
     Private Shared Sub Starten()
@@ -87,6 +90,7 @@ Partial Friend NotInheritable Class Ui
                 Return d
             End If
             If aktuell.WaitOne(0) Then
+                If Auf(Function() beantwortet.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible) >= 0 AndAlso beantwortet.Count > 0) Then Continue Do
                 Dim weiter = Auf(Function() oeffner.Where(Function(p) p.Key.IsDisposed OrElse Not p.Key.Visible).ToList())
                 oeffner.RemoveAll(Function(p) weiter.Contains(p))
                 Dim offen = weiter.LastOrDefault(Function(p) Not p.Value.WaitOne(0))
@@ -127,6 +131,7 @@ Partial Friend NotInheritable Class Ui
     Public Shared Function Antworte(d As Form, Optional r As DialogResult = DialogResult.OK, Optional sEingabe As String = Nothing) As Form
         Auf(Sub()
                 If sEingabe IsNot Nothing Then Alle(d).OfType(Of TextBox).First().Text = sEingabe
+                beantwortet.Add(d)
                 d.DialogResult = r
             End Sub)
         Return Warten()
@@ -151,6 +156,7 @@ Partial Friend NotInheritable Class Ui
     ''' <summary>Answers an open or save file dialog with a path (Nothing: Cancel).</summary>
     Public Shared Function Datei(d As Form, sPfad As String) As Form
         Dim knopf = Function(sText As String) Alle(d).OfType(Of Button).First(Function(b) b.Text.Replace("&", "") = sText)
+        Auf(Sub() beantwortet.Add(d))
         If sPfad Is Nothing Then Return Tu(Sub() knopf("Cancel").PerformClick())
         Return Tu(Sub()
                       Alle(d).OfType(Of ComboBox).First(Function(c) c.DropDownStyle = ComboBoxStyle.DropDown).Text = sPfad
@@ -181,6 +187,7 @@ Partial Friend NotInheritable Class Ui
         Auf(Sub()
                 If Application.OpenForms.Count > 0 Then Throw New InvalidOperationException("Noch offen: " & Application.OpenForms(0).Text)
                 gesehen.Clear()
+                beantwortet.Clear()
                 oeffner.Clear()
             End Sub)
         fehler = Nothing

@@ -276,6 +276,17 @@ Public Class VerwaltungTests
         f = Reiter(Assert.IsType(Of fMikroBibN)(Weiter(start)), 4)
         Assert.Equal("Aktion aktiv", Ui.Auf(Function() f.lblAkt.Text))
         Assert.False(Ui.Auf(Function() f.cmdAktSav.Enabled))
+        ' The reminder list of this first session shows the fee that a later start shows.
+        Dim Mahnung = Function()
+                          Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(Reiter(f, 3).cmdMahnS))
+                          Dim sZeile = Zeilen(m.lstMahn)(1)
+                          Assert.Null(Ui.Klick(m.cmdRet))
+                          Return sZeile
+                      End Function
+        Dim sErste = Mahnung()
+        Assert.Null(Neustart(f, start))
+        f = Assert.IsType(Of fMikroBibN)(Weiter(start))
+        Assert.Equal(Mahnung(), sErste)
     End Sub
 
     <Fact>
