@@ -90,7 +90,11 @@ Partial Friend NotInheritable Class Ui
                 Return d
             End If
             If aktuell.WaitOne(0) Then
-                If Auf(Function() beantwortet.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible) >= 0 AndAlso beantwortet.Count > 0) Then Continue Do
+                Dim bSchliesst = Auf(Function()
+                                         beantwortet.RemoveWhere(Function(f) f.IsDisposed OrElse Not f.Visible)
+                                         Return beantwortet.Count > 0
+                                     End Function)
+                If bSchliesst Then Continue Do
                 Dim weiter = Auf(Function() oeffner.Where(Function(p) p.Key.IsDisposed OrElse Not p.Key.Visible).ToList())
                 oeffner.RemoveAll(Function(p) weiter.Contains(p))
                 Dim offen = weiter.LastOrDefault(Function(p) Not p.Value.WaitOne(0))
