@@ -25,13 +25,32 @@ Partial Friend NotInheritable Class Ui
         If ctl IsNot Nothing Then Return
         ' The program is used with Austrian settings: dates as 31.12.2020.
         Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-AT")
+        ' Right after xvfb-run the X server may refuse a first connection now and then (seen when
+        ' several runs start at once); Mono's Windows Forms would then fail for the whole run. Only
+        ' the first start waits for it.
+        Static bGewartet As Boolean
+        Dim ende = Date.Now.AddSeconds(If(bGewartet, 0, 30))
+        bGewartet = True
+        Dim x = XOpenDisplay(IntPtr.Zero)
+        Do While x = IntPtr.Zero And Date.Now < ende
+            Thread.Sleep(200)
+            x = XOpenDisplay(IntPtr.Zero)
+        Loop
+        If x <> IntPtr.Zero Then XCloseDisplay(x)
+        Dim fStart As Exception = Nothing
         Dim t As New Thread(Sub()
-                                AddHandler Application.ThreadException, Sub(s, e) fehler = e.Exception
-                                ctl = New Control()
-                                ctl.CreateControl()
-                                Dim h = ctl.Handle
-                                bereit.Set()
-                                Do
+                                Try
+                                    AddHandler Application.ThreadException, Sub(s, e) fehler = e.Exception
+                                    Dim c As New Control()
+                                    c.CreateControl()
+                                    Dim h = c.Handle
+                                    ctl = c
+                                Catch ex As Exception
+                                    fStart = ex
+                                Finally
+                                    bereit.Set()
+                                End Try
+                                Do While ctl IsNot Nothing
                                     Application.Run()
                                 Loop
                             End Sub)
@@ -39,7 +58,17 @@ Partial Friend NotInheritable Class Ui
         t.SetApartmentState(ApartmentState.STA)
         t.Start()
         bereit.WaitOne()
+        ' A UI thread that could not start fails the test instead of leaving it waiting.
+        If ctl Is Nothing Then bereit.Reset() : Throw New InvalidOperationException("Keine Oberfläche: " & fStart.GetBaseException().Message, fStart)
     End Sub
+
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Shared Function XOpenDisplay(sName As IntPtr) As IntPtr
+    End Function
+
+    <Runtime.InteropServices.DllImport("libX11.so.6")>
+    Private Shared Function XCloseDisplay(x As IntPtr) As Integer
+    End Function
 
     ''' <summary>Runs f on the UI thread and gives its result.</summary>
     Public Shared Function Auf(Of T)(f As Func(Of T)) As T
