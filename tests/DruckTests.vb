@@ -105,15 +105,16 @@ Public Class DruckTests
         ' The lines under the heading and under the first medium lie between the text lines and span the text's width.
         Dim sPdf = Pdfs(t0).Last().FullName
         Dim l = Linien(sPdf)
-        Assert.InRange(l(0).Y, Wort(sPdf, "Auflage").Bottom, Wort(sPdf, "Zauberberg").Top)
-        Assert.InRange(l(1).Y, Wort(sPdf, "300").Bottom, Wort(sPdf, "Schloss").Top)
-        Assert.InRange(l(0).Left, Wort(sPdf, "Bibliothek").Left - 3, Wort(sPdf, "Bibliothek").Left + 3)
-        Assert.InRange(l(0).Right, Wort(sPdf, "Platz").Right - 3, Wort(sPdf, "Platz").Right + 6)
+        Dim sBoxen = Lauf("pdftotext", "-bbox -f 1 -l 1 """ & sPdf & """ -")
+        Assert.InRange(l(0).Y, Wort(sBoxen, "Auflage").Bottom, Wort(sBoxen, "Zauberberg").Top)
+        Assert.InRange(l(1).Y, Wort(sBoxen, "300").Bottom, Wort(sBoxen, "Schloss").Top)
+        Assert.InRange(l(0).Left, Wort(sBoxen, "Bibliothek").Left - 3, Wort(sBoxen, "Bibliothek").Left + 3)
+        Assert.InRange(l(0).Right, Wort(sBoxen, "Platz").Right - 3, Wort(sBoxen, "Platz").Right + 6)
     End Sub
 
-    ''' <summary>A word's box on page 1 of a PDF, in points.</summary>
-    Private Shared Function Wort(sPdf As String, sWort As String) As Drawing.RectangleF
-        Dim m = Text.RegularExpressions.Regex.Match(Lauf("pdftotext", "-bbox -f 1 -l 1 """ & sPdf & """ -"),
+    ''' <summary>A word's box, in points, from the output of pdftotext -bbox.</summary>
+    Private Shared Function Wort(sBoxen As String, sWort As String) As Drawing.RectangleF
+        Dim m = Text.RegularExpressions.Regex.Match(sBoxen,
                                                     "xMin=""([\d.]+)"" yMin=""([\d.]+)"" xMax=""([\d.]+)"" yMax=""([\d.]+)"">" & sWort & "<")
         Dim z = Function(i As Integer) Single.Parse(m.Groups(i).Value, Globalization.CultureInfo.InvariantCulture)
         Return Drawing.RectangleF.FromLTRB(z(1), z(2), z(3), z(4))

@@ -20,46 +20,48 @@ Partial Friend NotInheritable Class Ui
     ' opened it goes on after that.
     Private Shared ReadOnly beantwortet As New HashSet(Of Form)
 
+    ' Why the UI thread could not start: every later test fails with it at once.
+    Private Shared fStart As Exception
+
     ''' <summary>Starts the UI thread once (not in a Shared Sub New: the thread reads these fields).</summary>
     Private Shared Sub Starten()
         If ctl IsNot Nothing Then Return
-        ' The program is used with Austrian settings: dates as 31.12.2020.
-        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-AT")
-        ' Right after xvfb-run the X server may refuse a first connection now and then (seen when
-        ' several runs start at once); Mono's Windows Forms would then fail for the whole run. Only
-        ' the first start waits for it.
-        Static bGewartet As Boolean
-        Dim ende = Date.Now.AddSeconds(If(bGewartet, 0, 30))
-        bGewartet = True
-        Dim x = XOpenDisplay(IntPtr.Zero)
-        Do While x = IntPtr.Zero And Date.Now < ende
-            Thread.Sleep(200)
-            x = XOpenDisplay(IntPtr.Zero)
-        Loop
-        If x <> IntPtr.Zero Then XCloseDisplay(x)
-        Dim fStart As Exception = Nothing
-        Dim t As New Thread(Sub()
-                                Try
-                                    AddHandler Application.ThreadException, Sub(s, e) fehler = e.Exception
-                                    Dim c As New Control()
-                                    c.CreateControl()
-                                    Dim h = c.Handle
-                                    ctl = c
-                                Catch ex As Exception
-                                    fStart = ex
-                                Finally
-                                    bereit.Set()
-                                End Try
-                                Do While ctl IsNot Nothing
-                                    Application.Run()
-                                Loop
-                            End Sub)
-        t.IsBackground = True
-        t.SetApartmentState(ApartmentState.STA)
-        t.Start()
-        bereit.WaitOne()
+        If fStart Is Nothing Then
+            ' The program is used with Austrian settings: dates as 31.12.2020.
+            Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-AT")
+            ' Right after xvfb-run the X server may refuse a first connection now and then (seen when
+            ' several runs start at once); Mono's Windows Forms would then fail for the whole run.
+            Dim ende = Date.Now.AddSeconds(30)
+            Dim x = XOpenDisplay(IntPtr.Zero)
+            Do While x = IntPtr.Zero And Date.Now < ende
+                Thread.Sleep(200)
+                x = XOpenDisplay(IntPtr.Zero)
+            Loop
+            If x <> IntPtr.Zero Then XCloseDisplay(x)
+            Dim t As New Thread(Sub()
+                                    Try
+                                        AddHandler Application.ThreadException, Sub(s, e) fehler = e.Exception
+                                        Dim c As New Control()
+                                        c.CreateControl()
+                                        Dim h = c.Handle
+                                        ctl = c
+                                    Catch ex As Exception
+                                        fStart = ex
+                                        Return
+                                    Finally
+                                        bereit.Set()
+                                    End Try
+                                    Do
+                                        Application.Run()
+                                    Loop
+                                End Sub)
+            t.IsBackground = True
+            t.SetApartmentState(ApartmentState.STA)
+            t.Start()
+            bereit.WaitOne()
+        End If
         ' A UI thread that could not start fails the test instead of leaving it waiting.
-        If ctl Is Nothing Then bereit.Reset() : Throw New InvalidOperationException("Keine Oberfläche: " & fStart.GetBaseException().Message, fStart)
+        If ctl Is Nothing Then Throw New InvalidOperationException("Keine Oberfläche: " & fStart.GetBaseException().Message, fStart)
     End Sub
 
     <Runtime.InteropServices.DllImport("libX11.so.6")>
