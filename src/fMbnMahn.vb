@@ -240,7 +240,7 @@ Friend Class fMbnMahn
                     daKill.Fill(tBenKill)
                     If tBenKill.Rows.Count < 1 Then    'alle bearbeitet
                         MsgBox("Es gibt keine inaktiven Leser", vbInformation, "Inaktive Leser anzeigen")
-                        Me.Close()
+                        Me.DialogResult = DialogResult.Cancel
                     Else
                         Call InaktiveLeserAnzeigen(tBenKill)
                     End If

@@ -37,7 +37,7 @@ Public Class fMbnRes
             grdRes.DataSource = vRes
         Else
             MsgBox("Zur Zeit gibt es keine Reservierungen!", MsgBoxStyle.Information, sRT)
-            Call Me.Close()
+            Me.DialogResult = DialogResult.Cancel
         End If
     End Sub
 

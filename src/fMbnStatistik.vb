@@ -460,8 +460,8 @@ Public Class fMbnStatistik
                 Else
                     Me.lstStat.Items.Clear()
                     MsgBox("Zur Zeit gibt es noch keine Medien in der Bibliothek", MsgBoxStyle.Information, "Medienstatistik")
-                    ' Closing from here ends the dialog that was opened with ShowDialog.
-                    Me.Close()
+                    ' Setting DialogResult here ends the dialog that was opened with ShowDialog.
+                    Me.DialogResult = DialogResult.Cancel
                 End If
             End Using
         Catch ex As Exception

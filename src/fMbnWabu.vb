@@ -238,8 +238,7 @@ Public Class fMbnWabu
             sAusgabe = "Es gibt keine Medien die einer" & vbCrLf
             sAusgabe = sAusgabe & "Ergänzungsbibliothek zugeordnet werden können!"
             MsgBox(sAusgabe, MsgBoxStyle.Information, "Medien aus Ergänzungsbibliothek löschen")
-            ' Closed after Load: a Close from Load can leave a modal form open under Mono.
-            BeginInvoke(New MethodInvoker(AddressOf Close))
+            Me.DialogResult = DialogResult.Cancel
         End If
 
         ' Liste mit Wanderbibliotecken - combolist füllen 
