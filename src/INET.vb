@@ -103,6 +103,9 @@ Public Class INET
                 End If
                 'hier muss sMab = mab sein
                 sMab = HoleWebText(OBWMAB & Trim(sObwId))
+                If sMab = "---" Then
+                    Return hResult
+                End If
                 ' Entities are decoded before MabText reads tags, so values hold plain letters.
                 sMab = HTML2Umlaut(sMab)
                 hBuch = Mab2Buch(sMab)
@@ -301,7 +304,7 @@ Public Class INET
 
         ' &amp; is replaced before the umlaut entities, so a doubly escaped "&amp;auml;" also ends
         ' as "ä". Entities not listed stay as they are.
-        sHtml2 = sHtml.Replace("&not;", "").Replace("&amp;", "&").Replace("&Auml;", "Ä").Replace("&auml;", "ä").Replace("&Ouml;", "Ö").Replace("&ouml;", "ö").Replace("&Uuml;", "Ü").Replace("&uuml;", "ü").Replace("&szlig;", "ß").Replace("&eacute;", "e").Replace("&comma;", ",").Replace("&colon;", ":").Replace("&period;", ".").Replace("&rsqb;", ",").Replace("&lbrack;", " ").Replace("&rbrack;", " ").Replace("&quest;", "?")
+        sHtml2 = sHtml.Replace("&not;", "").Replace("&amp;", "&").Replace("&Auml;", "Ä").Replace("&auml;", "ä").Replace("&Ouml;", "Ö").Replace("&ouml;", "ö").Replace("&Uuml;", "Ü").Replace("&uuml;", "ü").Replace("&szlig;", "ß").Replace("&eacute;", "e").Replace("&comma;", ",").Replace("&colon;", ":").Replace("&period;", ".").Replace("&rsqb;", "]").Replace("&lbrack;", " ").Replace("&rbrack;", " ").Replace("&quest;", "?")
         Return (sHtml2)
     End Function
 
