@@ -95,6 +95,7 @@ Public Class fMbnAkGebSp
             End If
 
             sInh = SystematikAuslesen()                         ' Gebühren aus der tSys zusammenlesen
+            If sInh = "" Then Exit Sub
             sMsg = DateiSpeichern(sDN, sInh)                    ' ... und in Datei speichern
 
             ' Info zur Datei anzeigen
@@ -106,6 +107,7 @@ Public Class fMbnAkGebSp
 
             '  Import
             sDN = Trim(txtDateiName.Text)
+            If sDN = "" Then Exit Sub
 
             sMsg = "ACHTUNG!" & vbCrLf &
                    "Sollen die bestehenden Aktionsgebühren" & vbCrLf &
@@ -176,7 +178,7 @@ Public Class fMbnAkGebSp
 
             ' Zeilen zusammensetzen und an das aktuelle Ende hängen. Daraus wird die Exportdatei
             Using cmd As New OleDb.OleDbCommand(sSql, cnDB)
-                Dim rDr As OleDb.OleDbDataReader = cmd.ExecuteReader
+                Using rDr As OleDb.OleDbDataReader = cmd.ExecuteReader
 
                 If rDr.HasRows Then                             ' Kann ausfallen, wenn bibINI falsch konfiguriert ist.
                     While rDr.Read                              ' Für Satz 1 ff
@@ -194,14 +196,16 @@ Public Class fMbnAkGebSp
                     sb.Append("*** Ende der Systematiktabelle ******")
                 End If
                 rDr.Close()
+                End Using
             End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in SystematikAuslesen()")
+            sb.Clear()
         Finally
             Err.Clear()                                         ' Laufzeitfehler-Variable löschen
-            ' Because this runs in Finally, the rows gathered before an error are still returned
-            ' and written to the file.
+            ' After an error the builder is cleared, so an empty string is returned and the
+            ' caller writes no file.
             sErg = sb.ToString                                  ' StringBuilder in String wandeln
         End Try
         Return sErg
@@ -294,11 +298,12 @@ Public Class fMbnAkGebSp
         Dim bSatzDa As Boolean = True
         Dim iAnz As Int32
 
+        If sZk = "" Then Exit Sub
         ' Die Kommata in den Zahlen durch Punkte ersetzen für Datenbank
         sAkt = Replace(sZk, ",", ".")
         l = sAkt.Length
         ' InStr is 1-based and Substring 0-based. Example "AB\t2.50\t1.00": i=3, z=8, so SYS="AB",
-        ' Bez1="2.50", Bez2="1.00". A line with fewer than two tabs, including an empty one, makes
+        ' Bez1="2.50", Bez2="1.00". An empty line is skipped. A line with fewer than two tabs makes
         ' Substring throw, and that is not caught here.
         i = InStr(1, sAkt, sTb)                                 ' Pos des ersten Tabs holen
         z = InStr(i + 1, sAkt, sTb)                             ' Pos des 2. Tabs holen
