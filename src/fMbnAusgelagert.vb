@@ -25,6 +25,10 @@ Public Class fMbnAusgelagert
         txtAPlatz.Text = "Lager"
         MedienSuchfelderLeeren()
         DatenLaden()
+        If vAL Is Nothing Then
+            Me.DialogResult = DialogResult.Cancel
+            Exit Sub
+        End If
         '
         grdMed.DataSource = vAL
         lblAnz.Text = vAL.Count.ToString
@@ -146,7 +150,7 @@ Public Class fMbnAusgelagert
         ' Marken müssen in die Datenbank übertragen werden
         ' weil sie sonst beim Löschen verloren gehen
         MarkierungUebernehmen(grdMed)
-        nLo = grdMed.SelectedRows(0).Index
+        If grdMed.SelectedRows.Count > 0 Then nLo = grdMed.SelectedRows(0).Index
         vAL.RowFilter = "BMARK=True"
         nC = vAL.Count
         If nC < 1 Then
@@ -439,6 +443,15 @@ Public Class fMbnAusgelagert
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in MediumAuslagern(2)")
+            ' Eintrag in der Datenbank der Ausgelagerten Bücher wieder entfernen
+            Try
+                Using cmdR As New OleDbCommand("DELETE FROM tBuchWeg WHERE BUCHNR = " &
+                                               nMedNr.ToString & ";", cnDB)
+                    cmdR.ExecuteNonQuery()
+                End Using
+            Catch exR As Exception
+                MsgBox(exR.Message, MsgBoxStyle.Critical, "Fehler in MediumAuslagern(3)")
+            End Try
         End Try
         '
         DatenAuffrischen()
