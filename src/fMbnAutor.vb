@@ -33,6 +33,8 @@ Public Class fMbnAutor
             vAutor = New DataView(dsDB.Tables("tAutor"))
         Catch ex As Exception
             dsDB.Tables("tAutor").Clear()
+            vAutor = New DataView(dsDB.Tables("tAutor"))
+            MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Laden der Autorenliste")
         End Try
 
         grdAutor.DataSource = vAutor
