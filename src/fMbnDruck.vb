@@ -4,6 +4,7 @@ Imports VB = Microsoft.VisualBasic
 Partial Public Class fMbnDruck
 	Inherits System.Windows.Forms.Form
 	
+	Private sDrAlt As String
 	
 	Private Sub fDruck_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
 		
@@ -34,6 +35,7 @@ Partial Public Class fMbnDruck
 		End If 
 		
 		hDrInfo.sDrName = lstDru.Text
+		sDrAlt = hDrInfo.sDrName
 		
 		frmForm.Visible = True
 		
@@ -89,7 +91,7 @@ Partial Public Class fMbnDruck
         nSeit = temp
 
         If nSeit > 20 Then
-            If MsgBox("Sind Sie sicher, dass Sie bis zu" + vbCrLf + nSeit.ToString() + " Seiten" + vbCrLf + "ausdrucken wollen?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo Or MsgBoxStyle.Question, "ACHTUNG") = vbNo Then
+            If MsgBox("Sind Sie sicher, dass Sie bis zu" + vbCrLf + nSeit.ToString() + " Seiten" + vbCrLf + "ausdrucken wollen?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, "ACHTUNG") = vbNo Then
                 Exit Sub
             End If
             ' The 500 cap applies only after the user has confirmed more than 20 pages.
@@ -123,6 +125,7 @@ Partial Public Class fMbnDruck
 		' A limit of -1 marks the print job as aborted.
 		hDrInfo.nSMax = -1
 		hDrInfo.nLang = 0
+		hDrInfo.sDrName = sDrAlt
 		Me.Close()
 		
 		
@@ -140,12 +143,13 @@ Partial Public Class fMbnDruck
 		
 		' Switching layout rescales the page limit by a factor of 7: 3 pages becomes 21 for the
 		' long form, and 21 becomes 3 again for the short form.
-		nML = CInt(txtSeitenMaximal.Text) * 60
+		If Not Int32.TryParse(txtSeitenMaximal.Text, nML) Then Exit Sub
+		nML = nML * 60
 		
 		If rbtDrLang.Checked Then
 			txtSeitenMaximal.Text = CStr(nML * 7 / 60)
 		Else
-			txtSeitenMaximal.Text = CStr(nML / 420)
+			txtSeitenMaximal.Text = CStr(Math.Ceiling(nML / 420))
 		End If
 		
 	End Sub
