@@ -63,6 +63,7 @@ Public Class fMbnJahrEnd
 
         Dim Msg As String
         Dim sSQL As String
+        Dim bFehler As Boolean = False
 
         Msg = "Wollen Sie die Entlehnungen für das laufende Jahr" & vbCrLf _
                 & "für Benutzer und Medien auf Null setzen?"
@@ -83,6 +84,7 @@ Public Class fMbnJahrEnd
             End Using
 
         Catch ex As Exception
+            bFehler = True
             Msg = "Fehler beim Zurückstellen der Leserdaten"
             MsgBox(ex.Message, vbCritical, Msg)
             Me.Cursor = Cursors.Default
@@ -97,6 +99,7 @@ Public Class fMbnJahrEnd
             End Using
 
         Catch ex As Exception
+            bFehler = True
             Msg = "Fehler beim Zurückstellen der Buchdaten"
             MsgBox(ex.Message, vbCritical, Msg)
             Me.Cursor = Cursors.Default
@@ -111,6 +114,7 @@ Public Class fMbnJahrEnd
             End Using
 
         Catch ex As Exception
+            bFehler = True
             Msg = "Fehler beim Zurückstellen der geamten Entlehnungen"
             MsgBox(ex.Message, vbCritical, Msg)
             Me.Cursor = Cursors.Default
@@ -141,11 +145,14 @@ Public Class fMbnJahrEnd
             dsDB.Tables("tMed").Clear()
 
         Catch ex As Exception
+            bFehler = True
             MsgBox(ex.Message, vbCritical, "Fehler in cmdEntlHeuer0()")
             Me.Cursor = Cursors.Default
         End Try
 
         Me.Cursor = Cursors.Default
+
+        If bFehler Then Exit Sub
 
         Msg = "Anzahl der Entlehnungen im heurige Jahr auf 0 gesetzt"
 
