@@ -63,13 +63,15 @@ Friend Class fMbnLeser
         If EingabenOK() Then 'Die Eingaben sind korrekt
             If bNeu Then 'Neuen Leser anlegen
                 LeserNeuAnlegen()   'Neuer Leser in Datei eintragen
-                NeuenLeserVorbereiten() 'Leserdaten-Eingabemaske für neuen Leser rücksetzen
-                bKey = False 'Noch keine Eingaben geändert
-                txtLNr.Select() 'Eighestes Feld selektieren für neuen Leser
+                If Not bKey Then
+                    NeuenLeserVorbereiten() 'Leserdaten-Eingabemaske für neuen Leser rücksetzen
+                    bKey = False 'Noch keine Eingaben geändert
+                    txtLNr.Select() 'Eighestes Feld selektieren für neuen Leser
+                End If
             ElseIf bKey Then
                 ZeitkartenBearbeiten()  'ZeitkartenInfo ändern
                 LeserdatenSpeichern()   'Daten gegenüber DB ändern
-                Me.Close() 'Closes as Default Cancel Button
+                If Not bKey Then Me.Close() 'Closes as Default Cancel Button
             Else
                 Me.Close() 'Closes as Default Cancel Button
             End If
@@ -130,7 +132,9 @@ Friend Class fMbnLeser
         Try
             sSql = "SELECT Max(LNR) AS MaxLNR FROM tLeser;"
             Using cmd As New OleDbCommand(sSql, cnDB)
-                txtLNr.Text = CStr(CInt(cmd.ExecuteScalar) + 1)
+                Dim oMax As Object = cmd.ExecuteScalar
+                If oMax Is Nothing OrElse oMax Is DBNull.Value Then oMax = 0
+                txtLNr.Text = CStr(CInt(oMax) + 1)
             End Using
             LeserdatenEingabeVorbereiten() 'Neuen Leser anlegen => Eingabemaske leeren, vorbereiten
             txtAnrede.Select()
@@ -397,7 +401,7 @@ Friend Class fMbnLeser
 
         Try
             Using cmd As New OleDbCommand(sSql, cnDB)
-                Dim dtrLeser As OleDbDataReader = cmd.ExecuteReader
+                Using dtrLeser As OleDbDataReader = cmd.ExecuteReader
                 If dtrLeser.HasRows Then
                     dtrLeser.Read()
                     '
@@ -488,6 +492,7 @@ Friend Class fMbnLeser
                     lblMahn.Text = dtrLeser.Item("MAHN").ToString
                 End If
                 dtrLeser.Close()
+                End Using
             End Using
         Catch ex As Exception
             sTTmp = "Fehler beim Anzeigen der Benutzerdaten"
@@ -776,7 +781,9 @@ Friend Class fMbnLeser
             End Using
             dsDB.Tables("tBen").Clear()
             daBen.Fill(dsDB.Tables("tBen"))
+            bKey = False
         Catch exc As Exception
+            bKey = True
             MsgBox(exc.Message, MsgBoxStyle.Critical, "Fehler beim Speichern des Lesers")
         End Try
     End Sub
@@ -868,7 +875,9 @@ Friend Class fMbnLeser
             End Using
             dsDB.Tables("tBen").Clear()
             daBen.Fill(dsDB.Tables("tBen"))
+            bKey = False
         Catch ex As Exception
+            bKey = True
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Speichern eines neuen Lesers")
         End Try
     End Sub
