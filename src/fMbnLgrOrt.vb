@@ -890,7 +890,7 @@ Public Class fMbnLgrOrt
         txtGemeinde.BackColor = cROSA
 
         If e.KeyCode = Keys.Enter Then  ' return/New Line 
-            cmdPlzSav.Select()
+            cmdPlzNeu.Select()
         End If
     End Sub
 End Class
