@@ -635,6 +635,7 @@ Friend Class fMbnMahn
                         If nanz = 1 Then
                             Call BenutzerDatenAnzeigen()
                             nI += 1
+                            asLNE(nI - 1) = sLNR
                         End If
                         dG += BuchdatenAnzeigenAR(vBeM, vLE)
                     End If
@@ -656,6 +657,7 @@ Friend Class fMbnMahn
             End If
 
         Next i
+        ReDim Preserve asLNE(nI - 1)
         ' This counts readers shown, not books; cmdDruckZettel divides this value by 2.
         lblAnz.Text = nI.ToString
         vBeM.Dispose()
@@ -744,6 +746,7 @@ Friend Class fMbnMahn
                     If nanz = 1 Then        'Leser anzeigen (lRRow)
                         Call BenutzerDatenAnzeigen()
                         nI += 1
+                        asLNE(nI - 1) = sLNR
                     End If
                     dG += BuchdatenAnzeigenAR(vBeM, vLE)
                 End If
@@ -763,6 +766,7 @@ Friend Class fMbnMahn
             End If
 
         Next i
+        ReDim Preserve asLNE(nI - 1)
         lblAnz.Text = nI.ToString
         vBeM.Dispose()
         sSYS.Dispose()
@@ -996,7 +1000,7 @@ Friend Class fMbnMahn
         nM = vEB.Count
         lblAnz.Text = nM.ToString
         If nM < 1 Then
-            AllesAus()  'alles abschalten
+            lstMahn.Items.Clear()  'Liste leeren
             Exit Sub
         End If
         lstMahn.Items.Clear()
