@@ -10,7 +10,7 @@ Partial Public Class fMbnMedEntl
 		CenterToScreen()
 		
 		lblMedium.Text = vBuch(0)("TITEL").ToString & " [" & vBuch(0)("BUCHNR").ToString & "]"
-		' Filtering to the borrower makes vLes(0) that reader here and in the reservation handler;
+		' Filtering to the borrower makes vLes(0) that reader here;
 		' with no matching row, vLes(0) throws.
 		vLes.RowFilter = "LNR=" & sLNr
 		lblBenutzer.Text = vLes(0)("LName").ToString & " [" & sLNr.ToString & "]"
@@ -30,7 +30,7 @@ Partial Public Class fMbnMedEntl
 		
 		'Überprüfen, ob das Medium von einem vorher-Leser reserviert ist:
 		Try
-			sql = "SELECT BUCHNR FROM tRes WHERE BUCHNR=?;"
+			sql = "SELECT LNR FROM tRes WHERE BUCHNR=?;"
 			Using vergleich As New OleDb.OleDbCommand(sql, cnDB)
 				vergleich.Parameters.AddWithValue("@BUCHNR", sID)
 				' With no reservation row, ExecuteScalar returns Nothing, which CStr turns into an
@@ -40,8 +40,11 @@ Partial Public Class fMbnMedEntl
 			' Any existing row for this medium counts as a reservation, whichever reader holds it.
 			If sTestID <> "" Then
 				'ist eine Doppelreservierung:
+				Dim treffer() As System.Data.DataRow = dsDB.Tables("tBen").Select("LNR=" & sTestID)
+				Dim sName As String = sTestID
+				If treffer.Length > 0 Then sName = treffer(0)("LName").ToString
 				sMeldung = "Das Medium " & sTitel & " [" & sID & "]" & vbCrLf & " ist bereits für " & _
-					vLes(0)("LName").ToString & " reserviert." & vbCrLf & _
+					sName & " reserviert." & vbCrLf & _
 					"Es kann daher nicht weiter reserviert werden!"
 				MsgBox(sMeldung, MsgBoxStyle.Exclamation, "Reservierung nicht möglich")
 				Me.Close()
