@@ -83,18 +83,20 @@ Public Class fMbnStatKill
         ' The chosen year itself is deleted too, since its 31 December is included by "<=".
         sSql = "DELETE FROM tStat WHERE VERLDAT <= " & DbDatum(dJahr) & ";"
 
+        Dim bOK As Boolean = True
         Try
             Using oCmd As New OleDbCommand(sSql, cnDB)
                 oCmd.ExecuteNonQuery()
             End Using
         Catch ex As Exception
+            bOK = False
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Löschen der Statistikdaten")
         End Try
 
         ' Reloads the cached table from the database, also after a failed delete.
         dsDB.Tables("tStat").Clear()
         daStat.Fill(dsDB.Tables("tStat"))
-        MsgBox("Statistikdaten gelöscht", MsgBoxStyle.Information, "Statistik bereinigen")
+        If bOK Then MsgBox("Statistikdaten gelöscht", MsgBoxStyle.Information, "Statistik bereinigen")
         Close()
     End Sub
 
