@@ -90,6 +90,9 @@ Public Class fMbnSys
 
         ' The grid is single-select with full-row selection, so SelectedRows(0) is the one row
         ' whose values are copied.
+        If Me.grdSys.SelectedRows.Count = 0 Then
+            Exit Sub
+        End If
         rc = Me.grdSys.SelectedRows(0).Index       ' Zeile ermitteln
 
         sM1 = Me.grdSys.Rows(rc).Cells("Mahn1").Value.ToString
@@ -145,6 +148,9 @@ Public Class fMbnSys
             Exit Sub
         End If
 
+        If Me.grdSys.SelectedRows.Count = 0 Then
+            Exit Sub
+        End If
         rc = Me.grdSys.SelectedRows(0).Index       ' Zeile ermitteln
 
         ' ToString follows the current culture, e.g. 1.5 becomes "1,5" under a German culture.
@@ -253,7 +259,7 @@ Public Class fMbnSys
     ' markierte Systematikzeile löschen
     '************************************************************************
     Private Sub cmdKill_Click(sender As Object, e As EventArgs) Handles cmdKill.Click
-        Dim i As Integer = Me.grdSys.SelectedRows(0).Index
+        Dim i As Integer = If(Me.grdSys.SelectedRows.Count > 0, Me.grdSys.SelectedRows(0).Index, -1)
 
         MarkierteSystematikenEntfernen()
 
