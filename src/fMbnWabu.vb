@@ -289,6 +289,7 @@ Public Class fMbnWabu
                 ' showing all libraries.
                 lstWabuArt.Text = lstWabuArt.Items(0).ToString
             End If
+            drWB.Close()
         End Using
     End Sub
 
