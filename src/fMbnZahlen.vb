@@ -41,6 +41,7 @@ Public Class fMbnZahlen
     Private Sub cmdZahlen_Click(eventSender As Object, eventArgs As EventArgs) Handles cmdZahlen.Click
         Dim fSaldoNeu As Double
         Dim fBezahlt As Double
+        If Not IsNumeric(DezimalKomma(txtSaldo.Text)) Then Exit Sub
         fBezahlt = CDbl(DezimalKomma(txtSaldo.Text))
         fSaldoNeu = fSaldo - fBezahlt
         ' Clears Double rounding residue, so paying 12.56 on 12.56 due saves exactly 0; paying
@@ -67,7 +68,7 @@ Public Class fMbnZahlen
 #End Region
 
     Private Sub txtSaldo_KeyDown(sender As Object, e As KeyEventArgs) Handles txtSaldo.KeyDown
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso cmdZahlen.Enabled Then
             cmdZahlen_Click(cmdZahlen, e)
         End If
     End Sub
