@@ -87,10 +87,11 @@ Partial Public Class fMikroBibN
             If flExit Then
                 e.Cancel = True
                 tbMbN.SelectedIndex = 6
+            Else
+                ' Only reached when closing is allowed; clearing sDbFil here takes effect before the
+                ' form is gone.
+                If chkDbFil.Checked Then sDbFil = ""
             End If
-            ' Only reached when closing is allowed; clearing sDbFil here takes effect before the
-            ' form is gone.
-            If chkDbFil.Checked Then sDbFil = ""
         End If
     End Sub
 
@@ -216,7 +217,7 @@ Partial Public Class fMikroBibN
         ' No patron has the number -1, so the loan grid starts empty until a patron is chosen.
         vEntl.RowFilter = "LNR=-1"                          'leere Entlehntabelle
         lblEntlAnzE.Text = ""
-        lblAnzM.Text = vEntl.Count.ToString
+        lblAnzM.Text = vMed.Count.ToString
         Call FuelleBenutzerListe()
         Call LstMedArtFuellen()                                  'Mediaarten in die Combo füllen
         Call LstOgrFuellen()
