@@ -67,7 +67,7 @@ Partial Public Class fMikroBibN
         ' Markieren von Benutzer mit Entlehnungen ist NICHT gestattet
         Dim strSQL As String
         Dim cmdX As OleDbCommand
-        Dim drX As OleDbDataReader
+        Dim drX As OleDbDataReader = Nothing
         Dim sbX As New StringBuilder
         ' ermitteln der markierten Lesernummern, die Medien entlehnt haben
         sbX.Clear()
@@ -101,6 +101,7 @@ Partial Public Class fMikroBibN
                 Return False
             End If
         Finally
+            If drX IsNot Nothing Then drX.Close()
             If cmdX IsNot Nothing Then cmdX.Dispose()
         End Try
         Return True
@@ -113,7 +114,7 @@ Partial Public Class fMikroBibN
     Private Sub MarkBenReservierungenWeg()
         Dim strSQL As String
         Dim cmdX As OleDbCommand
-        Dim drX As OleDbDataReader
+        Dim drX As OleDbDataReader = Nothing
         Dim strAnzR As String, strKill As String
         Dim strX As String, strLNR As String
         strSQL = "SELECT LNR FROM tLeser WHERE LMARK=True;"
@@ -158,6 +159,7 @@ Partial Public Class fMikroBibN
                 End While
             End If
         Finally
+            If drX IsNot Nothing Then drX.Close()
             If cmdX IsNot Nothing Then cmdX.Dispose()
         End Try
     End Sub
@@ -208,7 +210,7 @@ Partial Public Class fMikroBibN
                 If strLNR = "e" Or strLNR = "E" Then
                     strNrZus = " LNR > 0 "
                 ElseIf strLNR = "n" Or strLNR = "N" Then
-                    strNrZus = " LNR IS NULL OR LNR<1 "
+                    strNrZus = " (LNR IS NULL OR LNR<1) "
                 Else
                     strNrZus = ""
                 End If
@@ -296,6 +298,7 @@ Partial Public Class fMikroBibN
                 Exit Sub
             End If
 
+            strRLNR = CInt(Fix(Val(strRLNR))).ToString
             If Not DB.LeserInBibliothek(strRLNR) Then
                 strX = "Der Benutzer ist NICHT Mitglied in dieser Bibliothek"
                 MsgBox(strX, MsgBoxStyle.Exclamation, "Ungültige Benutzernummer")
@@ -433,6 +436,7 @@ Partial Public Class fMikroBibN
     ''' </summary>
     Private Sub cmdMedNrNeuM_Click(sender As Object, e As EventArgs) Handles cmdMedNrNeuM.Click
         Dim strSQL As String, strX As String
+        If grdMed.SelectedRows.Count = 0 Then Exit Sub
         Dim strAltNummer As String = Trim(grdMed.SelectedRows(0).Cells("BNr").Value.ToString)
         Dim strNeuNummer As String
         If Trim(grdMed.SelectedRows(0).Cells("LesNr").Value.ToString) <> "" Then
@@ -541,8 +545,9 @@ Partial Public Class fMikroBibN
         ' plausibilitätsprüfung der Eingabe
         Try
             ' Only checks that the text converts to an Integer. An empty entry, for example from
-            ' Cancel, fails here. The trimmed text sME is used from here on, not iX.
-            iX = CInt(sME)
+            ' Cancel, fails here. From here on sME holds the converted number iX.
+            iX = Integer.Parse(sME)
+            sME = iX.ToString
         Catch ex As Exception
             strX = "Die eingegebene Mediennummer ist keine Zahl!" & vbCrLf &
                     "Es wird keine Ersetzung vorgenommen."
