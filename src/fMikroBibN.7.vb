@@ -115,6 +115,11 @@ Partial Public Class fMikroBibN
         ' the database, not from tMed, so the database marks have to match the in-memory marks
         ' first.
         MarkierungenMedInDatenbank()
+        If Not bMarkDbOk Then
+            vMed.RowFilter = sFilO
+            vMed.Sort = sSrtO
+            Exit Sub
+        End If
         ' Ergänzungsbibliotheken sind problematisch, weil nicht was für immer weg ist sondern eine Ursprungbibliothek hat
         sMeld = MarkierungPruefen2()
         If sMeld <> "" Then
@@ -309,6 +314,11 @@ Partial Public Class fMikroBibN
             End If
             ' Die Markierungen setzen
             MarkierungenMedInDatenbank()
+            If Not bMarkDbOk Then
+                vMed.RowFilter = sFilO
+                vMed.Sort = sSrtO
+                Exit Sub
+            End If
             ' The same loan, supplementary-library and reservation checks as for deletion apply
             ' here. Any hit cancels the whole export.
             sMeld = MarkierungPruefen2()
@@ -326,6 +336,8 @@ Partial Public Class fMikroBibN
             vMed.RowFilter = "BMARK=True"
             ' sSrtMed stays Nothing until a column header has been clicked.
             fMbnExport.Export("Medien", vMed, sSrtMed)
+            vMed.RowFilter = sFilO
+            vMed.Sort = sSrtO
 
         Else
             ' Keine BMARK = True Medien. Einfach alle angezeigten Medien exportieren
@@ -501,7 +513,7 @@ Partial Public Class fMikroBibN
             ' tBuch has no MART: the type's systematics are listed instead, valid in the view and in SQL.
             Dim sSysArt As String = "''"
             For Each r As DataRow In dsDB.Tables("tSys").Select("MART Like '%" + FilterWert(sWrodt) + "%'")
-                sSysArt &= ",'" & FilterWert(r("SYS").ToString) & "'"
+                sSysArt &= ",'" & r("SYS").ToString.Replace("'", "''") & "'"
             Next
             sbF.Append("(SYS IN (" & sSysArt & "))")
             bHatF = True
@@ -514,10 +526,21 @@ Partial Public Class fMikroBibN
     ''' <summary>
     ''' Suchtext als Zeichenkette im Filter: Hochkomma wird verdoppelt
     ''' </summary>
-    Private Shared Function FilterWert(ByVal sText As String) As String
+    Friend Shared Function FilterWert(ByVal sText As String) As String
         ' Example: O'Brien becomes O''Brien, so the quote does not end the string literal in the
-        ' filter.
-        Return sText.Replace("'", "''")
+        ' filter. Wildcards and the opening bracket are enclosed in brackets so they match literally.
+        Dim sbW As New StringBuilder
+        For Each c As Char In sText
+            Select Case c
+                Case "'"c
+                    sbW.Append("''")
+                Case "["c, "*"c, "%"c, "_"c
+                    sbW.Append("[").Append(c).Append("]")
+                Case Else
+                    sbW.Append(c)
+            End Select
+        Next
+        Return sbW.ToString
     End Function
 
     ''' <summary>
@@ -606,6 +629,9 @@ Partial Public Class fMikroBibN
         End If
 
     End Function
+
+    Private bMarkDbOk As Boolean
+
     ''' <summary>
     ''' Übernimmt die Markierungen der View-Zeilen in die DB
     ''' Wir müssen bei der Verwendung der Dataview vMed aufpassen, denn diese
@@ -618,6 +644,7 @@ Partial Public Class fMikroBibN
         Dim SQL As String     ' SQL Befehl
 
         Me.Cursor = Cursors.WaitCursor
+        bMarkDbOk = True
 
         ' Markierungen aller Medien aufheben
         SQL = "UPDATE tBuch SET BMARK=False;"
@@ -631,6 +658,8 @@ Partial Public Class fMikroBibN
             Me.Cursor = Cursors.Default
             sMeld = "Fehler in MarkierungenMedInDatenbank()"
             MsgBox(ex.Message, vbCritical, sMeld)
+            bMarkDbOk = False
+            Exit Sub
         End Try
 
         ' Die markierten Medien markieren (im Filter von vMed.)
