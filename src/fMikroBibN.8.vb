@@ -26,9 +26,10 @@ Partial Public Class fMikroBibN
                 End If
             End Using
         Catch ex As Exception
-            ' An exception here only shows the message. The method then goes on to the reservation
-            ' check with bOk still True.
+            ' An exception here shows the message and the medium is not approved for moving out.
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in AlAuslagerungOK(1)")
+            bOk = False
+            Return bOk
         End Try
 
         'Wurde das Medium zwischenzeitlich reserviert?
@@ -47,6 +48,7 @@ Partial Public Class fMikroBibN
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in AlAuslagerungOK(2)")
+            bOk = False
         End Try
 
         Return bOk
@@ -482,9 +484,9 @@ Partial Public Class fMikroBibN
     Private Sub rbtTagS_CheckedChanged(sender As Object, e As EventArgs) Handles rbtTagS.CheckedChanged
         Dim dVon As Date
 
-        If rbtTagS.Checked Then
+        If rbtTagS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
-            ' Requires txtBisS to hold a date. There is no Try here, so CDate throws otherwise.
+            ' Only runs when txtBisS holds a date.
             dVon = CDate(txtBisS.Text)
             ' "d.M.yyyy" writes day and month without leading zeros, for example 5.3. followed by
             ' the four-digit year.
@@ -496,7 +498,7 @@ Partial Public Class fMikroBibN
     Private Sub rbtWocheS_CheckedChanged(sender As Object, e As EventArgs) Handles rbtWocheS.CheckedChanged
         Dim dVon As Date
 
-        If rbtWocheS.Checked Then
+        If rbtWocheS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             dVon = dVon.AddDays(-7)
@@ -508,7 +510,7 @@ Partial Public Class fMikroBibN
     Private Sub rbtMonatS_CheckedChanged(sender As Object, e As EventArgs) Handles rbtMonatS.CheckedChanged
         Dim dVon As Date
 
-        If rbtMonatS.Checked Then
+        If rbtMonatS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             ' AddMonths keeps the day where possible and otherwise takes the last day of the
@@ -522,7 +524,7 @@ Partial Public Class fMikroBibN
     Private Sub rbtJahrS_CheckedChanged(sender As Object, e As EventArgs) Handles rbtJahrS.CheckedChanged
         Dim dVon As Date
 
-        If rbtJahrS.Checked Then
+        If rbtJahrS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             ' AddYears from 29 February into a non-leap year gives 28 February.
@@ -535,7 +537,7 @@ Partial Public Class fMikroBibN
     Private Sub rbt2JahrS_CheckedChanged(sender As Object, e As EventArgs) Handles rbt2JahrS.CheckedChanged
         Dim dVon As Date
 
-        If rbt2JahrS.Checked Then
+        If rbt2JahrS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             dVon = dVon.AddYears(-2)
@@ -547,7 +549,7 @@ Partial Public Class fMikroBibN
     Private Sub rbt3JahrS_CheckedChanged(sender As Object, e As EventArgs) Handles rbt3JahrS.CheckedChanged
         Dim dVon As Date
 
-        If rbt3JahrS.Checked Then
+        If rbt3JahrS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             dVon = dVon.AddYears(-3)
@@ -559,7 +561,7 @@ Partial Public Class fMikroBibN
     Private Sub rbt5JahrS_CheckedChanged(sender As Object, e As EventArgs) Handles rbt5JahrS.CheckedChanged
         Dim dVon As Date
 
-        If rbt5JahrS.Checked Then
+        If rbt5JahrS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             dVon = dVon.AddYears(-5)
@@ -571,7 +573,7 @@ Partial Public Class fMikroBibN
     Private Sub rbt10JahrS_CheckedChanged(sender As Object, e As EventArgs) Handles rbt10JahrS.CheckedChanged
         Dim dVon As Date
 
-        If rbt10JahrS.Checked Then
+        If rbt10JahrS.Checked AndAlso IsDate(txtBisS.Text) Then
             txtVonS.BackColor = cGRAU
             dVon = CDate(txtBisS.Text)
             dVon = dVon.AddYears(-10)
@@ -715,10 +717,10 @@ Partial Public Class fMikroBibN
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Speichern der Aktionsdaten")
+            Exit Sub
         End Try
 
         ZeigeAktion()
-        ' This message and ZeigeAktion run even when the UPDATE failed.
         MsgBox("Diese Aktion wird erst ab dem nächsten" & vbCrLf & "NEUSTART dieses Programmes wirksam!", MsgBoxStyle.Information, "Neue Aktion speichern")
     End Sub
 End Class
