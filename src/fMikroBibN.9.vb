@@ -70,6 +70,7 @@ Partial Public Class fMikroBibN
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Speichern der Aktionsdaten")
+            Exit Sub
         End Try
         MsgBox("Die Beendigung der Aktion wird erst ab dem nächsten" & vbNewLine _
                & "NEUSTART dieses Programmes wirksam!", MsgBoxStyle.Information, "Neue Aktion speichern")
