@@ -271,8 +271,8 @@ Module mMbnGlobal
         ' "45678930", s1 is "4567893", v becomes 3 and the result is 456.
         If lenX = nLBc Then
             s1 = Microsoft.VisualBasic.Left(sBC, lenX - 1)
-            ' A first character that is not a digit makes CInt throw, and nothing here catches it.
-            v = CInt(Microsoft.VisualBasic.Left(s1, 1))
+            ' A first character that is not a digit leaves v at 0.
+            If Not Integer.TryParse(Microsoft.VisualBasic.Left(s1, 1), v) Then v = 0
             If v > 0 Then
                 Integer.TryParse(Microsoft.VisualBasic.Right(s1, 1), v)
                 Integer.TryParse(Microsoft.VisualBasic.Left(s1, v), bcX)
