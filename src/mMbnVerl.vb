@@ -276,7 +276,7 @@ Module mMbnVerl
                         cmRUpd.Parameters.AddWithValue("BUCHNR", sBNr)
                         cmRUpd.ExecuteNonQuery()
                         dsDB.Tables("tRes").Clear()
-                        daEntl.Fill(dsDB.Tables("tRes"))
+                        daRes.Fill(dsDB.Tables("tRes"))
                     End Using
                 Catch ex As Exception
                     MsgBox(ex.Message, MsgBoxStyle.Critical, "Rückgabefehler: Reservierung")
