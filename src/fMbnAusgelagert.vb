@@ -1089,21 +1089,21 @@ Public Class fMbnAusgelagert
         sT = Trim(txtTitel.Text)
         If sT <> "" Then
             If bF Then sb.Append(" AND ")
-            sb.Append("(TITEL Like '%" & sT.Replace("'", "''") & "%')")
+            sb.Append("(TITEL Like '%" & fMikroBibN.FilterWert(sT) & "%')")
             bF = True
         End If
         '
         sT = Trim(txtAutor.Text)
         If sT <> "" Then
             If bF Then sb.Append(" AND ")
-            sb.Append("(AUTOR Like '%" & sT.Replace("'", "''") & "%')")
+            sb.Append("(AUTOR Like '%" & fMikroBibN.FilterWert(sT) & "%')")
             bF = True
         End If
         '
         sT = Trim(txtPlatz.Text)
         If sT <> "" Then
             If bF Then sb.Append(" AND ")
-            sb.Append("(PLATZEXT Like '%" & sT.Replace("'", "''") & "%')")
+            sb.Append("(PLATZEXT Like '%" & fMikroBibN.FilterWert(sT) & "%')")
             bF = True
         End If
         ' beide Datum gleichzeitig und einzeln abfragen:

@@ -57,10 +57,10 @@ Public Class fMbnAutor
 
     Private Sub cmdSuch_Click(sender As Object, e As EventArgs) Handles cmdSuch.Click
 
-        ' Single quotes are doubled so the search text cannot end the filter literal. The % on
-        ' both sides makes it a substring match. For example, O'Neil gives AUTOR Like '%O''Neil%',
-        ' and empty text gives '%%'.
-        vAutor.RowFilter = "AUTOR Like '%" & Replace(Trim(txtSuch.Text), "'", "''") & "%'"
+        ' FilterWert doubles single quotes and brackets wildcards, so the search text cannot end
+        ' the filter literal or act as a pattern. The % on both sides makes it a substring match.
+        ' For example, O'Neil gives AUTOR Like '%O''Neil%', and empty text gives '%%'.
+        vAutor.RowFilter = "AUTOR Like '%" & fMikroBibN.FilterWert(Trim(txtSuch.Text)) & "%'"
 
         AnzahlAnzeigen()
 

@@ -374,27 +374,27 @@ Public Class fMbnInventur
         '# Mit Titel suchen (like)
         If sTit <> "" Then
             If bIV = True Then sSuch = sSuch & " AND "
-            ' Single quotes are doubled so the text stays inside the DataView Like literal; the %
-            ' on both sides matches the text anywhere.
-            sSuch = sSuch & "(TITEL Like '%" & sTit.Replace("'", "''") & "%')"
+            ' FilterWert doubles single quotes and brackets wildcards, so the text stays inside the
+            ' DataView Like literal; the % on both sides matches the text anywhere.
+            sSuch = sSuch & "(TITEL Like '%" & fMikroBibN.FilterWert(sTit) & "%')"
             bIV = True
         End If
         '# Mit Autor suchen (like)
         If sAut <> "" Then
             If bIV = True Then sSuch = sSuch & " AND "
-            sSuch = sSuch & "(AUTOR Like '%" & sAut.Replace("'", "''") & "%')"
+            sSuch = sSuch & "(AUTOR Like '%" & fMikroBibN.FilterWert(sAut) & "%')"
             bIV = True
         End If
         '# Mit System suchen (like)
         If sSys <> "" Then
             If bIV = True Then sSuch = sSuch & " AND "
-            sSuch = sSuch & "(SYS Like '%" & sSys.Replace("'", "''") & "%')"
+            sSuch = sSuch & "(SYS Like '%" & fMikroBibN.FilterWert(sSys) & "%')"
             bIV = True
         End If
         '# Mit Standort suchen (like)
         If sPlatz <> "" Then
             If bIV = True Then sSuch = sSuch & " AND "
-            sSuch = sSuch & "(PLATZ Like '%" & sPlatz.Replace("'", "''") & "%')"
+            sSuch = sSuch & "(PLATZ Like '%" & fMikroBibN.FilterWert(sPlatz) & "%')"
             bIV = True
         End If
         '# Gesamtes Suchkriterium - bis hierher

@@ -443,8 +443,8 @@ Partial Public Class fMikroBibN
                 bSU = True
             End If
         End If
-        ' Single quotes are doubled because the text is placed inside a quoted literal.
-        sA = Trim(txtNameB.Text).Replace("'", "''")
+        ' FilterWert doubles single quotes and brackets wildcards, as the text is placed inside a quoted Like literal.
+        sA = FilterWert(Trim(txtNameB.Text))
         If sA <> "" Then
             If bSU Then
                 sFilt.Append(" AND ")
@@ -452,7 +452,7 @@ Partial Public Class fMikroBibN
             sFilt.Append("(FNAME Like '%" & sA & "%')")
             bSU = True
         End If
-        sA = Trim(txtVNameB.Text).Replace("'", "''")
+        sA = FilterWert(Trim(txtVNameB.Text))
         If sA <> "" Then
             If bSU Then
                 sFilt.Append(" AND ")
@@ -460,7 +460,7 @@ Partial Public Class fMikroBibN
             sFilt.Append("(VNAME Like '%" & sA & "%')")
             bSU = True
         End If
-        sA = Trim(txtOrtB.Text).Replace("'", "''")
+        sA = FilterWert(Trim(txtOrtB.Text))
         If sA <> "" Then
             If bSU Then
                 sFilt.Append(" AND ")
@@ -468,7 +468,7 @@ Partial Public Class fMikroBibN
             sFilt.Append("(ORT Like '%" & sA & "%')")
             bSU = True
         End If
-        sA = Trim(txtStrB.Text).Replace("'", "''")
+        sA = FilterWert(Trim(txtStrB.Text))
         If sA <> "" Then
             If bSU Then
                 sFilt.Append(" AND ")

@@ -86,7 +86,9 @@ Namespace Global.System.Data.OleDb
 
         Public Overrides Function Invoke(args As Object()) As Object
             If IsDBNull(args(0)) OrElse IsDBNull(args(1)) OrElse args(0) Is Nothing OrElse args(1) Is Nothing Then Return DBNull.Value
-            Dim sMuster = "^" & Regex.Escape(CStr(args(0))).Replace("%", ".*").Replace("_", ".") & "$"
+            ' % and _ are the wildcards; a one-character list such as [_] stands for that character.
+            Dim sMuster = "^" & Regex.Replace(CStr(args(0)), "\[(.)\]|.", Function(m) If(m.Groups(1).Success, Regex.Escape(m.Groups(1).Value),
+                If(m.Value = "%", ".*", If(m.Value = "_", ".", Regex.Escape(m.Value)))), RegexOptions.Singleline) & "$"
             Return If(Regex.IsMatch(Convert.ToString(args(1), CultureInfo.InvariantCulture), sMuster,
                                     RegexOptions.IgnoreCase Or RegexOptions.Singleline Or RegexOptions.CultureInvariant), 1, 0)
         End Function
