@@ -526,8 +526,8 @@ Partial Public Class fMikroBibN
         '-
         txtVonS.BackColor = cROSA
         ' Enter rewrites the date as d.M.yyyy without leading zeros and moves on to the search
-        ' button. CDate parses with the current culture and throws on text that is not a date.
-        If eventArgs.KeyCode = Keys.Enter Then
+        ' button. CDate parses with the current culture; text that is not a date stays as it is.
+        If eventArgs.KeyCode = Keys.Enter AndAlso IsDate(txtVonS.Text) Then
             dh = CDate(txtVonS.Text)
             txtVonS.Text = Format(dh, "d.M.yyyy")
             cmdEntlS.Select()
@@ -542,7 +542,7 @@ Partial Public Class fMikroBibN
         Dim dh As Date
         '-
         txtBisS.BackColor = cROSA
-        If eventArgs.KeyCode = Keys.Enter Then
+        If eventArgs.KeyCode = Keys.Enter AndAlso IsDate(txtBisS.Text) Then
             dh = CDate(txtBisS.Text)
             txtBisS.Text = Format(dh, "d.M.yyyy")
             cmdEntlS.Select()
