@@ -48,9 +48,10 @@ Partial Friend Class fMbnMedium
 		Try
 			s = "SELECT Max(BUCHNR) AS MaxNNr FROM tBuch;"
 			Using cmd As New OleDbCommand(s, cnDB)
-				' Max over an empty tBuch returns DBNull, so the cast throws and the catch shows
-				' the error instead of setting a number.
-				txtBNr.Text = CStr(CType(cmd.ExecuteScalar(), Integer) + 1)
+				' Max over an empty tBuch returns DBNull, which counts as 0.
+				Dim oMax As Object = cmd.ExecuteScalar()
+				If oMax Is Nothing OrElse oMax Is DBNull.Value Then oMax = 0
+				txtBNr.Text = CStr(CType(oMax, Integer) + 1)
 			End Using
 			lstMedArt.Enabled = True
 			lstMedArt.BackColor = cMED
