@@ -516,7 +516,7 @@ Partial Public Class fMikroBibN
                     cmdX.ExecuteNonQuery()
                 End Using
                 dsDB.Tables("tStat").Clear()
-                daMed.Fill(dsDB.Tables("tStat"))
+                daStat.Fill(dsDB.Tables("tStat"))
                 lblAnzM.Text = grdMed.RowCount.ToString
             Catch ex As Exception
                 MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in cmdMedNrNeuM")
