@@ -333,6 +333,7 @@ Public Class fMbnStatistik
                         End Try
                     Loop
                 End If
+                drX.Close()
             End Using
         Catch ex As Exception
             Me.Cursor = Cursors.Default
@@ -420,6 +421,7 @@ Public Class fMbnStatistik
                 Else
                     Me.lstStat.Items.Add("Es wurden keine Medien entlehnt!")
                 End If
+                drX.Close()
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in Hitliste()")
@@ -463,6 +465,7 @@ Public Class fMbnStatistik
                     ' Setting DialogResult here ends the dialog that was opened with ShowDialog.
                     Me.DialogResult = DialogResult.Cancel
                 End If
+                drX.Close()
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in MedienStatistik()")
@@ -508,6 +511,7 @@ Public Class fMbnStatistik
                     Me.lstStat.Items.Add("Im oben angegebenen Zeitraum")
                     Me.lstStat.Items.Add("wurden keine neuen Medien angeschafft!")
                 End If
+                drX.Close()
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in AnkaufVonMedien()")
@@ -602,6 +606,7 @@ Public Class fMbnStatistik
                 Else
                     lstStat.Items.Add("Es gibt keine eingetragenen Lesergruppen!")
                 End If
+                drX.Close()
             End Using
 
         Catch ex As Exception
@@ -639,6 +644,7 @@ Public Class fMbnStatistik
                     Me.lstStat.Items.Add("Es gibt keine ablaufenden Zeitkarten")
                     Me.lstStat.Items.Add("für den oben genannten Zeitraum!")
                 End If
+                drK.Close()
             End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in AuslaufendeJahreskarten()")
