@@ -243,11 +243,11 @@ Public Class fMbnImport
                                     sbTitel.Append(Chr(34) & sDetail.Replace("""", """""") & Chr(34) & ",")
                                     sbZeile.Append(" " & sDetail) ' Probe einfügen
                                 End If
-                            ' EJAHR is written unquoted only when numeric, otherwise NULL.
+                            ' EJAHR is written unquoted, in invariant notation, only when numeric, otherwise NULL.
                             Case 20
                                 '   Ich habe es als String behalten
                                 If sDetail <> "" AndAlso IsNumeric(sDetail) Then
-                                    sbTitel.Append(sDetail & ",")
+                                    sbTitel.Append(CDbl(sDetail).ToString("R", Globalization.CultureInfo.InvariantCulture) & ",")
                                 Else
                                     sbTitel.Append("NULL" & ",")
                                 End If
