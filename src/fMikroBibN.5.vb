@@ -81,9 +81,9 @@ Partial Public Class fMikroBibN
         Dim sFlt As String
         Dim sSql As String
 
-        ' This needs a selected row. The index is restored after the view has been refiltered and
-        ' refilled.
-        n = grdBen.SelectedRows(0).Index
+        ' The selected row's index, 0 when none is selected, is restored after the view has been
+        ' refiltered and refilled.
+        If grdBen.SelectedRows.Count > 0 Then n = grdBen.SelectedRows(0).Index
         ' vBen is switched to the marked rows for a while, so every exit path below restores the
         ' sort and the filter.
         sSrt = vBen.Sort

@@ -562,7 +562,7 @@ Partial Public Class fMikroBibN
         MarkierungUebernehmen(grdMed)  ' Setzen aller tMed.rows BMARK
 
         ' Den aktuellen Index merken
-        nRowA = grdMed.SelectedRows(0).Index
+        If grdMed.SelectedRows.Count > 0 Then nRowA = grdMed.SelectedRows(0).Index
 
         vMed.RowFilter = "BMARK=True"            'ab jetzt sind nur mehr markierte Medien aktiv
         If vMed.Count < 1 Then
@@ -591,7 +591,7 @@ Partial Public Class fMikroBibN
         ' Filter auf jene markierten Medien die noch nicht entliehen sind, die nicht der anderen Bibliothek gehören
 
         ' Die markierten, aber noch entlehnten Medien löschen wir nicht
-        nRowA = grdMed.SelectedRows(0).Index
+        If grdMed.SelectedRows.Count > 0 Then nRowA = grdMed.SelectedRows(0).Index
         vMed.RowFilter = "(BMARK=True) AND (LNR>0)"
         nMA = vMed.Count
         If nMA > 0 Then
