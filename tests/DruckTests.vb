@@ -166,6 +166,13 @@ Public Class DruckTests
         AmVerleih(f)
         Dim t0 = Date.UtcNow
         Dim d = Assert.IsType(Of fMbnDruck)(Ui.Klick(f.cmdDruckE))
+        ' Back from the long form the page limit is rounded up to whole short pages.
+        Ui.Auf(Sub()
+                   d.rbtDrLang.Checked = True
+                   d.txtSeitenMaximal.Text = "10"
+                   d.rbtDrKurz.Checked = True
+               End Sub)
+        Assert.Equal("2", Ui.Auf(Function() d.txtSeitenMaximal.Text))
         Assert.Null(Ui.Meldung(Ui.Klick(d.cmdRet), "Der Druck wurde Abgebrochen!"))
         Assert.Contains("Der Zauberberg", Drucke(Ui.Klick(f.cmdDruckE)))
         Assert.Single(Pdfs(t0))

@@ -123,6 +123,11 @@ Public Class LeserTests
         Assert.Equal(Today.AddMonths(6), CDate(Sql("SELECT EMED FROM tLeser WHERE LNR=4;")))
         Assert.Equal(Today, CDate(Sql("SELECT ANDAT FROM tLeser WHERE LNR=4;")))
         Assert.Equal(5, Ui.Auf(Function() f.grdBen.RowCount))
+        ' Without readers yet the next number after the last is 1.
+        NeueUmgebung()
+        l = Assert.IsType(Of fMbnLeser)(Ui.Klick(Benutzer().cmdNeuB))
+        Assert.Null(Ui.Klick(l.cmdLast))
+        Assert.Equal("1", Text(l.txtLNr))
     End Sub
 
     <Fact>
@@ -373,6 +378,9 @@ Public Class LeserTests
                    g.txtPlz.Text = "4020"
                    g.txtGemeinde.Text = "Land"
                End Sub)
+        ' Enter in the last field goes on to "Neu", not to saving the list.
+        Assert.Null(Ui.Taste(g.txtGemeinde, Keys.Enter))
+        Assert.Same(g.cmdPlzNeu, Ui.Auf(Function() g.ActiveControl))
         Assert.Null(Ui.Klick(g.cmdPlzNeu))
         Assert.Equal("4020|Land", Sql("SELECT PLZ||'|'||GEMEINDE FROM tPlz WHERE ORT='Dorf';"))
         Ui.Auf(Sub() g.grdPlz.Rows(1).Cells("Plz").Value = 1010)

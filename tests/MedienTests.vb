@@ -53,6 +53,7 @@ Public Class MedienTests
         Assert.Equal("2", Suche(f, f.txtPlatzM, "R2"))
         Assert.Equal("1", Suche(f, f.txtWabuM, "EB7"))
         Assert.Equal("1", Suche(f, f.txtArt, "CD"))
+        Assert.Equal("0", Suche(f, f.txtArt, "C[D"))
         Assert.Equal("1", Suche(f, f.txtLNrM, "e"))
         Assert.Equal("3", Suche(f, f.txtLNrM, "n"))
         Assert.Equal("1", Suche(f, f.txtLNrM, "1"))
@@ -156,6 +157,11 @@ Public Class MedienTests
         Assert.Equal("Momo", Sql("SELECT TITEL FROM tBuch WHERE BUCHNR=4;"))
         Assert.Null(Ui.Klick(m.cmdRetM))
         Assert.Equal(6, Ui.Auf(Function() f.grdMed.RowCount))
+        ' Without media yet the next number after the last is 1.
+        NeueUmgebung()
+        m = Assert.IsType(Of fMbnMedium)(Ui.Klick(MedienTab().cmdNeuM))
+        Assert.Null(Ui.Klick(m.cmdLast))
+        Assert.Equal("1", Ui.Auf(Function() m.txtBNr.Text))
     End Sub
 
     <Fact>
@@ -347,6 +353,12 @@ Public Class MedienTests
         Assert.Null(Ui.Meldung(Ui.Klick(f.cmdKillListM), "Sollen die 2 markierten", DialogResult.Yes))
         Assert.Equal("2,5", Sql("SELECT group_concat(BUCHNR) FROM tBuch;"))
         Assert.Equal("2", Anzahl(f))
+        ' "_" in the search is the character itself, in the list and in the database's marks.
+        NeueUmgebung(Medien & "INSERT INTO tBuch (BUCHNR, SYS, TITEL) VALUES (7, 'ALLG', 'Teil_1'), (8, 'ALLG', 'Teil 1');")
+        f = MedienTab()
+        Assert.Equal("1", Suche(f, f.txtTitelM, "Teil_1"))
+        Assert.Null(Ui.Klick(f.cmdAlleMarkM))
+        Assert.Equal("7", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BMARK;"))
     End Sub
 
     <Fact>
@@ -751,6 +763,9 @@ Public Class MedienTests
         Assert.Null(Ui.Antworte(Ui.Klick(a.cmdAutor), DialogResult.OK, "Lindgren, Astrid"))
         Assert.Null(Ui.Klick(a.cmdAutorAlle))
         Assert.Equal("Ende,Lindgren, Astrid,Tolkien,Tolkien, Christopher,Zuckowski", Sql("SELECT group_concat(AUTOR) FROM (SELECT AUTOR FROM tAutor ORDER BY AUTOR);"))
+        Ui.Auf(Sub() a.txtSuch.Text = "tol*")
+        Assert.Null(Ui.Klick(a.cmdSuch))
+        Assert.Equal("", Spalte(a.grdAutor, "Autor"))
         Ui.Auf(Sub() a.txtSuch.Text = "tolk")
         Assert.Null(Ui.Klick(a.cmdSuch))
         Assert.Equal("Tolkien,Tolkien, Christopher", Spalte(a.grdAutor, "Autor"))

@@ -79,6 +79,10 @@ Public Class VerleihTests
         Assert.IsType(Of fMbnWarnung)(d)
         Ohne(Ui.Meldung(d, "ungültige Eingabe im Feld"))
         Assert.Equal("", Text(f.txtLNrE))
+        ' A full-length barcode that starts with a letter is refused the same way.
+        d = Eingabe(f.txtLNrE, "Maierabc")
+        Assert.IsType(Of fMbnWarnung)(d)
+        Ohne(Ui.Meldung(d, "ungültige Eingabe im Feld"))
         ' While a reader is open another number is refused.
         Ohne(Eingabe(f.txtLNrE, "1"))
         Ohne(Ui.Meldung(Eingabe(f.txtLNrE, "2"), "Das ist während einer Entlehnung nicht erlaubt!"))
@@ -155,6 +159,13 @@ Public Class VerleihTests
         z = Assert.IsType(Of fMbnZahlen)(Ui.Taste(f.txtMediumE, Keys.Escape))
         Ohne(Ui.Klick(z.cmdNichtZahlen))
         Assert.Equal(2.5, Sql("SELECT SALDO FROM tLeser WHERE LNR=1;"))
+        ' A credit can't be paid: Enter in the amount does nothing while "Zahlen" is off.
+        f = Leser1("UPDATE tLeser SET SALDO=-3 WHERE LNR=1;")
+        z = Assert.IsType(Of fMbnZahlen)(Ui.Taste(f.txtMediumE, Keys.Escape))
+        Assert.False(Ui.Auf(Function() z.cmdZahlen.Enabled))
+        Ohne(Ui.Taste(z.txtSaldo, Keys.Enter))
+        Ohne(Ui.Klick(z.cmdNichtZahlen))
+        Assert.Equal(-3.0, Sql("SELECT SALDO FROM tLeser WHERE LNR=1;"))
     End Sub
 
     <Fact>

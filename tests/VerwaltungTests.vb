@@ -32,7 +32,8 @@ Public Class VerwaltungTests
 
     <Fact>
     Public Sub Mahnliste_zaehlt_hoch_loescht_die_Zaehler_und_wird_exportiert()
-        NeueUmgebung(Leser(1, "Huber") & Leser(2, "Maier", ", MAHN", ", 2") & Buch(5, "ALLG", 1, 40))
+        ' Berger's loan is not overdue: Berger is not listed and keeps his counter.
+        NeueUmgebung(Leser(1, "Huber") & Leser(2, "Maier", ", MAHN", ", 2") & Buch(5, "ALLG", 1, 40) & Leser(3, "Berger") & Buch(6, "ALLG", 3, 5))
         Dim f = Reiter(Anmelden(), 3)
         Dim m = Assert.IsType(Of fMbnMahn)(Ui.Klick(f.cmdMahnS))
         Assert.Equal("Mahnliste für alle Entlehnungen vor der Mahnfrist 1 (alle Medien)", Ui.Auf(Function() m.Text))
@@ -41,6 +42,7 @@ Public Class VerwaltungTests
         Assert.StartsWith("ALLG 5 Titel 5 {" & Today.AddDays(-40).ToShortDateString & "/5,71}", z(1))
         Assert.Null(Ui.Meldung(Ui.Klick(m.cmdMZplus), "Es wurden 1 Mahnzähler erhöht"))
         Assert.Equal(1L, Sql("SELECT MAHN FROM tLeser WHERE LNR=1;"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tLeser WHERE LNR=3 AND MAHN>0;"))
         Assert.False(Ui.Auf(Function() m.cmdMZplus.Enabled))
         Dim sDatei = Path.Combine(sOrdner, "Mahnungen.txt")
         Assert.Null(Ui.Datei(Ui.Klick(m.cmdDateiExport), sDatei))
@@ -195,6 +197,11 @@ Public Class VerwaltungTests
         For Each b In {f.cmdEntlS, f.cmdHitS, f.cmdMedienS, f.cmdBenutzerS, f.cmdNeuKaufS}
             Assert.Null(Ui.Meldung(Ui.Klick(b), "Entweder das Feld 'von' oder das Feld 'bis' enthält kein Datum!"))
         Next
+        ' With no date in "bis" the buttons and Enter leave the fields as they are.
+        Ui.Auf(Sub() f.txtBisS.Text = "x")
+        Assert.Equal("1.13.2020", Von(f.rbtTagS))
+        Assert.Null(Ui.Taste(f.txtBisS, Keys.Enter))
+        Assert.Equal("x", Ui.Auf(Function() f.txtBisS.Text))
     End Sub
 
     <Fact>
@@ -361,6 +368,9 @@ Public Class VerwaltungTests
             Sql("UPDATE tSys SET BEZB1A=0, BEZB2A=0;")
             g = Assert.IsType(Of fMbnAkGebSp)(Ui.Klick(f.cmdAkGebImp))
             Assert.True(Ui.Auf(Function() g.txtDateiName.ReadOnly))
+            ' Without a chosen file nothing is asked or imported; an empty last line is skipped.
+            Assert.Null(Ui.Klick(g.cmdExImp))
+            File.AppendAllText(sDatei, vbCrLf)
             Dim d = Ui.Tu(Sub() GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(g.txtDateiName, {EventArgs.Empty}))
             Assert.Null(Ui.Datei(d, sDatei))
             d = Ui.Meldung(Ui.Klick(g.cmdExImp), "wirklich durch die Neuen ersetzt werden", DialogResult.Yes)
