@@ -1,5 +1,5 @@
 ''' <summary>
-''' Tab Medien and the media forms (issue 6): search, add, edit, reserve, renumber, store out,
+''' Tab Medien and the media forms: search, add, edit, reserve, renumber, store out,
 ''' delete, mark, supplementary libraries, export, import, systematics, groups, inventory,
 ''' stored-out media and authors.
 ''' </summary>
