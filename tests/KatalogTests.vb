@@ -1,5 +1,5 @@
 ''' <summary>
-''' Job 29, the ISBN lookup in the web catalogues, against the running stand-in (stubs/Katalog).
+''' The ISBN lookup in the web catalogues, against the running stand-in (stubs/Katalog).
 ''' The program's WebClient reaches it as its proxy: KATALOG_PROXY, else http://127.0.0.1:8017.
 ''' </summary>
 Public Class KatalogTests

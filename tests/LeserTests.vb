@@ -1,4 +1,4 @@
-''' <summary>Jobs 15-22, 24, 58-60: tab Benutzer and the reader forms.</summary>
+''' <summary>Tab Benutzer and the reader forms.</summary>
 Public Class LeserTests
     ' Huber Anna (1, note, time card), Maier Bert (2, marked, reservation), Huber Carl (3, a loan).
     Private Const Leser As String =

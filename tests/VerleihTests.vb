@@ -1,4 +1,4 @@
-''' <summary>The lending desk (tab Verleih): jobs 6-13 and the fees behind them.</summary>
+''' <summary>The lending desk (tab Verleih): lending, returns, fees and reservations.</summary>
 Public Class VerleihTests
     ''' <summary>A date n days from today as the database stores it.</summary>
     Private Shared Function Tag(n As Integer) As String
@@ -40,7 +40,7 @@ Public Class VerleihTests
     End Function
 
     <Fact>
-    Public Sub Job6_Leser_aufrufen_mit_Nummer_Strichcode_und_Namensliste()
+    Public Sub Leser_aufrufen_mit_Nummer_Strichcode_und_Namensliste()
         NeueUmgebung(Bestand &
             "UPDATE tLeser SET LBEM='Ausweis zeigen', JK=" & Tag(10) & ", EMED=" & Tag(-1) & ", LENTLJ=4 WHERE LNR=1;" &
             "UPDATE tBuch SET LNR=1, VERLDAT=" & Tag(0) & " WHERE BUCHNR=5;" &
@@ -71,7 +71,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job6_unbekannte_und_ungueltige_Nummer()
+    Public Sub Unbekannte_und_ungueltige_Nummer()
         NeueUmgebung(Bestand)
         Dim f = Anmelden()
         Ohne(Ui.Meldung(Eingabe(f.txtLNrE, "77"), "Der Benutzer mit der Nummer 77" & vbNewLine & "ist nicht Mitglied in dieser Bibliothek!"))
@@ -90,7 +90,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job7_Verleihen_mit_Gebuehr_im_Voraus_und_Rueckgabe_am_selben_Tag()
+    Public Sub Verleihen_mit_Gebuehr_im_Voraus_und_Rueckgabe_am_selben_Tag()
         Dim f = Leser1("UPDATE tGeb SET VORAUS=1;")
         Ohne(Eingabe(f.txtMediumE, "5"))
         Assert.Equal({"1,50", "1"}, {Text(f.lblSaldoE), Text(f.lblEntlAnzE)})
@@ -103,7 +103,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job7_Rueckfragen_beim_Verleihen()
+    Public Sub Rueckfragen_beim_Verleihen()
         Dim f = Leser1("INSERT INTO tRes (LNR, BUCHNR, RESDAT) VALUES (2, 6, " & Tag(3) & ");" &
                        "INSERT INTO tStat (BUCHNR, LNR, VERLDAT, RETDAT) VALUES (5, 1, " & Tag(-100) & ", " & Tag(-90) & ");")
         Ohne(Ui.Meldung(Eingabe(f.txtMediumE, "99"), "Das Medium mit der Nummer 99" & vbCrLf & "ist NICHT im Bestand dieser Bibliothek!"))
@@ -122,7 +122,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job8_Rueckgabe_mit_Reservierung_Beilagen_Gebuehr_und_Statistik()
+    Public Sub Rueckgabe_mit_Reservierung_Beilagen_Gebuehr_und_Statistik()
         ' Medium 5 (KB, KIND) was lent 45 days ago; medium 7 (ALLG) is the reader's newest loan.
         Dim f = Leser1("UPDATE tBuch SET LNR=1, VERLDAT=" & Tag(-45) & ", BEILAG='1 CD' WHERE BUCHNR=5;" &
                        "UPDATE tBuch SET LNR=2, VERLDAT=" & Tag(-1) & " WHERE BUCHNR=6;" &
@@ -142,7 +142,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job9_Abrechnen_bezahlt_und_nicht_bezahlt()
+    Public Sub Abrechnen_bezahlt_und_nicht_bezahlt()
         Dim f = Leser1("UPDATE tLeser SET SALDO=2 WHERE LNR=1;" &
                        "UPDATE tBuch SET LNR=1, VERLDAT=" & Tag(-45) & " WHERE BUCHNR=5;")
         Assert.Equal("2,00", Text(f.lblSaldoE))
@@ -169,7 +169,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job10_Bemerkung_anfuegen()
+    Public Sub Bemerkung_anfuegen()
         NeueUmgebung(Bestand & "UPDATE tLeser SET LBEM='Ausweis zeigen' WHERE LNR=1;")
         Dim f = Anmelden()
         Ohne(Ui.Meldung(Eingabe(f.txtLNrE, "1"), "Ausweis zeigen", DialogResult.No))
@@ -178,7 +178,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job11_Reservieren_mit_Pruefungen()
+    Public Sub Reservieren_mit_Pruefungen()
         Dim f = Leser1("UPDATE tBuch SET LNR=1, VERLDAT=" & Tag(-1) & " WHERE BUCHNR=5;" &
                        "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (7, 'KB', 'Buch sieben', 2, " & Tag(-1) & ");" &
                        "INSERT INTO tBuch (BUCHNR, SYS, TITEL, LNR, VERLDAT) VALUES (8, 'KB', 'Buch acht', 2, " & Tag(-1) & ");" &
@@ -194,7 +194,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job12_Reservierungen_zeigen_und_loeschen()
+    Public Sub Reservierungen_zeigen_und_loeschen()
         Dim f = Leser1("UPDATE tBuch SET LNR=2, VERLDAT=" & Tag(-1) & ";" &
                        "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 5);" &
                        "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 6);")
@@ -236,7 +236,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Job13_Schon_gelesen_nach_einer_Entlehnung_fuer_1_2_3_und_5_Jahre()
+    Public Sub Schon_gelesen_nach_einer_Entlehnung_fuer_1_2_3_und_5_Jahre()
         Dim f = Leser1("INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, " & Tag(-200) & ");" &
                        "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, " & Tag(-500) & ");" &
                        "INSERT INTO tStat (BUCHNR, LNR, VERLDAT) VALUES (5, 1, " & Tag(-900) & ");" &

@@ -1,6 +1,6 @@
 ''' <summary>
-''' Reminders, statistics, fees and promotions, administration, backup and exit (jobs 39-46,
-''' 50-54, 61-66): the tabs "Mahnung, Statistik" to "Ende" of the main form.
+''' Reminders, statistics, fees and promotions, administration, backup and exit: the tabs
+''' "Mahnung, Statistik" to "Ende" of the main form.
 ''' </summary>
 Public Class VerwaltungTests
 
