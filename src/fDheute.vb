@@ -37,7 +37,7 @@ Public Class fDheute
     Private Sub txtDHeute_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDHeute.KeyDown
 
         txtDHeute.BackColor = cGELB
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             dHeute = CDate(txtDHeute.Text)
             txtDHeute.BackColor = cROSA
             ' Moving focus to cmdRet means the next Enter presses Zurück rather than re-entering

@@ -52,7 +52,7 @@ Public Class fMbnAusgelagert
         '------------------------------------------------
         Dim nMedNr As Integer
         '
-        nMedNr = BarCode(txtMedium, 13)
+        nMedNr = BarCode(txtMedium, EAN13)
         If bAus Then
             MediumAuslagern(nMedNr)
         Else
@@ -71,7 +71,7 @@ Public Class fMbnAusgelagert
         '
         txtMedium.BackColor = cROSA
         If e.KeyCode = Keys.Return Then
-            nMedNr = BarCode(txtMedium, 13)
+            nMedNr = BarCode(txtMedium, EAN13)
             If bAus Then
                 MediumAuslagern(nMedNr)
             Else
@@ -1176,7 +1176,7 @@ Public Class fMbnAusgelagert
         '
         txtVonNr.BackColor = cROSA
         If e.KeyCode = Keys.Return Then
-            txtVonNr.Text = BarCode(txtVonNr, 13).ToString
+            txtVonNr.Text = BarCode(txtVonNr, EAN13).ToString
             ' springt ins Feld BisNr
             txtBisNr.Select()
         End If
@@ -1185,7 +1185,7 @@ Public Class fMbnAusgelagert
         '
         txtBisNr.BackColor = cROSA
         If e.KeyCode = Keys.Return Then
-            txtBisNr.Text = BarCode(txtBisNr, 13).ToString
+            txtBisNr.Text = BarCode(txtBisNr, EAN13).ToString
             ' springt aus dem Feld
             cmdSuch_Click(hO, e)
         End If

@@ -58,7 +58,7 @@ Public Class fMbnInventur
         If e.KeyCode <> Keys.Return Then Exit Sub
         ' A result below 1 means the input was rejected; the field is cleared so the next scan
         ' starts fresh.
-        nNrM = BarCode(txtMedium, 13)
+        nNrM = BarCode(txtMedium, EAN13)
         If nNrM < 1 Then
             fMbnWarnung.Warnton("Der Mediencode wurde nicht angenommen!")
             txtMedium.Select()
@@ -513,7 +513,7 @@ Public Class fMbnInventur
         ' runs.
         txtVonNr.BackColor = cROSA
         If e.KeyCode <> Keys.Return Then Exit Sub
-        nNrM = BarCode(txtVonNr, 13)
+        nNrM = BarCode(txtVonNr, EAN13)
         If nNrM < 1 Then
             fMbnWarnung.Warnton("Der Mediencode wurde nicht angenommen!")
             txtVonNr.Select()
@@ -529,7 +529,7 @@ Public Class fMbnInventur
 
         txtBisNr.BackColor = cROSA
         If e.KeyCode <> Keys.Return Then Exit Sub
-        nNrM = BarCode(txtBisNr, 13)
+        nNrM = BarCode(txtBisNr, EAN13)
         If nNrM < 1 Then
             fMbnWarnung.Warnton("")
             txtBisNr.Select()

@@ -100,7 +100,7 @@ Friend Class fMbnLeser
     Private Sub cmdNext_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdNext.Click
         Dim lNr As Integer  'Lesernummer die als nächste angezeigt werden soll
         bKey = True
-        lNr = BarCode(txtLNr, 8)
+        lNr = BarCode(txtLNr, EAN8)
         If lNr < 1 Then lNr = 1
         Dim LNrS As String 'LeserNummer als String
         LNrS = CStr(lNr)

@@ -10,7 +10,7 @@ Partial Friend Class fMbnMedium
 		Dim s As String
 
 		bKey = True
-		i = BarCode(txtBNr, 13)
+		i = BarCode(txtBNr, EAN13)
 		' Numbers below 1 are raised to 1, the smallest valid medium number.
 		If i < 1 Then i = 1
 		s = CStr(i)

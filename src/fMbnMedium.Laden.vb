@@ -226,7 +226,7 @@ Partial Friend Class fMbnMedium
         If v = True Or w = True Then Exit Sub
 
         Dim oVal As Object = New Object
-        Dim sBNr As String = BarCode(txtBNr, 13).ToString
+        Dim sBNr As String = BarCode(txtBNr, EAN13).ToString
 
         ' OleDb binds ? placeholders by position, so the name given to AddWithValue has no effect.
         ' The count is 0 when no row has this BUCHNR.

@@ -429,8 +429,8 @@ Partial Public Class fMikroBibN
         Dim nB As Integer
         Dim bSU As Boolean = False
         BenutzerFilter = ""
-        nV = BarCode(txtVonNrB, 8)
-        nB = BarCode(txtBisNrB, 8)
+        nV = BarCode(txtVonNrB, EAN8)
+        nB = BarCode(txtBisNrB, EAN8)
         If nV > 0 Then
             ' A range is used only when Bis is greater than Von. Otherwise Von alone is matched
             ' exactly. Example: Von 100 and Bis 150 give (LNR>=100) AND (LNR<=150). Von 100 and

@@ -226,7 +226,7 @@ Partial Public Class fMikroBibN
 
     Private Sub txtLNrE_KeyDown(sender As Object, e As KeyEventArgs) Handles txtLNrE.KeyDown
         Dim sAnzZ As String = ""
-        If e.KeyCode = 13 Then                                       '13 = Enter (Ausleihfenster)
+        If e.KeyCode = Keys.Enter Then                                       'Enter (Ausleihfenster)
             ' A patron number is only accepted while no loan is open (nXE = -1).
             If nXE = -1 Then
                 sAnzZ = Trim(txtLNrE.Text)                           'Benutzernummer feststellen
@@ -235,7 +235,7 @@ Partial Public Class fMikroBibN
                 Else
                     ' The cleaned-up number is written back so the field shows what is used for
                     ' the lookup.
-                    sAnzZ = BarCode(txtLNrE, 8)
+                    sAnzZ = BarCode(txtLNrE, EAN8)
                     txtLNrE.Text = sAnzZ                             'Bennutzernummer in die Maske schreiben
                     sLNr = sAnzZ
                     ' These values are refused; -1 is also the number used to show an empty loan
@@ -287,7 +287,7 @@ Partial Public Class fMikroBibN
             End If
         End If
 
-        If e.KeyCode = 27 Then                                             '27 = Escape im Ausleihfenster
+        If e.KeyCode = Keys.Escape Then                                             'Escape im Ausleihfenster
             ' Escape clears the desk only while nXE is not above 0; once it is, the fields stay as
             ' they are.
             If nXE <= 0 Then
@@ -351,7 +351,7 @@ Partial Public Class fMikroBibN
     End Sub
 
     Private Sub lstNameE_KeyUp(sender As Object, e As KeyEventArgs) Handles lstNameE.KeyUp
-        If e.KeyCode = 27 Then                                             '27 = Escape im Ausleihfenster
+        If e.KeyCode = Keys.Escape Then                                             'Escape im Ausleihfenster
             ' Escape in the name box only resets while no patron has been accepted.
             If nXE = -1 Then                                                'Vorgang abbrechen, zurück auf start
                 Call VerleihFelderLeeren()
@@ -366,7 +366,7 @@ Partial Public Class fMikroBibN
     ''' lstNameE_Leave.
     ''' </summary>
     Private Sub lstNameE_KeyDown(sender As Object, e As KeyEventArgs) Handles lstNameE.KeyDown
-        If e.KeyCode = 13 Then
+        If e.KeyCode = Keys.Enter Then
             txtMediumE.Select()
         End If
     End Sub

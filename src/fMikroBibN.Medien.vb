@@ -457,8 +457,8 @@ Partial Public Class fMikroBibN
         ' Die Suchkriterien-UI in eine Dataview Filter wandeln
         sFil = ""
         bHatF = False
-        nVM = mMbnGlobal.BarCode(txtVonNrM, 13)
-        nBM = mMbnGlobal.BarCode(txtBisNrM, 13)
+        nVM = mMbnGlobal.BarCode(txtVonNrM, EAN13)
+        nBM = mMbnGlobal.BarCode(txtBisNrM, EAN13)
         ' A range is used only when Bis is greater than Von. Example: Von 100, Bis 150 gives
         ' "(BUCHNR>=100) AND (BUCHNR<=150)". Von 100 with Bis 100, Bis 90 or no Bis gives
         ' "(BUCHNR=100)". Bis alone without Von is ignored.
@@ -715,7 +715,7 @@ Partial Public Class fMikroBibN
             ' Ein [Return] kommt von einem Leser, wenn der Code beendet ist.
 
             ' Gültigkeit des Textes überprüfen, muss eine Zahl sein
-            nVM = BarCode(txtVonNrM, 13)
+            nVM = BarCode(txtVonNrM, EAN13)
             If nVM > 0 Then
                 txtVonNrM.Text = nVM.ToString
                 ' Den Rest machen die anderen Suchfelder

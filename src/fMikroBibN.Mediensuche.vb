@@ -18,8 +18,8 @@ Partial Public Class fMikroBibN
     Private Sub txtVonNrB_KeyDown(sender As Object, e As KeyEventArgs) Handles txtVonNrB.KeyDown
         txtVonNrB.BackColor = cROSA
         If e.KeyCode = Keys.Enter Then
-            Dim iNr As Integer, iNrStart As Integer = 8
-            iNr = BarCode(txtVonNrB, iNrStart)
+            Dim iNr As Integer
+            iNr = BarCode(txtVonNrB, EAN8)
             If iNr > 0 Then
                 txtVonNrB.Text = iNr.ToString
                 txtBisNrB.Select()
@@ -182,8 +182,8 @@ Partial Public Class fMikroBibN
                 txtVonNrM.Select()
                 Exit Sub
             End If
-            Dim iNr As Integer, iNrStart As Integer = 13
-            iNr = BarCode(txtVonNrM, iNrStart)
+            Dim iNr As Integer
+            iNr = BarCode(txtVonNrM, EAN13)
             If iNr < 1 Then
                 MsgBox("Das Feld 'von Nr.' enthält eine ungültigen Wert!", MsgBoxStyle.Information, strX)
                 txtVonNrM.Select()
@@ -192,8 +192,8 @@ Partial Public Class fMikroBibN
             ' The converted number replaces the scanned text before MedienFilter is built.
             txtVonNrM.Text = iNr.ToString
             If strBis <> "" Then
-                Dim iNrB As Integer, iNrStartB As Integer = 13
-                iNrB = BarCode(txtBisNrM, iNrStartB)
+                Dim iNrB As Integer
+                iNrB = BarCode(txtBisNrM, EAN13)
                 If iNrB < 1 Then
                     MsgBox("Das Feld 'bis Nr.' enthält eine ungültigen Wert!", MsgBoxStyle.Information, strX)
                     txtBisNrM.Select()

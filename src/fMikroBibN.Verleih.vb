@@ -16,7 +16,7 @@ Partial Public Class fMikroBibN
             Dim nMedium As Integer
             ' Media numbers are read with length 13, reader numbers with 8. A result below 1 is
             ' rejected, and the message suggests a reader number was scanned by mistake.
-            nMedium = BarCode(txtMediumE, 13)
+            nMedium = BarCode(txtMediumE, EAN13)
             If nMedium > 0 Then txtMediumE.Text = nMedium.ToString
             If nMedium < 1 Then
                 Dim sMeld1 As String
@@ -477,7 +477,7 @@ Partial Public Class fMikroBibN
                 Exit Sub
             End If
             Dim nVonNr, nBisNr As Integer
-            nVonNr = BarCode(txtVonNrB, 8)
+            nVonNr = BarCode(txtVonNrB, EAN8)
             If nVonNr < 1 Then
                 MsgBox("Das Feld 'von Nr.' enthält eine ungültigen Wert!", MsgBoxStyle.Information, sText1)
                 txtVonNrB.Select()
@@ -486,7 +486,7 @@ Partial Public Class fMikroBibN
             ' Normalized numbers are written back into the boxes before the filter is built.
             txtVonNrB.Text = nVonNr.ToString
             If sBisNr <> "" Then
-                nBisNr = BarCode(txtBisNrB, 8)
+                nBisNr = BarCode(txtBisNrB, EAN8)
                 If nBisNr < 1 Then
                     MsgBox("Das Feld 'bis Nr.' enthält eine ungültigen Wert!", MsgBoxStyle.Information, sText1)
                     txtBisNrB.Select()
