@@ -93,7 +93,7 @@ Public Class fMbnImport
         hDrInfo.nLang = -1 '   Immer mit Seitenvorschaubild ausstatten!
         ' Estimates 60 list lines per page, roughly rounded up: 60 items give 1 page, 61 give 2, 1
         ' item gives 1.
-        hDrInfo.nSMax = CInt(lstImport.Items.Count / 60 + 0.499)
+        hDrInfo.nSMax = CInt(lstImport.Items.Count / ZEILENJESEITE + 0.499)
         ' Vor dem Ausdruck "Abfrage" drucken laut Seitenabschätzung
         fMbnDruck.ShowDialog()
         ' A value below 1 after the print dialog means the user cancelled.

@@ -104,7 +104,7 @@ Public Class fMbnJKEB
         hDrInfo.nLang = -1      'Vorerst keine Längenanpassung
         ' Page count at 60 rows per page, rounded up. For example, 61 rows gives 61/60 + 0.499 =
         ' 1.516, so 2 pages; 120 rows gives 2.499, so 2; 1 row gives 0.516, so 1.
-        hDrInfo.nSMax = CType((iZn) / 60 + 0.499, Integer)
+        hDrInfo.nSMax = CType((iZn) / ZEILENJESEITE + 0.499, Integer)
         hDrInfo.vwX = vAnz
         '--- Ende Sammlung der Parameter für Druckvorbereitung
 

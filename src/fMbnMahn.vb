@@ -422,7 +422,7 @@ Friend Class fMbnMahn
         hDrInfo.nSMax = 0
         ' One page per 60 list lines, rounded by CInt. Example: 130 lines give 2.17 + 0.499 =
         ' 2.67, so 3 pages; 61 lines already give 2.
-        hDrInfo.nSMax = CInt((lstMahn.Items.Count / 60) + 0.499)   'es kann unter Umständen eine Seite zuviel kommen!
+        hDrInfo.nSMax = CInt((lstMahn.Items.Count / ZEILENJESEITE) + 0.499)   'es kann unter Umständen eine Seite zuviel kommen!
 
         fMbnDruck.ShowDialog()
         ' A value below 1 after fMbnDruck closes is taken as a cancelled print.

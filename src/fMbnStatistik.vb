@@ -111,7 +111,7 @@ Public Class fMbnStatistik
             ' Adding 0.499 pushes a partly filled page past the .5 mark, so rounding to a whole
             ' number counts it as a page. Example: 61 lines give 1.516, which rounds to 2 pages;
             ' exactly 60 lines give 1.499, which stays 1 page.
-            hDrInfo.nSMax = Me.lstStat.Items.Count() / 60 + 0.499   ' Anzahl der Seiten max.60 Zeilen/Seite
+            hDrInfo.nSMax = Me.lstStat.Items.Count() / ZEILENJESEITE + 0.499   ' Anzahl der Seiten max.60 Zeilen/Seite
 
             fMbnDruck.ShowDialog()
             ' The print dialog signals cancellation by leaving nSMax below 1.
