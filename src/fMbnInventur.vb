@@ -555,7 +555,7 @@ Public Class fMbnInventur
         If e.KeyCode = Keys.Return Then cmdSuch.Select()
     End Sub
 
-    Private Sub txtPlatz_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPlatzS.KeyDown
+    Private Sub txtPlatzS_KeyDown(sender As Object, e As KeyEventArgs) Handles txtPlatzS.KeyDown
         txtPlatzS.BackColor = cROSA
         If e.KeyCode = Keys.Return Then cmdSuch.Select()
     End Sub

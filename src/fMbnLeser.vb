@@ -23,7 +23,7 @@ Friend Class fMbnLeser
         End Using
     End Sub
 
-    Private Sub fMbLeser_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
+    Private Sub fMbnLeser_Load(ByVal eventSender As Object, ByVal eventArgs As EventArgs) Handles MyBase.Load
         '
         'Die Werte für das Bearbeiten von Lesern werden beim Laden des Formulars festgelegt:
         '   1. Positionierung des Fensters auf dem Bildschirm
@@ -1154,7 +1154,7 @@ Friend Class fMbnLeser
         txtEMNr.BackColor = cBENA
     End Sub
 
-    Private Sub txttxtEMNr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtEMNr.Leave
+    Private Sub txtEMNr_Leave(ByVal eventSender As System.Object, ByVal eventArgs As System.EventArgs) Handles txtEMNr.Leave
         txtEMNr.BackColor = cBEN
     End Sub
 

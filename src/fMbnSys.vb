@@ -358,7 +358,7 @@ Public Class fMbnSys
             .AutoGenerateColumns = False
             .ReadOnly = False
             ' Column 0 is Sys, the key used for DELETE; it is read-only in the grid. It keeps
-            ' index 0 because CoboboxInTabelle only removes and re-appends Ogr and Art.
+            ' index 0 because ComboboxInTabelle only removes and re-appends Ogr and Art.
             .Columns(0).ReadOnly = True
             .AllowUserToAddRows = False     ' verhindert "neue Reihe"
             .AllowUserToDeleteRows = False  ' verhindert Löschen iin Tabelle
@@ -367,7 +367,7 @@ Public Class fMbnSys
         End With
 
         ' in Entwicklungstabelle eingefügt!
-        CoboboxInTabelle()
+        ComboboxInTabelle()
 
     End Sub
 
@@ -472,7 +472,7 @@ Public Class fMbnSys
     '************************************************************************
     ' Combobox im grdSys erstellen
     '************************************************************************
-    Private Sub CoboboxInTabelle()
+    Private Sub ComboboxInTabelle()
         ' A Static local keeps its value per form instance, so the two columns are replaced only
         ' once per opened form.
         Static FirstFlag As Integer = 0             ' 0 = first time; 1 = not first...

@@ -449,7 +449,7 @@ Partial Public Class fMikroBibN
     Private Function MedienFilter() As String
         Dim sbF As New StringBuilder
         Dim sFil As String
-        Dim sWrodt As String
+        Dim sWort As String
         Dim nVM As Integer
         Dim nBM As Integer
         Dim bHatF As Boolean
@@ -475,44 +475,44 @@ Partial Public Class fMikroBibN
         End If
         ' Text criteria match as substrings and are joined with AND. txtLNrM is not part of this
         ' filter.
-        sWrodt = Trim(txtTitelM.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtTitelM.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(TITEL Like '%" + FilterWert(sWrodt) + "%')")
+            sbF.Append("(TITEL Like '%" + FilterWert(sWort) + "%')")
             bHatF = True
         End If
-        sWrodt = Trim(txtAutorM.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtAutorM.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(AUTOR Like '%" + FilterWert(sWrodt) + "%')")
+            sbF.Append("(AUTOR Like '%" + FilterWert(sWort) + "%')")
             bHatF = True
         End If
-        sWrodt = Trim(txtSysM.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtSysM.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(SYS Like '%" + FilterWert(sWrodt) + "%')")
+            sbF.Append("(SYS Like '%" + FilterWert(sWort) + "%')")
             bHatF = True
         End If
-        sWrodt = Trim(txtPlatzM.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtPlatzM.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(PLATZ Like '%" + FilterWert(sWrodt) + "%')")
+            sbF.Append("(PLATZ Like '%" + FilterWert(sWort) + "%')")
             bHatF = True
         End If
         ' Suche nach Ergänzungsbibliothek
-        sWrodt = Trim(txtWabuM.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtWabuM.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
-            sbF.Append("(WABU Like '%" + FilterWert(sWrodt) + "%')")
+            sbF.Append("(WABU Like '%" + FilterWert(sWort) + "%')")
             bHatF = True
         End If
         ' Auch nach Medienart suchen für Selektiv-Zeitschriften   10/2018
-        sWrodt = Trim(txtArt.Text)
-        If sWrodt <> "" Then
+        sWort = Trim(txtArt.Text)
+        If sWort <> "" Then
             If bHatF Then sbF.Append(" AND ")
             ' tBuch has no MART: the type's systematics are listed instead, valid in the view and in SQL.
             Dim sSysArt As String = "''"
-            For Each r As DataRow In dsDB.Tables("tSys").Select("MART Like '%" + FilterWert(sWrodt) + "%'")
+            For Each r As DataRow In dsDB.Tables("tSys").Select("MART Like '%" + FilterWert(sWort) + "%'")
                 sSysArt &= ",'" & r("SYS").ToString.Replace("'", "''") & "'"
             Next
             sbF.Append("(SYS IN (" & sSysArt & "))")
