@@ -300,12 +300,9 @@ Public Class INET
     End Sub
 
     Private Shared Function HTML2Umlaut(sHtml As String) As String
-        Dim sHtml2 As String = ""
-
         ' &amp; is replaced before the umlaut entities, so a doubly escaped "&amp;auml;" also ends
         ' as "ä". Entities not listed stay as they are.
-        sHtml2 = sHtml.Replace("&not;", "").Replace("&amp;", "&").Replace("&Auml;", "Ä").Replace("&auml;", "ä").Replace("&Ouml;", "Ö").Replace("&ouml;", "ö").Replace("&Uuml;", "Ü").Replace("&uuml;", "ü").Replace("&szlig;", "ß").Replace("&eacute;", "e").Replace("&comma;", ",").Replace("&colon;", ":").Replace("&period;", ".").Replace("&rsqb;", "]").Replace("&lbrack;", " ").Replace("&rbrack;", " ").Replace("&quest;", "?")
-        Return (sHtml2)
+        Return sHtml.Replace("&not;", "").Replace("&amp;", "&").Replace("&Auml;", "Ä").Replace("&auml;", "ä").Replace("&Ouml;", "Ö").Replace("&ouml;", "ö").Replace("&Uuml;", "Ü").Replace("&uuml;", "ü").Replace("&szlig;", "ß").Replace("&eacute;", "e").Replace("&comma;", ",").Replace("&colon;", ":").Replace("&period;", ".").Replace("&rsqb;", "]").Replace("&lbrack;", " ").Replace("&rbrack;", " ").Replace("&quest;", "?")
     End Function
 
     ''' <summary>

@@ -469,7 +469,6 @@ Public Class fMbnAusgelagert
         ' für das Einsetzen in die Datenbank der
         ' ausgelagerten Bücher
         '------------------------------------------------
-        Dim sSql As String
         Dim sb As New System.Text.StringBuilder
         '
         sb.Clear()
@@ -628,8 +627,7 @@ Public Class fMbnAusgelagert
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in AuslagenSql()")
         End Try
-        sSql = sb.ToString
-        Return sSql
+        Return sb.ToString
     End Function
     Private Sub MediumRetourbuchen(ByVal nMedNr As Integer)
         '------------------------------------------------
@@ -691,7 +689,6 @@ Public Class fMbnAusgelagert
         ' für das Einsetzen in die Datenbank der
         ' Bücher
         '------------------------------------------------
-        Dim sSql As String
         Dim sb As New System.Text.StringBuilder
         '
         sb.Clear()
@@ -848,8 +845,7 @@ Public Class fMbnAusgelagert
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in RetourSql()")
         End Try
-        sSql = sb.ToString
-        Return sSql
+        Return sb.ToString
     End Function
     Private Function AuslagerungOK(ByVal nMedNr As Integer) As Boolean
         '------------------------------------------------

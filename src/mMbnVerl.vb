@@ -637,8 +637,7 @@ Module mMbnVerl
     End Function
 
     Public Function BuchKostenImVorausAR() As Double
-        Dim d As Double = 0
-        Dim dZhl, dWochen As Double
+        Dim dWochen As Double
         Dim dBez As Date
 
         If Not flVoraus Then
@@ -671,10 +670,7 @@ Module mMbnVerl
 
         ' Advance amount is nGebZr1 weeks × weekly rate × factor, e.g. 3 × 0.50 × 1.0 = 1.50.
         ' Without a matching SYS row dWochen stays 0, and so does the result.
-        dZhl = nGebZr1 * dWochen * dMultFakt
-        d = dZhl
-
-        Return d
+        Return nGebZr1 * dWochen * dMultFakt
 
     End Function
 
