@@ -227,7 +227,7 @@ Public Class DruckTests
     End Function
 
     Private Shared Function Seiten(s As String) As String()
-        Return s.TrimEnd(ChrW(12)).Split(ChrW(12))
+        Return s.TrimEnd(ControlChars.FormFeed).Split(ControlChars.FormFeed)
     End Function
 
     <Fact>
@@ -237,7 +237,7 @@ Public Class DruckTests
         Assert.Equal(2, p.Length)
         Assert.Contains("Titel 1 {", p(0))
         ' Page 1 holds the reader's line and Titel 1 to 61 (those below the paper's edge under Mono are cut off).
-        Assert.Contains("Titel 62 {", p(1).Split(ChrW(10)).First(Function(z) z.Contains("Titel")))
+        Assert.Contains("Titel 62 {", p(1).Split(ControlChars.Lf).First(Function(z) z.Contains("Titel")))
         Assert.Contains("Titel 70 {", p(1))
         Assert.DoesNotContain("Titel 1 {", p(1))
         p = Seiten(Drucke(Ui.Klick(m.cmdDruck), sSeiten:="1"))
@@ -378,9 +378,9 @@ Public Class DruckTests
     Public Sub Importliste()
         Dim f = Leiter(Medien)
         Dim sDatei = Path.Combine(sOrdner, "Import.txt")
-        File.WriteAllLines(sDatei, {"5" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Doppelt" & New String(ChrW(9), 25),
-                                    "7" & vbTab & "ALLG" & New String(ChrW(9), 6) & "Der Process" & New String(ChrW(9), 25)}.
-                       Concat(Enumerable.Range(8, 79).Select(Function(n) n & vbTab & "ALLG" & New String(ChrW(9), 6) & "Titel " & n & New String(ChrW(9), 25))))
+        File.WriteAllLines(sDatei, {"5" & vbTab & "ALLG" & New String(ControlChars.Tab, 6) & "Doppelt" & New String(ControlChars.Tab, 25),
+                                    "7" & vbTab & "ALLG" & New String(ControlChars.Tab, 6) & "Der Process" & New String(ControlChars.Tab, 25)}.
+                       Concat(Enumerable.Range(8, 79).Select(Function(n) n & vbTab & "ALLG" & New String(ControlChars.Tab, 6) & "Titel " & n & New String(ControlChars.Tab, 25))))
         Dim i = Assert.IsType(Of fMbnImport)(Klick(f, f.cmdImportM))
         Assert.Null(Ui.Datei(Ui.Klick(i.cmdImport), sDatei))
         ' 81 lines go on on a second page.

@@ -460,7 +460,7 @@ Public Class MedienTests
         Assert.Null(Ui.Meldung(Ui.Klick(f.cmdExportM), "Es gibt 2 markierte Medien!", DialogResult.No))
         Dim x = Assert.IsType(Of fMbnExport)(Ui.Meldung(Ui.Klick(f.cmdExportM), "Es gibt 2 markierte Medien!", DialogResult.Yes))
         Dim z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Markiert.txt"))
-        Assert.Equal({"1", "3"}, z.Skip(4).Take(2).Select(Function(s) s.Split(CChar(vbTab))(0).Trim()).ToArray())
+        Assert.Equal({"1", "3"}, z.Skip(4).Take(2).Select(Function(s) s.Split(ControlChars.Tab)(0).Trim()).ToArray())
         Assert.Equal("*** Ende ----------------------------------------------", z(6))
         Assert.Null(Ui.Klick(x.cmdRet))
     End Sub
@@ -517,9 +517,8 @@ Public Class MedienTests
                                "Der Titel fehlt in der Importdatei!"))
         Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("33", "", "Ohne")}), "Die Systematik fehlt in der Importdatei!"))
         Assert.Equal("30", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BUCHNR>=30;"))
-        Dim d1 = Nachher(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), Function() False)
-        Dim d = Ui.Meldung(d1, "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes)
-        Assert.Null(d)
+        Assert.Null(Ui.Meldung(Nachher(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), Function() False),
+                               "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes))
     End Sub
 
     ''' <summary>Logs in and opens a tab of the main form.</summary>
@@ -796,7 +795,7 @@ Public Class MedienTests
                    Invoke(f.grdMed, {New DataGridViewCellMouseEventArgs(f.grdMed.Columns("BTitel").Index, -1, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0))}))
         Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(f.cmdExportM))
         Dim z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Buecher.txt"))
-        Assert.Equal({"1", "5", "2"}, z.Skip(4).Take(3).Select(Function(s) s.Split(CChar(vbTab))(0).Trim()).ToArray())
+        Assert.Equal({"1", "5", "2"}, z.Skip(4).Take(3).Select(Function(s) s.Split(ControlChars.Tab)(0).Trim()).ToArray())
         Assert.Null(Ui.Klick(x.cmdRet))
     End Sub
 End Class

@@ -21,12 +21,12 @@ Partial Friend NotInheritable Class Ui
     Private Shared ReadOnly beantwortet As New HashSet(Of Form)
 
     ' Why the UI thread could not start: every later test fails with it at once.
-    Private Shared fStart As Exception
+    Private Shared fehlerStart As Exception
 
     ''' <summary>Starts the UI thread once (not in a Shared Sub New: the thread reads these fields).</summary>
     Private Shared Sub Starten()
         If ctl IsNot Nothing Then Return
-        If fStart Is Nothing Then
+        If fehlerStart Is Nothing Then
             ' The program is used with Austrian settings: dates as 31.12.2020.
             Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("de-AT")
             ' Right after xvfb-run the X server may refuse a first connection now and then (seen when
@@ -46,7 +46,7 @@ Partial Friend NotInheritable Class Ui
                                         Dim h = c.Handle
                                         ctl = c
                                     Catch ex As Exception
-                                        fStart = ex
+                                        fehlerStart = ex
                                         Return
                                     Finally
                                         bereit.Set()
@@ -61,7 +61,7 @@ Partial Friend NotInheritable Class Ui
             bereit.WaitOne()
         End If
         ' A UI thread that could not start fails the test instead of leaving it waiting.
-        If ctl Is Nothing Then Throw New InvalidOperationException("Keine Oberfläche: " & fStart.GetBaseException().Message, fStart)
+        If ctl Is Nothing Then Throw New InvalidOperationException("Keine Oberfläche: " & fehlerStart.GetBaseException().Message, fehlerStart)
     End Sub
 
     <Runtime.InteropServices.DllImport("libX11.so.6")>

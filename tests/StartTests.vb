@@ -57,8 +57,7 @@ Public Class StartTests
         NeueUmgebung("UPDATE tCfg SET BIBBEZ='Andere' WHERE CFGIX=2;")
         Dim start As fMbnStart = Nothing
         Dim d = Ui.Meldung(Starten(start), "ist keine gültige MikroBibN-Datenbank!")
-        d = Ui.Meldung(d, "hat keine gültige MikroBibN Kennung!")
-        Assert.Null(d)
+        Assert.Null(Ui.Meldung(d, "hat keine gültige MikroBibN Kennung!"))
     End Sub
 
     <Fact>

@@ -19,7 +19,7 @@ Namespace Global.System.Data.OleDb
         Public Property ConnectionString As String = ""
         Friend Sqlite As SqliteConnection
         Friend ReadOnly OffeneLeser As New List(Of OleDbDataReader)
-        Private Shared flLike As Boolean
+        Private Shared flFunktionen As Boolean
 
         ''' <summary>The file named in "Data Source=", with the platform's separator.</summary>
         Friend Shared Function Datei(sVerbindung As String, Optional ByRef sProvider As String = "") As String
@@ -42,10 +42,10 @@ Namespace Global.System.Data.OleDb
                 Throw New InvalidOperationException("Der '" & sProvider & "'-Provider ist nicht auf dem lokalen Computer registriert.")
             End If
             If Not IO.File.Exists(sDatei) Then Throw New InvalidOperationException("Die Datei '" & sDatei & "' wurde nicht gefunden.")
-            If Not flLike Then
+            If Not flFunktionen Then
                 SqliteFunction.RegisterFunction(GetType(AccessLike))
                 SqliteFunction.RegisterFunction(GetType(AccessVergleich))
-                flLike = True
+                flFunktionen = True
             End If
             Sqlite = New SqliteConnection("Data Source=" & sDatei & ";Version=3;")
             Sqlite.Open()
@@ -127,7 +127,7 @@ Namespace Global.System.Data.OleDb
             Return p
         End Function
 
-        Friend ReadOnly Property Liste1 As List(Of OleDbParameter)
+        Friend ReadOnly Property Eintraege As List(Of OleDbParameter)
             Get
                 Return liste
             End Get
@@ -162,8 +162,8 @@ Namespace Global.System.Data.OleDb
 
         Friend Sub Binden(cmd As SqliteCommand)
             cmd.Parameters.Clear()
-            For i = 0 To Parameters.Liste1.Count - 1
-                Dim p = Parameters.Liste1(i)
+            For i = 0 To Parameters.Eintraege.Count - 1
+                Dim p = Parameters.Eintraege(i)
                 Dim wert As Object = If(p.Value, DBNull.Value)
                 If p.OleDbType = OleDbType.Integer AndAlso Not IsDBNull(wert) Then wert = CInt(wert)
                 cmd.Parameters.AddWithValue("@p" & i, wert)
