@@ -75,7 +75,6 @@ Partial Public Class fMbnDruck
 		
 		Dim sDru As String
 		Dim nSeit As Integer
-        Dim temp As Integer
 
         With lstDru
 			sDru = .Text
@@ -87,8 +86,7 @@ Partial Public Class fMbnDruck
 		hDrInfo.sDrName = sDru
 		
 		' A page count that is not a number falls back to 1 page.
-		If Not Int32.TryParse(txtSeitenMaximal.Text, temp) Then temp = 1
-        nSeit = temp
+		If Not Int32.TryParse(txtSeitenMaximal.Text, nSeit) Then nSeit = 1
 
         If nSeit > 20 Then
             If MsgBox("Sind Sie sicher, dass Sie bis zu" + vbCrLf + nSeit.ToString() + " Seiten" + vbCrLf + "ausdrucken wollen?", MsgBoxStyle.Critical Or MsgBoxStyle.YesNo, "ACHTUNG") = vbNo Then
