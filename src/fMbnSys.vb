@@ -259,8 +259,6 @@ Public Class fMbnSys
     ' markierte Systematikzeile löschen
     '************************************************************************
     Private Sub cmdKill_Click(sender As Object, e As EventArgs) Handles cmdKill.Click
-        Dim i As Integer = If(Me.grdSys.SelectedRows.Count > 0, Me.grdSys.SelectedRows(0).Index, -1)
-
         MarkierteSystematikenEntfernen()
 
         dsDB.Tables("tSysB").Clear()                    'Tabelle leeren

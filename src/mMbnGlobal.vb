@@ -272,7 +272,7 @@ Module mMbnGlobal
         If lenX = nLBc Then
             s1 = Microsoft.VisualBasic.Left(sBC, lenX - 1)
             ' A first character that is not a digit leaves v at 0.
-            If Not Integer.TryParse(Microsoft.VisualBasic.Left(s1, 1), v) Then v = 0
+            Integer.TryParse(Microsoft.VisualBasic.Left(s1, 1), v)
             If v > 0 Then
                 Integer.TryParse(Microsoft.VisualBasic.Right(s1, 1), v)
                 Integer.TryParse(Microsoft.VisualBasic.Left(s1, v), bcX)
