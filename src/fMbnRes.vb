@@ -52,14 +52,15 @@ Public Class fMbnRes
                         "Reservierung löschen")
         If nErg = vbNo Then Exit Sub
         Dim nRow As Integer = grdRes.SelectedRows(0).Index
-        ' Column 2 is BuchNr, so the delete below removes every reservation for this medium
-        ' number, not only the selected row.
+        ' Column 2 is BuchNr and column 0 LNr, so only the selected reader's reservation of this
+        ' medium is deleted.
         Dim oBUCHNR As Object = grdRes.Rows(nRow).Cells(2).Value
         Dim sSQL As String = "DELETE FROM tRes" _
-                             & " WHERE BUCHNR = ?;"
+                             & " WHERE BUCHNR = ? AND LNR = ?;"
         Try
             Using cmd As OleDbCommand = New OleDbCommand(sSQL, cnDB)
                 cmd.Parameters.AddWithValue("@BUCHNR", oBUCHNR)
+                cmd.Parameters.AddWithValue("@LNR", grdRes.Rows(nRow).Cells(0).Value)
                 cmd.ExecuteNonQuery()
             End Using
         Catch ex As Exception

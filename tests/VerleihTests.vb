@@ -217,7 +217,7 @@ Public Class VerleihTests
     End Sub
 
     <Fact>
-    Public Sub Loeschen_der_letzten_Zeile_die_mehrere_Reservierungen_entfernt()
+    Public Sub Loeschen_der_letzten_Zeile_laesst_die_Reservierung_des_anderen_Lesers()
         ' Two readers reserved medium 6 (the program itself allows only one; older data may hold more).
         NeueUmgebung(Bestand & "UPDATE tBuch SET LNR=1, VERLDAT=" & Tag(-1) & ";" &
                      "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 5);" &
@@ -231,8 +231,8 @@ Public Class VerleihTests
         Dim r = Assert.IsType(Of fMbnRes)(Ui.Klick(f.cmdRes))
         Ui.Auf(Sub() r.grdRes.CurrentCell = r.grdRes.Rows(2).Cells(0))
         Ohne(Ui.Meldung(Ui.Klick(r.cmdResKill), "markierte Reservierung", DialogResult.Yes))
-        Assert.Equal(1, Ui.Auf(Function() r.grdRes.RowCount))
-        Assert.Equal(0, Ui.Auf(Function() r.grdRes.CurrentCell.RowIndex))
+        Assert.Equal("1-5,1-6", Sql("SELECT group_concat(LNR || '-' || BUCHNR) FROM tRes;"))
+        Assert.Equal(1, Ui.Auf(Function() r.grdRes.CurrentCell.RowIndex))
     End Sub
 
     <Fact>

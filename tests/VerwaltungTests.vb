@@ -403,15 +403,17 @@ Public Class VerwaltungTests
         Assert.Null(Ui.Klick(r.cmdResRet))
         r = Reservierungen(f, f.rbtResAlle)
         Assert.Equal("1-5|2-6|3-6", Zeilen(r.grdRes))
-        ' The last row goes, and with it every reservation of its medium.
+        ' The last row goes alone; reader 2's reservation of the same medium stays.
         Ui.Auf(Sub() r.grdRes.CurrentCell = r.grdRes.Rows(2).Cells(0))
         Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.No))
         Assert.Equal(3L, Sql("SELECT Count(*) FROM tRes;"))
         Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
-        Assert.Equal("1-5", Zeilen(r.grdRes))
-        Assert.Equal(1L, Sql("SELECT Count(*) FROM tRes;"))
-        Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
-        Assert.Equal("", Zeilen(r.grdRes))
+        Assert.Equal("1-5|2-6", Zeilen(r.grdRes))
+        Assert.Equal(2L, Sql("SELECT Count(*) FROM tRes;"))
+        For Each s In {"1-5", ""}
+            Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
+            Assert.Equal(s, Zeilen(r.grdRes))
+        Next
         Assert.Null(Ui.Klick(r.cmdResRet))
         Ui.Auf(Sub() f.rbtRes.Checked = True)
         ' The message comes from the form's Load: the form may be seen first.
