@@ -176,6 +176,12 @@ Public Class fMbnAusgelagert
         End If
         '
         MarkierungenInDatenbank()
+        If Not bMarkDbOk Then
+            vAL.RowFilter = vF
+            vAL.Sort = vS
+            IndexSetzen(grdMed, nLo, vAL)
+            Exit Sub
+        End If
 
         DatenAuffrischen()
 
@@ -1127,16 +1133,19 @@ Public Class fMbnAusgelagert
         If bF Then sSql = sb.ToString
         Return sSql
     End Function
+    Private bMarkDbOk As Boolean
     Private Sub MarkierungenInDatenbank()
         '------------------------------------------------
         '   Übertragung der Markierungen von der Maske
         ' in die Medien- Datenbank vAL
         '   Zuerst werden ALLE demarkiert, dann erst
         ' die angezeigten wieder markiert
+        '   Schlägt das Demarkieren fehl, ist bMarkDbOk False
         '------------------------------------------------
         Dim sSql, sNr, sT As String
         Dim nLo As Integer
         '
+        bMarkDbOk = True
         sSql = "UPDATE tBuchWeg SET BMARK=False;"
         Try
             Using cmd As New OleDbCommand(sSql, cnDB)
@@ -1146,6 +1155,8 @@ Public Class fMbnAusgelagert
             Cursor = Cursors.Default
             sT = "Fehler in MarkierungenMedInDatenbank()"
             MsgBox(ex.Message, MsgBoxStyle.Critical, sT)
+            bMarkDbOk = False
+            Exit Sub
         End Try
         ' Jetzt die markierten (durch das Anzeigen
         ' im Filter finden und eingeben

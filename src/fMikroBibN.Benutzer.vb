@@ -111,8 +111,9 @@ Partial Public Class fMikroBibN
         ' The marks are written to tLeser first because the DELETE below selects the rows by the
         ' database LMARK column, not by the view.
         Call MarkierungenBenInDatenbank()
-        ' A True result aborts the whole delete, and the view is restored unchanged.
-        If MarkBenMitEntlehnungen() Then
+        ' A True result, or marks that could not be cleared, aborts the whole delete, and the view
+        ' is restored unchanged.
+        If Not bMarkBenDbOk OrElse MarkBenMitEntlehnungen() Then
             vBen.RowFilter = sFlt
             vBen.Sort = sSrt
             Call IndexSetzen(grdBen, CInt(n), vBen)
@@ -570,9 +571,12 @@ Partial Public Class fMikroBibN
             MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler beim Löschen einer Zeitkarte")
         End Try
     End Sub
+    Private bMarkBenDbOk As Boolean
+
     ''' <summary>
     ''' Copies the in-memory marks into tLeser. All database marks are cleared first, then exactly
-    ''' the rows marked in the view are set.
+    ''' the rows marked in the view are set. If clearing fails, bMarkBenDbOk is False and nothing
+    ''' is set.
     ''' </summary>
     Private Sub MarkierungenBenInDatenbank()
         Dim sLnr As String
@@ -580,6 +584,7 @@ Partial Public Class fMikroBibN
         Dim sSql As String = "UPDATE tLeser SET LMARK=False;"
         Dim n As Integer
         Dim sMsg As String
+        bMarkBenDbOk = True
         Try
             Using comm As New OleDbCommand(sSql, cnDB)
                 comm.ExecuteNonQuery()
@@ -588,6 +593,8 @@ Partial Public Class fMikroBibN
             Cursor = Cursors.Default
             sMsg = "Fehler in MarkierungenBenInDatenbank()"
             MsgBox(ex.Message, MsgBoxStyle.Critical, sMsg)
+            bMarkBenDbOk = False
+            Exit Sub
         End Try
         ' This leaves vBen filtered to the marked rows, so callers must restore their own filter.
         vBen.RowFilter = "LMARK=True"
