@@ -135,8 +135,13 @@ Public Class fMbnImport
         '   Nummernversetzung VARIANTE (rbtVersatz)
         nVers = -1  '   nVers ergibt sich aus "Versatz" oder "Last"
         If rbtVersatz.Checked Then
-            ' Non-numeric text throws here, before the file is opened; -1 means no offset.
-            nVers = CInt(txtVersatz.Text)
+            ' Text that is not a whole number stops here, before the file is opened; -1 means no
+            ' offset.
+            If Not Int32.TryParse(txtVersatz.Text, nVers) Then
+                MsgBox("Der Versatz ist keine ganze Zahl!" & vbCrLf &
+                "Der Datenimport wird abgebrochen!", MsgBoxStyle.Exclamation + MsgBoxStyle.OkOnly, "Datenimportfehler")
+                Exit Sub
+            End If
         End If
         ' --------------------------------------------------------------------------------
         '   Sofern neue Mediennummern eingesetzt werden
@@ -187,8 +192,9 @@ Public Class fMbnImport
                         Else
                             sDetail = Trim(Mid(sAWert, nHier, nWo - nHier))
                         End If
-                        ' Moves the start past the delimiter just found.
-                        nHier = nWo + 1               ' Position zurücksetzen
+                        ' Moves the start past the delimiter just found; with none left, past the
+                        ' line's end, so the remaining fields stay empty.
+                        If nWo > 0 Then nHier = nWo + 1 Else nHier = nMax + 1 ' Position weitersetzen
                         '   Aktuelle Spalte füllen
                         ' -----------
                         Select Case nZelle

@@ -517,6 +517,15 @@ Public Class MedienTests
                                "Der Titel fehlt in der Importdatei!"))
         Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("33", "", "Ohne")}), "Die Systematik fehlt in der Importdatei!"))
         Assert.Equal("30", Sql("SELECT group_concat(BUCHNR) FROM tBuch WHERE BUCHNR>=30;"))
+        ' A short line whose last field has no separator: that field and the ones after it stay empty.
+        Assert.Null(Importieren(i, {String.Join(vbTab, {"34", "ALLG", "R9", "Autor", "", "", "", "Kurz", "", "", "X"})}))
+        Assert.Equal("Kurz|||", Sql("SELECT TITEL||'|'||ifnull(PERS2,'')||'|'||ifnull(PERS3,'')||'|'||WABU FROM tBuch WHERE BUCHNR=34;"))
+        Ui.Auf(Sub()
+                   i.rbtVersatz.Checked = True
+                   i.txtVersatz.Text = ""
+               End Sub)
+        Assert.Null(Ui.Meldung(Importieren(i, {ImportZeile("35", "ALLG", "Versetzt")}), "Der Versatz ist keine ganze Zahl!"))
+        Assert.Equal(0L, Sql("SELECT Count(*) FROM tBuch WHERE TITEL='Versetzt';"))
         Assert.Null(Ui.Meldung(Nachher(Ui.Datei(Ui.Klick(i.cmdImport), Nothing), Function() False),
                                "Wollen Sie die Suche nach einer Medienimportdatei beenden?", DialogResult.Yes))
     End Sub
