@@ -581,29 +581,29 @@ Public Class fMbnExport
       Me.Cursor = Cursors.WaitCursor
       sWabu = Trim(txtWabu.Text)
       sFlt = vXX.RowFilter
-      If sFlt = "" Then
-         sql = "SELECT * FROM tBuchWeg"
-      Else
-         sql = "SELECT * FROM tBuchWeg WHERE " & sFlt
-      End If
-      If sSrt = "" Then
-         sql += ";"
-      Else
-         sql += " ORDER BY " & sSrt & ";"
-      End If
-      dao = New OleDbDataAdapter(sql, cnDB)
       Try
-         ' A second call finds "tAL" already present; Add throws and the existing table is cleared
-         ' and refilled.
-         dtt = dsDB.Tables.Add("tAL")
-         dao.Fill(dtt)
-      Catch ex As Exception
-         dsDB.Tables("tAL").Clear()
-         dao.Fill(dsDB.Tables("tAL"))
-      End Try
-      vl = New DataView(dsDB.Tables("tAL"))
-      sw = New StreamWriter(sD, False, System.Text.Encoding.Default)
-      Try
+         If sFlt = "" Then
+            sql = "SELECT * FROM tBuchWeg"
+         Else
+            sql = "SELECT * FROM tBuchWeg WHERE " & sFlt
+         End If
+         If sSrt = "" Then
+            sql += ";"
+         Else
+            sql += " ORDER BY " & sSrt & ";"
+         End If
+         dao = New OleDbDataAdapter(sql, cnDB)
+         Try
+            ' A second call finds "tAL" already present; Add throws and the existing table is cleared
+            ' and refilled.
+            dtt = dsDB.Tables.Add("tAL")
+            dao.Fill(dtt)
+         Catch ex As Exception
+            dsDB.Tables("tAL").Clear()
+            dao.Fill(dsDB.Tables("tAL"))
+         End Try
+         vl = New DataView(dsDB.Tables("tAL"))
+         sw = New StreamWriter(sD, False, System.Text.Encoding.Default)
          sw.WriteLine("*** Ausgelagerte Medien, expotiert am " & dHeute.ToShortDateString)
          If sFlt <> "" Then
             sw.WriteLine("*** Mit Filter: " & sFlt)
@@ -611,7 +611,7 @@ Public Class fMbnExport
             sw.WriteLine("*** Export aller Mediendaten")
          End If
          sw.WriteLine("*-------------------------------------------------------")
-         nN = vXX.Count
+         nN = vl.Count
          If nN > 0 Then
             sb.Append("* Med.Nr." & sT & "Syst." & sT & "Platz" & sT)
             sb.Append("Autor1" & sT & "Autor2" & sT & "Autor3" & sT)
@@ -658,6 +658,16 @@ Public Class fMbnExport
                sb.Append(vl(nL).Item("BEILAG").ToString & sT)
                If IsDBNull(vl(nL).Item("ZUDAT")) = False Then
                   sb.Append(CDate(vl(nL).Item("ZUDAT")).ToShortDateString & sT)
+               Else
+                  sb.Append("?.?.?" & sT)
+               End If
+               If IsDBNull(vl(nL).Item("VERLDAT")) = False Then
+                  sb.Append(CDate(vl(nL).Item("VERLDAT")).ToShortDateString & sT)
+               Else
+                  sb.Append("?.?.?" & sT)
+               End If
+               If IsDBNull(vl(nL).Item("ARDAT")) = False Then
+                  sb.Append(CDate(vl(nL).Item("ARDAT")).ToShortDateString & sT)
                Else
                   sb.Append("?.?.?" & sT)
                End If

@@ -750,7 +750,10 @@ Public Class MedienTests
         Assert.Null(Ui.Klick(a.cmdSuch))
         Assert.Equal("1", Spalte(a.grdMed, "BNr"))
         Dim x = Assert.IsType(Of fMbnExport)(Ui.Klick(a.cmdExport))
-        Assert.StartsWith("       1" & vbTab & "ALLG" & vbTab & "R1", Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Lager.txt"))(4))
+        Dim z = Exportieren(x, x.rbtTab, Path.Combine(sOrdner, "Lager.txt"))
+        Assert.StartsWith("       1" & vbTab & "ALLG" & vbTab & "R1", z(4))
+        ' As many values as headings.
+        Assert.Equal(z(3).Split(ControlChars.Tab).Length, z(4).Split(ControlChars.Tab).Length)
         Assert.Null(Ui.Klick(x.cmdRet))
         Assert.Null(Ui.Klick(a.cmdAlle))
         Assert.Equal("1,3", Spalte(a.grdMed, "BNr"))
