@@ -108,8 +108,8 @@ Public Class fMbnFreiNum
         lstNr.Items.Clear()
 
         Using mcm As New OleDbCommand(sSQl, cnDB)
-            mcm.Parameters.AddWithValue("@von", CInt(ssv))
-            mcm.Parameters.AddWithValue("@bis", CInt(ssR))
+            mcm.Parameters.AddWithValue("@von", ivR)
+            mcm.Parameters.AddWithValue("@bis", ibR)
 
             With mcm.ExecuteReader
                 ' With no number in use (no row) every number of the range is free.
