@@ -24,7 +24,8 @@ Public Class fMbnPassw
             End If
             Try
                 Using cmd As OleDbCommand = New OleDbCommand(sSQL, cnDB)
-                    cmd.Parameters.AddWithValue("@PW", sPW1)
+                    ' An empty password is kept empty: no password for this role.
+                    cmd.Parameters.AddWithValue("@PW", If(sPW1 = "", "", PasswortHash(sPW1, "")))
                     cmd.ExecuteNonQuery()
                 End Using
             Catch ex As Exception
@@ -40,4 +41,25 @@ Public Class fMbnPassw
     Private Sub cmdEnd_Click(sender As Object, e As EventArgs) Handles cmdEnd.Click
         Close()
     End Sub
+
+    ''' <summary>
+    ''' A password is stored as "PBKDF2$salt$hash", not in clear text. The salt is taken from
+    ''' sGespeichert when it holds such a value, so the result can be compared with it; an empty
+    ''' sGespeichert gets a new salt. A password stored in clear text by an earlier version comes
+    ''' back unchanged, so it is still compared as it is.
+    ''' </summary>
+    Friend Shared Function PasswortHash(ByVal sPw As String, ByVal sGespeichert As String) As String
+        Dim sTeile() As String = Split(sGespeichert, "$")
+        Dim bSalz(15) As Byte
+        If sTeile.Length = 3 AndAlso sTeile(0) = "PBKDF2" Then
+            bSalz = Convert.FromBase64String(sTeile(1))
+        ElseIf sGespeichert = "" Then
+            Security.Cryptography.RandomNumberGenerator.Create().GetBytes(bSalz)
+        Else
+            Return sPw
+        End If
+        Using kdf As New Security.Cryptography.Rfc2898DeriveBytes(sPw, bSalz, 10000)
+            Return "PBKDF2$" & Convert.ToBase64String(bSalz) & "$" & Convert.ToBase64String(kdf.GetBytes(32))
+        End Using
+    End Function
 End Class

@@ -111,12 +111,12 @@ Public Class fMbnStart
         If rbtLeiter.Checked Then
             bMitA = False
             If sPwA <> "" Then
-                If txtPw.Text <> sPwA Then flPwOK = False
+                If fMbnPassw.PasswortHash(txtPw.Text, sPwA) <> sPwA Then flPwOK = False
             End If
         Else
             bMitA = True
             If sPwU <> "" Then
-                If txtPw.Text <> sPwU Then flPwOK = False
+                If fMbnPassw.PasswortHash(txtPw.Text, sPwU) <> sPwU Then flPwOK = False
             End If
             flDruck = False
         End If

@@ -466,7 +466,8 @@ Public Class VerwaltungTests
         w = Passwort(f.cmdPwA, "chef", "chef")
         Assert.Equal("Neues Passwort für Bibliotheksleiter", Ui.Auf(Function() w.Text))
         Assert.Null(Ui.Klick(w.cmdOK))
-        Assert.Equal("geheim|chef", Sql("SELECT PWBETR || '|' || PWADMIN FROM tCfg WHERE CFGIX=1;"))
+        ' Both are stored as hashes, not in clear text.
+        Assert.Matches("^PBKDF2\$.+\$.+\|PBKDF2\$", CStr(Sql("SELECT PWBETR || '|' || PWADMIN FROM tCfg WHERE CFGIX=1;")))
         Dim start As fMbnStart = Nothing
         Assert.Null(Neustart(f, start))
         Assert.Null(Ui.Meldung(Weiter(start, False), "Ungültiges Passwort, Zugang verweigert!"))
