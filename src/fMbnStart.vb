@@ -123,7 +123,14 @@ Public Class fMbnStart
 
         If flPwOK Then
             ' The entered date replaces dHeute for the session. CDate parses with the current
-            ' culture; text it cannot read raises an exception that is not caught here.
+            ' culture; text it cannot read is refused.
+            If Not IsDate(txtDatum.Text) Then
+                MsgBox("Ungültiges Datum!" + vbCrLf + _
+                        "Bitte geben Sie ein gültiges Datum ein", _
+                        vbExclamation, "Datum Prüfung")
+                txtDatum.Select()
+                Exit Sub
+            End If
             dHeute = CDate(txtDatum.Text)
             ' The start form stays hidden while ShowDialog blocks until the main form closes.
             Me.Visible = False

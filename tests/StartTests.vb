@@ -30,7 +30,13 @@ Public Class StartTests
                    start.txtPw.Text = "falsch"
                End Sub)
         Assert.Null(Ui.Meldung(Ui.Klick(start.cmdWeiter), "Ungültiges Passwort, Zugang verweigert!"))
-        Ui.Auf(Sub() start.txtPw.Text = "geheim")
+        Dim sHeute = Text(start.txtDatum)
+        Ui.Auf(Sub()
+                   start.txtPw.Text = "geheim"
+                   start.txtDatum.Text = "32.1.2027"
+               End Sub)
+        Assert.Null(Ui.Meldung(Ui.Klick(start.cmdWeiter), "Ungültiges Datum!"))
+        Ui.Auf(Sub() start.txtDatum.Text = sHeute)
         Dim f = Assert.IsType(Of fMikroBibN)(Ui.Taste(start.txtPw, Keys.Enter))
         Assert.False(mMbnGlobal.bMitA)
         Assert.True(Ui.Auf(Function() f.cmdKillB.Enabled))
