@@ -462,7 +462,7 @@ Partial Friend Class fMbnMedium
 	End Function
 
 	Private Sub ZeigeMedienDaten()
-		Dim dbr As OleDbDataReader
+		Dim dbr As OleDbDataReader = Nothing
 		Dim sSql, s As String
 		Dim d As Date
 
@@ -554,8 +554,9 @@ Partial Friend Class fMbnMedium
 			s = "Fehler beim Anzeigen der Mediendaten"
 			MsgBox(ex.Message, MsgBoxStyle.OkOnly + MsgBoxStyle.Critical, s)
 		Finally
-			' The cursor is reset in the Finally block, so an error does not leave the wait cursor
-			' showing.
+			' The cursor is reset and the reader closed in the Finally block, so an error does not
+			' leave the wait cursor showing or the reader open on the shared connection.
+			If dbr IsNot Nothing Then dbr.Close()
 			Me.Cursor = Cursors.Default
 		End Try
 	End Sub
