@@ -31,13 +31,13 @@ Public Class fDheute
 
     ''' <summary>
     ''' Any key turns the box yellow to mark an edit not yet applied. Only Enter (key code 13)
-    ''' parses the text into dHeute and turns it pink. If CDate cannot read the text, it throws
-    ''' before the colour changes.
+    ''' parses the text into dHeute and turns it pink. Text that is not a date leaves dHeute and
+    ''' the yellow colour as they are.
     ''' </summary>
     Private Sub txtDHeute_KeyDown(sender As Object, e As KeyEventArgs) Handles txtDHeute.KeyDown
 
         txtDHeute.BackColor = cGELB
-        If e.KeyCode = Keys.Enter Then
+        If e.KeyCode = Keys.Enter AndAlso IsDate(txtDHeute.Text) Then
             dHeute = CDate(txtDHeute.Text)
             txtDHeute.BackColor = cROSA
             ' Moving focus to cmdRet means the next Enter presses Zurück rather than re-entering
