@@ -1254,8 +1254,8 @@ Public Class DR
                             End If
                         Else    ' Folgeseite und auszuweisen "es gibt noch welche"
                             ' Outside the bands, one "... es gibt noch weitere fällige Medien ..."
-                            ' line is printed instead. bSchNeu then stays True for the rest of
-                            ' this call, so later book lines on this page are not drawn.
+                            ' line is printed instead. bSchNeu then stays True until the next
+                            ' header, so later book lines of this slip are not drawn.
                             If Not bSchNeu Then
                                 sBuchn = " ... es gibt noch weitere fällige Medien ..."
                                 sf.Alignment = StringAlignment.Near
@@ -1296,6 +1296,7 @@ Public Class DR
                         gr.DrawString(sBef, F1, B, Xl, _hZ, sf)
                         _hZ += mF
                         nSpalte += 1
+                        bSchNeu = False
                     Catch ex As Exception
                         MsgBox(ex.Message, MsgBoxStyle.Critical, "Fehler in Zeile mit Leserdaten")
                     End Try
