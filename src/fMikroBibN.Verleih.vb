@@ -539,6 +539,7 @@ Partial Public Class fMikroBibN
 
     Private Sub cmdBemB_Click(ByVal sender As Object, ByVal e As EventArgs) Handles cmdBemB.Click
 
+        If grdBen.SelectedRows.Count = 0 Then Exit Sub
         Dim sLesNr As String = grdBen.SelectedRows(0).Cells("LNr").Value.ToString
         ' The button caption doubles as state. Renaming it breaks the switch between deleting and
         ' entering a note.
@@ -587,6 +588,7 @@ Partial Public Class fMikroBibN
 
         ' The caption decides whether the pass is paid or cancelled, so it must stay in step with
         ' the text set elsewhere.
+        If grdBen.SelectedRows.Count = 0 Then Exit Sub
         If cmdJKB.Text = "Zeitkarte bezahlen" Then
             Jahreskarte()
         Else

@@ -197,6 +197,14 @@ Public Class LeserTests
     End Sub
 
     <Fact>
+    Public Sub Bemerkung_und_Zeitkarte_ohne_Leser_tun_nichts()
+        NeueUmgebung()
+        Dim f = Benutzer()
+        Assert.Null(Ui.Klick(f.cmdJKB))
+        Assert.Null(Ui.Klick(f.cmdBemB))
+    End Sub
+
+    <Fact>
     Public Sub Zeitkarte_bezahlen_und_loeschen()
         NeueUmgebung(Leser)
         Dim f = Benutzer()
