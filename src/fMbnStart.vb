@@ -471,6 +471,9 @@ Public Class fMbnStart
             Using cmdDel As New OleDbCommand(sSql, cnDB)
                 cmdDel.ExecuteNonQuery()
             End Using
+            ' DatenbankLaden has already read tRes, so the deleted rows are dropped there too.
+            dsDB.Tables("tRes").Clear()
+            daRes.Fill(dsDB.Tables("tRes"))
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly + vbCritical, "Fehler in Reservierungen bereinigen")
         End Try

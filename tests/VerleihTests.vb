@@ -195,9 +195,12 @@ Public Class VerleihTests
 
     <Fact>
     Public Sub Reservierungen_zeigen_und_loeschen()
+        ' Medium 7 was ready until yesterday: that reservation is gone at the start.
         Dim f = Leser1("UPDATE tBuch SET LNR=2, VERLDAT=" & Tag(-1) & ";" &
                        "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 5);" &
-                       "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 6);")
+                       "INSERT INTO tRes (LNR, BUCHNR) VALUES (1, 6);" &
+                       "INSERT INTO tBuch (BUCHNR, SYS, TITEL) VALUES (7, 'KB', 'Buch sieben');" &
+                       "INSERT INTO tRes (LNR, BUCHNR, RESDAT) VALUES (1, 7, " & Tag(-1) & ");")
         Dim r = Assert.IsType(Of fMbnRes)(Ui.Klick(f.cmdResE))
         Assert.Equal(" Reservierte Medien für Huber Anna [1]", Text(r))
         Assert.Equal(2, Ui.Auf(Function() r.grdRes.RowCount))
