@@ -47,6 +47,7 @@ Public Class fMbnRes
 
     Private Sub cmdResKill_Click(sender As Object, e As EventArgs) Handles cmdResKill.Click
         Dim nErg As Integer
+        If grdRes.SelectedRows.Count = 0 Then Exit Sub
         nErg = MsgBox("Sind sie sicher, dass Sie die markierte Reservierung" + vbNewLine _
                       + "löschen wollen?", MsgBoxStyle.Question + MsgBoxStyle.YesNo,
                         "Reservierung löschen")

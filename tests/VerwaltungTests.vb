@@ -414,6 +414,8 @@ Public Class VerwaltungTests
             Assert.Null(Ui.Meldung(Ui.Klick(r.cmdResKill), "löschen wollen?", DialogResult.Yes))
             Assert.Equal(s, Zeilen(r.grdRes))
         Next
+        ' Nothing left to delete: no question.
+        Assert.Null(Ui.Klick(r.cmdResKill))
         Assert.Null(Ui.Klick(r.cmdResRet))
         Ui.Auf(Sub() f.rbtRes.Checked = True)
         ' The message comes from the form's Load: the form may be seen first.
