@@ -85,9 +85,10 @@ Public Class fMbnFreiNum
             ssv = Trim(.txtVonFN.Text)
             ssR = Trim(.txtBisFN.Text)
 
-            ' CInt raises an exception unless both fields hold whole numbers.
-            ivR = CInt(ssv)
-            ibR = CInt(ssR)
+            ' Val reads the number at the start of each field, 0 for none, which the lines below
+            ' raise to 1.
+            ivR = CInt(Val(ssv))
+            ibR = CInt(Val(ssR))
 
             If ivR < 1 Then ivR = 1
             ' Forces a range of at least two numbers, starting at 1 or higher; for example, 0 to 0

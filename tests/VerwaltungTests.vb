@@ -443,6 +443,8 @@ Public Class VerwaltungTests
         Assert.Equal("Nicht belegte Mediennummern von 12 bis 14: 12 14 (2)", Frei(f.rbtFreieMedien, "12", "14"))
         ' 0 to 0 is widened to 1 to 2, and 2 is taken.
         Assert.Equal("Nicht belegte Mediennummern von 0 bis 0: 1 (1)", Frei(f.rbtFreieMedien, "0", "0"))
+        ' An empty start counts as 0.
+        Assert.Equal("Nicht belegte Mediennummern von  bis 3: 1 3 (2)", Frei(f.rbtFreieMedien, "", "3"))
         ' A range with no number in use: every number is free.
         Assert.Equal("Nicht belegte Benutzernummern von 20 bis 25: 20 21 22 23 24 25 (6)", Frei(f.rbtFreieBenutzer, "20", "25"))
     End Sub
