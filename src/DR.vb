@@ -679,9 +679,10 @@ Public Class DR
         '
         Dim mAnzahl As Integer, mI As Integer
         ' The view's RowFilter and Sort are pasted into the SQL text. They must therefore also be
-        ' valid as WHERE and ORDER BY clauses for the OLE DB provider.
+        ' valid as WHERE and ORDER BY clauses for the OLE DB provider. The title column sorts by
+        ' the computed TitRe; tBuch itself is sorted by TITEL.
         Dim sFilter As String = vMed.RowFilter
-        Dim sSort As String = vMed.Sort
+        Dim sSort As String = Replace(vMed.Sort, "TitRe", "TITEL")
 
         ' sql für medien holen
         Dim sSql As String = "SELECT * FROM tBuch"

@@ -110,6 +110,10 @@ Public Class DruckTests
         Assert.InRange(l(1).Y, Wort(sBoxen, "300").Bottom, Wort(sBoxen, "Schloss").Top)
         Assert.InRange(l(0).Left, Wort(sBoxen, "Bibliothek").Left - 3, Wort(sBoxen, "Bibliothek").Left + 3)
         Assert.InRange(l(0).Right, Wort(sBoxen, "Platz").Right - 3, Wort(sBoxen, "Platz").Right + 6)
+        ' Sorted by the title column, as a click on its header does.
+        Ui.Auf(Sub() f.grdMed.Sort(f.grdMed.Columns("BTitel"), ComponentModel.ListSortDirection.Descending))
+        s = Drucke(Klick(f, f.cmdDruckM), bLang:=True)
+        Assert.True(s.IndexOf("Der Zauberberg") < s.IndexOf("Das Schloss"))
     End Sub
 
     ''' <summary>A word's box, in points, from the output of pdftotext -bbox.</summary>
