@@ -233,7 +233,7 @@ Partial Friend Class fMbnMedium
 		Try
 			' An empty media type leaves the filter off, so all systematics are listed. Entries
 			' use "SYS: SYSBEM", the same form as SysBemL in ZeigeMedienDaten.
-			If s <> "" Then dv.RowFilter = "MART='" & s & "'"
+			If s <> "" Then dv.RowFilter = "MART='" & s.Replace("'", "''") & "'"
 			iMax = dv.Count
 			' Leaving inside the Try still disposes the view in the Finally block.
 			If iMax < 1 Then Exit Sub
@@ -378,9 +378,9 @@ Partial Friend Class fMbnMedium
 	End Sub
 
 	Private Sub MedienFelderAktivieren()
-		' The acquisition date is preset to today. lstMedArt is not enabled here but in cmdNext
-		' and cmdLast.
-		txtZudat.Text = Format(dHeute, "dd.MM.yyyy")
+		' The acquisition date of a new medium is preset to today; a medium being edited keeps its
+		' own. lstMedArt is not enabled here but in cmdNext and cmdLast.
+		If bMedNeu Then txtZudat.Text = Format(dHeute, "dd.MM.yyyy")
 		txtZudat.Enabled = True
 		txtIsbn.Enabled = True
 		lstSys.Enabled = True

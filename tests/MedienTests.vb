@@ -192,7 +192,8 @@ Public Class MedienTests
 
     <Fact>
     Public Sub Medium_bearbeiten_und_speichern_auch_als_Mitarbeiter()
-        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00'; UPDATE tBuch SET VERLAG='Thienemann', VERLORT='Stuttgart' WHERE BUCHNR=2;")
+        NeueUmgebung(Medien & "UPDATE tBuch SET ZUDAT='2020-03-01 00:00:00'; UPDATE tBuch SET VERLAG='Thienemann', VERLORT='Stuttgart' WHERE BUCHNR=2;" &
+                     "INSERT INTO tMedArt VALUES ('DVD''s'); INSERT INTO tSys (SYS, SYSBEM, OGR, MART, MAHN1, MAHN2, BEZB1N, BEZB2N, BEZB1A, BEZB2A) VALUES ('FI', 'Filme', 'KJ', 'DVD''s', 2, 4, 0.5, 0.5, 0.5, 0.5);")
         Dim f = MedienTab(False)
         Zeile(f, 2)
         Dim m = Assert.IsType(Of fMbnMedium)(Ui.Klick(f.cmdZeigM))
@@ -210,13 +211,16 @@ Public Class MedienTests
         Zeile(f, 1)
         m = Assert.IsType(Of fMbnMedium)(Ui.Tu(Sub() GetType(Control).GetMethod("OnDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.grdMed, {EventArgs.Empty})))
         Assert.Equal("Der Hobbit", Ui.Auf(Function() m.txtTitel.Text))
-        ' A medium without publisher and place keeps both empty.
+        ' A medium without publisher and place keeps both empty; another media type, even one with an apostrophe, keeps the acquisition date.
         Ui.Auf(Sub()
                    m.txtTitel.Select()
                    m.txtTitel.Text = "Der kleine Hobbit"
+                   m.lstMedArt.SelectedIndex = m.lstMedArt.Items.IndexOf("DVD's")
+                   m.lstSys.SelectedIndex = m.lstSys.Items.IndexOf("FI: Filme")
                End Sub)
         Assert.Null(Ui.Klick(m.cmdSav))
         Assert.Equal("Der kleine Hobbit||", Sql("SELECT TITEL||'|'||ifnull(VERLAG,'')||'|'||ifnull(VERLORT,'') FROM tBuch WHERE BUCHNR=1;"))
+        Assert.Equal("FI|2020-03-01 00:00:00", Sql("SELECT SYS||'|'||ZUDAT FROM tBuch WHERE BUCHNR=1;"))
     End Sub
 
     <Fact>
